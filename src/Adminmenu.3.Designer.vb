@@ -1,0 +1,56 @@
+Partial Class Adminmenu
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents CD_shape7 As System.Windows.Forms.PictureBox
+    Friend WithEvents CD_shape6 As System.Windows.Forms.PictureBox
+    Friend WithEvents CD_shape5 As System.Windows.Forms.PictureBox
+    Friend WithEvents CD_shape4 As System.Windows.Forms.PictureBox
+    Friend WithEvents CD_shape3 As System.Windows.Forms.PictureBox
+    Friend WithEvents CD_shape2 As System.Windows.Forms.PictureBox
+    Friend WithEvents btn_Reset As System.Windows.Forms.Button
+    Friend WithEvents chk_bibo_flex As System.Windows.Forms.CheckBox
+    Friend WithEvents chk_bibo_diagramm As System.Windows.Forms.CheckBox
+    Friend WithEvents chk_template_engl As System.Windows.Forms.CheckBox
+    Friend WithEvents GroupBox5 As System.Windows.Forms.GroupBox
+    Friend WithEvents btn_change_lib_flex_name As System.Windows.Forms.Button
+    Friend WithEvents bibo_flex_name As System.Windows.Forms.Label
+    Friend WithEvents GroupBox7 As System.Windows.Forms.GroupBox
+    Friend WithEvents FontDialog1 As System.Windows.Forms.FontDialog
+    Friend WithEvents Texttab As System.Windows.Forms.TabPage
+    Friend WithEvents lbl_schriftart_std As System.Windows.Forms.Label
+    Friend WithEvents btn_change_std_schriftart As System.Windows.Forms.Button
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents GroupBox6 As System.Windows.Forms.GroupBox
+    Friend WithEvents chk_mark_format_italic As System.Windows.Forms.CheckBox
+    Friend WithEvents chk_mark_format_underline As System.Windows.Forms.CheckBox
+    Friend WithEvents chk_mark_format_bold As System.Windows.Forms.CheckBox
+    Friend WithEvents markierColor As System.Windows.Forms.PictureBox
+    Friend WithEvents txt_flexibibo As System.Windows.Forms.Label
+    Friend WithEvents txt_deutsch_Vorlage As System.Windows.Forms.Label
+    Friend WithEvents txt_Logo As System.Windows.Forms.Label
+    Friend WithEvents txt_Kunde As System.Windows.Forms.Label
+    Friend WithEvents txt_chart As System.Windows.Forms.Label
+    Friend WithEvents GroupBox9 As System.Windows.Forms.GroupBox
+    Friend WithEvents allow_reset As System.Windows.Forms.CheckBox
+    Friend WithEvents GroupBox14 As System.Windows.Forms.GroupBox
+    Friend WithEvents lbl_Sub_Unterschrift_Schriftfarbe As System.Windows.Forms.PictureBox
+    Friend WithEvents btn_change_Sub_Unterschrift_Schriftart As System.Windows.Forms.Button
+    Friend WithEvents lbl_Sub_Unterschrift_Schriftart As System.Windows.Forms.Label
+    Friend WithEvents chk_Sub_Unterschrift_Kursiv As System.Windows.Forms.CheckBox
+    Friend WithEvents chk_Sub_Unterschrift_Fett As System.Windows.Forms.CheckBox
+    Friend WithEvents GroupBox15 As System.Windows.Forms.GroupBox
+    Friend WithEvents Label13 As System.Windows.Forms.Label
+    Friend WithEvents Label12 As System.Windows.Forms.Label
+    Friend WithEvents Aufz2_color As System.Windows.Forms.PictureBox
+    Friend WithEvents btn_change_Aufz2_schrift As System.Windows.Forms.Button
+    Friend WithEvents lbl_schriftart_aufz2 As System.Windows.Forms.Label
+    Friend WithEvents btn_change_Aufz1_schrift As System.Windows.Forms.Button
+    Friend WithEvents lbl_schriftart_aufz1 As System.Windows.Forms.Label
+    Friend WithEvents Aufz1_color As System.Windows.Forms.PictureBox
+    Friend WithEvents Label14 As System.Windows.Forms.Label
+    Friend WithEvents abstand_oben As System.Windows.Forms.NumericUpDown
+    Friend WithEvents Anordnung As System.Windows.Forms.TabPage
+    Friend WithEvents GroupBox16 As System.Windows.Forms.GroupBox
+    Friend WithEvents rastergrenze As System.Windows.Forms.NumericUpDown
+    Friend WithEvents Label16 As System.Windows.Forms.Label
+End Class

@@ -1,0 +1,56 @@
+Partial Class Adminmenu
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents plusminus_color3_front As System.Windows.Forms.PictureBox
+    Friend WithEvents plusminus_color2_front As System.Windows.Forms.PictureBox
+    Friend WithEvents plusminus_color1_front As System.Windows.Forms.PictureBox
+    Friend WithEvents plusminus_color3 As System.Windows.Forms.PictureBox
+    Friend WithEvents plusminus_color2 As System.Windows.Forms.PictureBox
+    Friend WithEvents plusminus_color1 As System.Windows.Forms.PictureBox
+    Friend WithEvents GroupBox10 As System.Windows.Forms.GroupBox
+    Friend WithEvents harvey_color3 As System.Windows.Forms.PictureBox
+    Friend WithEvents harvey_color2 As System.Windows.Forms.PictureBox
+    Friend WithEvents harvey_color1 As System.Windows.Forms.PictureBox
+    Friend WithEvents PostIt_y As System.Windows.Forms.NumericUpDown
+    Friend WithEvents PostIt_x As System.Windows.Forms.NumericUpDown
+    Friend WithEvents Label34 As System.Windows.Forms.Label
+    Friend WithEvents Cmb_optionsmodus As System.Windows.Forms.ComboBox
+    Friend WithEvents Links As System.Windows.Forms.TabPage
+    Friend WithEvents grpbox_Links As System.Windows.Forms.GroupBox
+    Friend WithEvents Link3 As System.Windows.Forms.TextBox
+    Friend WithEvents Label39 As System.Windows.Forms.Label
+    Friend WithEvents Link2 As System.Windows.Forms.TextBox
+    Friend WithEvents Label40 As System.Windows.Forms.Label
+    Friend WithEvents Link1 As System.Windows.Forms.TextBox
+    Friend WithEvents Label41 As System.Windows.Forms.Label
+    Friend WithEvents GroupBox20 As System.Windows.Forms.GroupBox
+    Friend WithEvents Label42 As System.Windows.Forms.Label
+    Friend WithEvents stdform_randdicke As System.Windows.Forms.NumericUpDown
+    Friend WithEvents stdform_color As System.Windows.Forms.PictureBox
+    Friend WithEvents stdform_randfarbe As System.Windows.Forms.PictureBox
+    Friend WithEvents Label43 As System.Windows.Forms.Label
+    Friend WithEvents Label44 As System.Windows.Forms.Label
+    Friend WithEvents GroupBox21 As System.Windows.Forms.GroupBox
+    Friend WithEvents Label45 As System.Windows.Forms.Label
+    Friend WithEvents Stempel_hoch As System.Windows.Forms.NumericUpDown
+    Friend WithEvents Stempel_breit As System.Windows.Forms.NumericUpDown
+    Friend WithEvents Label46 As System.Windows.Forms.Label
+    Friend WithEvents Label47 As System.Windows.Forms.Label
+    Friend WithEvents Stempel_y As System.Windows.Forms.NumericUpDown
+    Friend WithEvents Stempel_x As System.Windows.Forms.NumericUpDown
+    Friend WithEvents Label48 As System.Windows.Forms.Label
+    Friend WithEvents stempel_color_cstm As System.Windows.Forms.PictureBox
+    Friend WithEvents GroupBox8 As System.Windows.Forms.GroupBox
+    Friend WithEvents stoerer_farbe As System.Windows.Forms.PictureBox
+    Friend WithEvents Label37 As System.Windows.Forms.Label
+    Friend WithEvents Label36 As System.Windows.Forms.Label
+    Friend WithEvents Label35 As System.Windows.Forms.Label
+    Friend WithEvents Label38 As System.Windows.Forms.Label
+    Friend WithEvents status_randdicke As System.Windows.Forms.NumericUpDown
+    Friend WithEvents stdtxt_Ausr_ver As System.Windows.Forms.ComboBox
+    Friend WithEvents stdtxt_Ausr_hor As System.Windows.Forms.ComboBox
+    Friend WithEvents stdtxt_zeilenabstand As System.Windows.Forms.NumericUpDown
+    Friend WithEvents stdtxt_Gr_anp As System.Windows.Forms.ComboBox
+    Friend WithEvents stdtxt_groesse As System.Windows.Forms.NumericUpDown
+    Friend WithEvents Label49 As System.Windows.Forms.Label
+End Class

@@ -1,0 +1,32 @@
+Imports System.Windows.Forms
+Imports PowerPoint = Microsoft.Office.Interop.PowerPoint
+
+Module Globals_Ereignisklasse
+Public ribboninstanz As Ribbon
+End Module
+
+''' <summary>
+''' Receives PowerPoint events once Ereignisse_aktivieren assigns Appl. The three protected-view
+''' handlers are empty, so only window activation has an effect.
+''' </summary>
+Public Class Ereignisklasse
+    Public WithEvents Appl As PowerPoint.Application
+
+
+    Private Sub appl_protecteivewclose() Handles Appl.ProtectedViewWindowBeforeClose
+    End Sub
+
+    Private Sub appl_protecteivewchange_hin() Handles Appl.ProtectedViewWindowOpen
+    End Sub
+
+    Private Sub appl_protecteivewchange_weg() Handles Appl.ProtectedViewWindowActivate
+    End Sub
+
+    ''' <summary>
+    ''' Every window activation rebuilds the colour pane through neue_Presi.
+    ''' </summary>
+    Private Sub app_depresentationwindowactivat(Pres As PowerPoint.Presentation, wn As PowerPoint.DocumentWindow) Handles Appl.WindowActivate
+        Call Globals.ThisAddIn.neue_Presi()
+    End Sub
+
+End Class

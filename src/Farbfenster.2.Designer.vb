@@ -1,0 +1,51 @@
+Partial Class Farbfenster
+    Inherits System.Windows.Forms.UserControl
+
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents ToolStripTextBox1 As System.Windows.Forms.ToolStripTextBox
+    Friend WithEvents Custom As System.Windows.Forms.TabPage
+    Friend WithEvents CSTM_text10 As System.Windows.Forms.Label
+    Friend WithEvents CSTM_text9 As System.Windows.Forms.Label
+    Friend WithEvents CSTM_text8 As System.Windows.Forms.Label
+    Friend WithEvents CSTM_text7 As System.Windows.Forms.Label
+    Friend WithEvents CSTM_text6 As System.Windows.Forms.Label
+    Friend WithEvents CSTM_text5 As System.Windows.Forms.Label
+    Friend WithEvents CSTM_text4 As System.Windows.Forms.Label
+    Friend WithEvents CSTM_text3 As System.Windows.Forms.Label
+    Friend WithEvents CSTM_text2 As System.Windows.Forms.Label
+    Friend WithEvents CSTM_text1 As System.Windows.Forms.Label
+    Friend WithEvents CSTM_randNO As System.Windows.Forms.PictureBox
+    Friend WithEvents CSTM_rand10 As System.Windows.Forms.PictureBox
+    Friend WithEvents CSTM_rand9 As System.Windows.Forms.PictureBox
+    Friend WithEvents CSTM_rand8 As System.Windows.Forms.PictureBox
+    Friend WithEvents CSTM_rand7 As System.Windows.Forms.PictureBox
+    Friend WithEvents CSTM_rand6 As System.Windows.Forms.PictureBox
+    Friend WithEvents CSTM_rand5 As System.Windows.Forms.PictureBox
+    Friend WithEvents CSTM_rand4 As System.Windows.Forms.PictureBox
+    Friend WithEvents CSTM_rand3 As System.Windows.Forms.PictureBox
+    Friend WithEvents CSTM_rand2 As System.Windows.Forms.PictureBox
+    Friend WithEvents CSTM_rand1 As System.Windows.Forms.PictureBox
+    Friend WithEvents CSTM_shapeNO As System.Windows.Forms.PictureBox
+    Friend WithEvents CSTM_shape10 As System.Windows.Forms.PictureBox
+    Friend WithEvents CSTM_shape9 As System.Windows.Forms.PictureBox
+    Friend WithEvents CSTM_shape8 As System.Windows.Forms.PictureBox
+    Friend WithEvents CSTM_shape7 As System.Windows.Forms.PictureBox
+    Friend WithEvents CSTM_shape6 As System.Windows.Forms.PictureBox
+    Friend WithEvents CSTM_shape5 As System.Windows.Forms.PictureBox
+    Friend WithEvents CSTM_shape4 As System.Windows.Forms.PictureBox
+    Friend WithEvents CSTM_shape3 As System.Windows.Forms.PictureBox
+    Friend WithEvents CSTM_shape2 As System.Windows.Forms.PictureBox
+    Friend WithEvents CSTM_shape1 As System.Windows.Forms.PictureBox
+    Friend WithEvents PictureBox34 As System.Windows.Forms.PictureBox
+    Friend WithEvents PictureBox35 As System.Windows.Forms.PictureBox
+    Friend WithEvents Present As System.Windows.Forms.TabPage
+    Friend WithEvents CD As System.Windows.Forms.TabPage
+    Friend WithEvents CD_shape10 As System.Windows.Forms.PictureBox
+    Friend WithEvents CD_text10 As System.Windows.Forms.Label
+    Friend WithEvents CD_shape9 As System.Windows.Forms.PictureBox
+    Friend WithEvents CD_rand10 As System.Windows.Forms.PictureBox
+    Friend WithEvents CD_shape8 As System.Windows.Forms.PictureBox
+    Friend WithEvents CD_text9 As System.Windows.Forms.Label
+    Friend WithEvents CD_shape7 As System.Windows.Forms.PictureBox
+    Friend WithEvents CD_shape6 As System.Windows.Forms.PictureBox
+End Class

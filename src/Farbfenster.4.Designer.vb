@@ -1,0 +1,52 @@
+Partial Class Farbfenster
+    Inherits System.Windows.Forms.UserControl
+
+    Friend WithEvents Label8 As System.Windows.Forms.Label
+    Friend WithEvents Label7 As System.Windows.Forms.Label
+    Friend WithEvents Label6 As System.Windows.Forms.Label
+    Friend WithEvents Label5 As System.Windows.Forms.Label
+    Friend WithEvents Label4 As System.Windows.Forms.Label
+    Friend WithEvents btn_Customsettings_laden As System.Windows.Forms.Button
+    Friend WithEvents pres_rand1 As System.Windows.Forms.PictureBox
+    Friend WithEvents pres_rand10 As System.Windows.Forms.PictureBox
+    Friend WithEvents pres_rand9 As System.Windows.Forms.PictureBox
+    Friend WithEvents pres_rand8 As System.Windows.Forms.PictureBox
+    Friend WithEvents pres_rand7 As System.Windows.Forms.PictureBox
+    Friend WithEvents pres_rand6 As System.Windows.Forms.PictureBox
+    Friend WithEvents pres_rand5 As System.Windows.Forms.PictureBox
+    Friend WithEvents pres_rand4 As System.Windows.Forms.PictureBox
+    Friend WithEvents pres_rand3 As System.Windows.Forms.PictureBox
+    Friend WithEvents pres_rand2 As System.Windows.Forms.PictureBox
+    Friend WithEvents rad_masterdesign As System.Windows.Forms.RadioButton
+    Friend WithEvents rad_extracolors As System.Windows.Forms.RadioButton
+    Friend WithEvents Btn_info As System.Windows.Forms.Button
+    Friend WithEvents ctx_hilfe As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents Hilfe As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents PictureBox1 As System.Windows.Forms.PictureBox
+    Friend WithEvents PictureBox2 As System.Windows.Forms.PictureBox
+    Friend WithEvents pres_shape_NO As System.Windows.Forms.PictureBox
+    Friend WithEvents pres_randNO As System.Windows.Forms.PictureBox
+    Friend WithEvents pres_rad_flex_colors As System.Windows.Forms.RadioButton
+    Friend WithEvents pres_rad_fix_colors As System.Windows.Forms.RadioButton
+    Friend WithEvents btn_add_schema As System.Windows.Forms.Button
+    Friend WithEvents GroupBox2 As System.Windows.Forms.GroupBox
+    Friend WithEvents GroupBox1 As System.Windows.Forms.GroupBox
+    Friend WithEvents GroupBox3 As System.Windows.Forms.GroupBox
+    Friend WithEvents CD_rad_fix_colors As System.Windows.Forms.RadioButton
+    Friend WithEvents CD_rad_flex_colors As System.Windows.Forms.RadioButton
+    Friend WithEvents pres_shape10 As System.Windows.Forms.PictureBox
+    Friend WithEvents pres_shape9 As System.Windows.Forms.PictureBox
+    Friend WithEvents pres_shape8 As System.Windows.Forms.PictureBox
+    Friend WithEvents pres_shape7 As System.Windows.Forms.PictureBox
+    Friend WithEvents pres_shape6 As System.Windows.Forms.PictureBox
+    Friend WithEvents pres_shape5 As System.Windows.Forms.PictureBox
+    Friend WithEvents pres_shape4 As System.Windows.Forms.PictureBox
+    Friend WithEvents pres_shape3 As System.Windows.Forms.PictureBox
+    Friend WithEvents pres_shape2 As System.Windows.Forms.PictureBox
+    Friend WithEvents pres_shape1 As System.Windows.Forms.PictureBox
+    Friend WithEvents pres_text10 As System.Windows.Forms.Label
+    Friend WithEvents pres_text9 As System.Windows.Forms.Label
+    Friend WithEvents pres_text8 As System.Windows.Forms.Label
+    Friend WithEvents pres_text7 As System.Windows.Forms.Label
+    Friend WithEvents pres_text6 As System.Windows.Forms.Label
+End Class

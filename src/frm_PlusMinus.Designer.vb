@@ -1,0 +1,394 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+Partial Class frm_PlusMinus
+    Inherits System.Windows.Forms.Form
+
+    'Form overrides dispose to clean up the component list.
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        Try
+            If disposing AndAlso components IsNot Nothing Then
+                components.Dispose()
+            End If
+        Finally
+            MyBase.Dispose(disposing)
+        End Try
+    End Sub
+
+    'Required by the Windows Form Designer
+    Private components As System.ComponentModel.IContainer
+
+    'NOTE: The following procedure is required by the Windows Form Designer
+    'It can be modified using the Windows Form Designer.  
+    'Do not modify it using the code editor.
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponent()
+        Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(frm_PlusMinus))
+        Me.btn_OK = New System.Windows.Forms.Button
+        Me.grp_Anzahl = New System.Windows.Forms.GroupBox
+        Me.NumericUpDown1 = New System.Windows.Forms.NumericUpDown
+        Me.grp_Farbe = New System.Windows.Forms.GroupBox
+        Me.PictureBox3 = New System.Windows.Forms.PictureBox
+        Me.PictureBox4 = New System.Windows.Forms.PictureBox
+        Me.PictureBox5 = New System.Windows.Forms.PictureBox
+        Me.rad_Farbe3 = New System.Windows.Forms.RadioButton
+        Me.rad_Farbe2 = New System.Windows.Forms.RadioButton
+        Me.rad_Farbe1 = New System.Windows.Forms.RadioButton
+        Me.grp_Form = New System.Windows.Forms.GroupBox
+        Me.Label2 = New System.Windows.Forms.Label
+        Me.Label1 = New System.Windows.Forms.Label
+        Me.Rad_Quadrat = New System.Windows.Forms.RadioButton
+        Me.Rad_Kreis = New System.Windows.Forms.RadioButton
+        Me.grp_Zeichen = New System.Windows.Forms.GroupBox
+        Me.PictureBox8 = New System.Windows.Forms.PictureBox
+        Me.rad_Geteilt = New System.Windows.Forms.RadioButton
+        Me.PictureBox7 = New System.Windows.Forms.PictureBox
+        Me.rad_Mal = New System.Windows.Forms.RadioButton
+        Me.PictureBox6 = New System.Windows.Forms.PictureBox
+        Me.PictureBox2 = New System.Windows.Forms.PictureBox
+        Me.PictureBox1 = New System.Windows.Forms.PictureBox
+        Me.rad_Plus = New System.Windows.Forms.RadioButton
+        Me.rad_Minus = New System.Windows.Forms.RadioButton
+        Me.grp_Anzahl.SuspendLayout()
+        CType(Me.NumericUpDown1, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.grp_Farbe.SuspendLayout()
+        CType(Me.PictureBox3, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.PictureBox4, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.PictureBox5, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.grp_Form.SuspendLayout()
+        Me.grp_Zeichen.SuspendLayout()
+        CType(Me.PictureBox8, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.PictureBox7, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.PictureBox6, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.PictureBox2, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.PictureBox1, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.SuspendLayout()
+        '
+        'btn_OK
+        '
+        Me.btn_OK.Location = New System.Drawing.Point(223, 224)
+        Me.btn_OK.Name = "btn_OK"
+        Me.btn_OK.Size = New System.Drawing.Size(77, 25)
+        Me.btn_OK.TabIndex = 13
+        Me.btn_OK.Text = "OK"
+        Me.btn_OK.UseVisualStyleBackColor = True
+        '
+        'grp_Anzahl
+        '
+        Me.grp_Anzahl.Controls.Add(Me.NumericUpDown1)
+        Me.grp_Anzahl.Location = New System.Drawing.Point(206, 12)
+        Me.grp_Anzahl.Name = "grp_Anzahl"
+        Me.grp_Anzahl.Size = New System.Drawing.Size(94, 55)
+        Me.grp_Anzahl.TabIndex = 12
+        Me.grp_Anzahl.TabStop = False
+        Me.grp_Anzahl.Text = "Anzahl"
+        '
+        'NumericUpDown1
+        '
+        Me.NumericUpDown1.Location = New System.Drawing.Point(20, 19)
+        Me.NumericUpDown1.Maximum = New Decimal(New Integer() {15, 0, 0, 0})
+        Me.NumericUpDown1.Minimum = New Decimal(New Integer() {1, 0, 0, 0})
+        Me.NumericUpDown1.Name = "NumericUpDown1"
+        Me.NumericUpDown1.Size = New System.Drawing.Size(58, 20)
+        Me.NumericUpDown1.TabIndex = 3
+        Me.NumericUpDown1.Value = New Decimal(New Integer() {1, 0, 0, 0})
+        '
+        'grp_Farbe
+        '
+        Me.grp_Farbe.Controls.Add(Me.PictureBox3)
+        Me.grp_Farbe.Controls.Add(Me.PictureBox4)
+        Me.grp_Farbe.Controls.Add(Me.PictureBox5)
+        Me.grp_Farbe.Controls.Add(Me.rad_Farbe3)
+        Me.grp_Farbe.Controls.Add(Me.rad_Farbe2)
+        Me.grp_Farbe.Controls.Add(Me.rad_Farbe1)
+        Me.grp_Farbe.Location = New System.Drawing.Point(106, 12)
+        Me.grp_Farbe.Name = "grp_Farbe"
+        Me.grp_Farbe.Size = New System.Drawing.Size(94, 132)
+        Me.grp_Farbe.TabIndex = 11
+        Me.grp_Farbe.TabStop = False
+        Me.grp_Farbe.Text = "Farbe"
+        '
+        'PictureBox3
+        '
+        Me.PictureBox3.BackColor = System.Drawing.Color.FromArgb(CType(CType(217, Byte), Integer), CType(CType(217, Byte), Integer), CType(CType(217, Byte), Integer))
+        Me.PictureBox3.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.PictureBox3.Location = New System.Drawing.Point(49, 93)
+        Me.PictureBox3.Name = "PictureBox3"
+        Me.PictureBox3.Size = New System.Drawing.Size(20, 20)
+        Me.PictureBox3.TabIndex = 7
+        Me.PictureBox3.TabStop = False
+        '
+        'PictureBox4
+        '
+        Me.PictureBox4.BackColor = System.Drawing.Color.FromArgb(CType(CType(79, Byte), Integer), CType(CType(129, Byte), Integer), CType(CType(189, Byte), Integer))
+        Me.PictureBox4.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.PictureBox4.Location = New System.Drawing.Point(49, 57)
+        Me.PictureBox4.Name = "PictureBox4"
+        Me.PictureBox4.Size = New System.Drawing.Size(20, 20)
+        Me.PictureBox4.TabIndex = 6
+        Me.PictureBox4.TabStop = False
+        '
+        'PictureBox5
+        '
+        Me.PictureBox5.BackColor = System.Drawing.Color.FromArgb(CType(CType(155, Byte), Integer), CType(CType(0, Byte), Integer), CType(CType(20, Byte), Integer))
+        Me.PictureBox5.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.PictureBox5.Location = New System.Drawing.Point(49, 20)
+        Me.PictureBox5.Name = "PictureBox5"
+        Me.PictureBox5.Size = New System.Drawing.Size(20, 20)
+        Me.PictureBox5.TabIndex = 5
+        Me.PictureBox5.TabStop = False
+        '
+        'rad_Farbe3
+        '
+        Me.rad_Farbe3.AutoSize = True
+        Me.rad_Farbe3.Location = New System.Drawing.Point(17, 97)
+        Me.rad_Farbe3.Name = "rad_Farbe3"
+        Me.rad_Farbe3.Size = New System.Drawing.Size(14, 13)
+        Me.rad_Farbe3.TabIndex = 3
+        Me.rad_Farbe3.UseVisualStyleBackColor = True
+        '
+        'rad_Farbe2
+        '
+        Me.rad_Farbe2.AutoSize = True
+        Me.rad_Farbe2.Location = New System.Drawing.Point(17, 60)
+        Me.rad_Farbe2.Name = "rad_Farbe2"
+        Me.rad_Farbe2.Size = New System.Drawing.Size(14, 13)
+        Me.rad_Farbe2.TabIndex = 2
+        Me.rad_Farbe2.UseVisualStyleBackColor = True
+        '
+        'rad_Farbe1
+        '
+        Me.rad_Farbe1.AutoSize = True
+        Me.rad_Farbe1.Checked = True
+        Me.rad_Farbe1.Location = New System.Drawing.Point(17, 23)
+        Me.rad_Farbe1.Name = "rad_Farbe1"
+        Me.rad_Farbe1.Size = New System.Drawing.Size(14, 13)
+        Me.rad_Farbe1.TabIndex = 1
+        Me.rad_Farbe1.TabStop = True
+        Me.rad_Farbe1.UseVisualStyleBackColor = True
+        '
+        'grp_Form
+        '
+        Me.grp_Form.Controls.Add(Me.Label2)
+        Me.grp_Form.Controls.Add(Me.Label1)
+        Me.grp_Form.Controls.Add(Me.Rad_Quadrat)
+        Me.grp_Form.Controls.Add(Me.Rad_Kreis)
+        Me.grp_Form.Location = New System.Drawing.Point(12, 12)
+        Me.grp_Form.Name = "grp_Form"
+        Me.grp_Form.Size = New System.Drawing.Size(88, 132)
+        Me.grp_Form.TabIndex = 14
+        Me.grp_Form.TabStop = False
+        Me.grp_Form.Text = "Form"
+        '
+        'Label2
+        '
+        Me.Label2.AutoSize = True
+        Me.Label2.Location = New System.Drawing.Point(29, 83)
+        Me.Label2.Name = "Label2"
+        Me.Label2.Size = New System.Drawing.Size(45, 13)
+        Me.Label2.TabIndex = 16
+        Me.Label2.Text = "Quadrat"
+        '
+        'Label1
+        '
+        Me.Label1.AutoSize = True
+        Me.Label1.Location = New System.Drawing.Point(29, 31)
+        Me.Label1.Name = "Label1"
+        Me.Label1.Size = New System.Drawing.Size(30, 13)
+        Me.Label1.TabIndex = 15
+        Me.Label1.Text = "Kreis"
+        '
+        'Rad_Quadrat
+        '
+        Me.Rad_Quadrat.AutoSize = True
+        Me.Rad_Quadrat.Location = New System.Drawing.Point(9, 83)
+        Me.Rad_Quadrat.Name = "Rad_Quadrat"
+        Me.Rad_Quadrat.Size = New System.Drawing.Size(14, 13)
+        Me.Rad_Quadrat.TabIndex = 2
+        Me.Rad_Quadrat.TabStop = True
+        Me.Rad_Quadrat.UseVisualStyleBackColor = True
+        '
+        'Rad_Kreis
+        '
+        Me.Rad_Kreis.AutoSize = True
+        Me.Rad_Kreis.Checked = True
+        Me.Rad_Kreis.Location = New System.Drawing.Point(9, 31)
+        Me.Rad_Kreis.Name = "Rad_Kreis"
+        Me.Rad_Kreis.Size = New System.Drawing.Size(14, 13)
+        Me.Rad_Kreis.TabIndex = 1
+        Me.Rad_Kreis.TabStop = True
+        Me.Rad_Kreis.UseVisualStyleBackColor = True
+        '
+        'grp_Zeichen
+        '
+        Me.grp_Zeichen.Controls.Add(Me.PictureBox8)
+        Me.grp_Zeichen.Controls.Add(Me.rad_Geteilt)
+        Me.grp_Zeichen.Controls.Add(Me.PictureBox7)
+        Me.grp_Zeichen.Controls.Add(Me.rad_Mal)
+        Me.grp_Zeichen.Controls.Add(Me.PictureBox6)
+        Me.grp_Zeichen.Controls.Add(Me.PictureBox2)
+        Me.grp_Zeichen.Controls.Add(Me.PictureBox1)
+        Me.grp_Zeichen.Controls.Add(Me.rad_Plus)
+        Me.grp_Zeichen.Controls.Add(Me.rad_Minus)
+        Me.grp_Zeichen.Location = New System.Drawing.Point(12, 150)
+        Me.grp_Zeichen.Name = "grp_Zeichen"
+        Me.grp_Zeichen.Size = New System.Drawing.Size(188, 99)
+        Me.grp_Zeichen.TabIndex = 14
+        Me.grp_Zeichen.TabStop = False
+        Me.grp_Zeichen.Text = "Zeichen"
+        '
+        'PictureBox8
+        '
+        Me.PictureBox8.BackColor = System.Drawing.Color.Black
+        Me.PictureBox8.Location = New System.Drawing.Point(40, 62)
+        Me.PictureBox8.Name = "PictureBox8"
+        Me.PictureBox8.Size = New System.Drawing.Size(5, 20)
+        Me.PictureBox8.TabIndex = 17
+        Me.PictureBox8.TabStop = False
+        '
+        'rad_Geteilt
+        '
+        Me.rad_Geteilt.AutoSize = True
+        Me.rad_Geteilt.Location = New System.Drawing.Point(111, 67)
+        Me.rad_Geteilt.Name = "rad_Geteilt"
+        Me.rad_Geteilt.Size = New System.Drawing.Size(14, 13)
+        Me.rad_Geteilt.TabIndex = 2
+        Me.rad_Geteilt.TabStop = True
+        Me.rad_Geteilt.UseVisualStyleBackColor = True
+        '
+        'PictureBox7
+        '
+        Me.PictureBox7.BackColor = System.Drawing.Color.Black
+        Me.PictureBox7.Location = New System.Drawing.Point(32, 70)
+        Me.PictureBox7.Name = "PictureBox7"
+        Me.PictureBox7.Size = New System.Drawing.Size(20, 5)
+        Me.PictureBox7.SizeMode = System.Windows.Forms.PictureBoxSizeMode.CenterImage
+        Me.PictureBox7.TabIndex = 8
+        Me.PictureBox7.TabStop = False
+        '
+        'rad_Mal
+        '
+        Me.rad_Mal.AutoSize = True
+        Me.rad_Mal.Location = New System.Drawing.Point(111, 34)
+        Me.rad_Mal.Name = "rad_Mal"
+        Me.rad_Mal.Size = New System.Drawing.Size(14, 13)
+        Me.rad_Mal.TabIndex = 2
+        Me.rad_Mal.TabStop = True
+        Me.rad_Mal.UseVisualStyleBackColor = True
+        '
+        'PictureBox6
+        '
+        Me.PictureBox6.BackColor = System.Drawing.Color.Black
+        Me.PictureBox6.Location = New System.Drawing.Point(32, 37)
+        Me.PictureBox6.Name = "PictureBox6"
+        Me.PictureBox6.Size = New System.Drawing.Size(20, 5)
+        Me.PictureBox6.SizeMode = System.Windows.Forms.PictureBoxSizeMode.CenterImage
+        Me.PictureBox6.TabIndex = 8
+        Me.PictureBox6.TabStop = False
+        '
+        'PictureBox2
+        '
+        Me.PictureBox2.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Zoom
+        Me.PictureBox2.Image = My.Resources.Resource1.Image_Geteilt
+        Me.PictureBox2.Location = New System.Drawing.Point(143, 65)
+        Me.PictureBox2.Name = "PictureBox2"
+        Me.PictureBox2.Size = New System.Drawing.Size(20, 20)
+        Me.PictureBox2.SizeMode = System.Windows.Forms.PictureBoxSizeMode.StretchImage
+        Me.PictureBox2.TabIndex = 15
+        Me.PictureBox2.TabStop = False
+        '
+        'PictureBox1
+        '
+        Me.PictureBox1.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Zoom
+        Me.PictureBox1.Image = My.Resources.Resource1.Image_Mal
+        Me.PictureBox1.Location = New System.Drawing.Point(143, 30)
+        Me.PictureBox1.Name = "PictureBox1"
+        Me.PictureBox1.Size = New System.Drawing.Size(20, 20)
+        Me.PictureBox1.SizeMode = System.Windows.Forms.PictureBoxSizeMode.StretchImage
+        Me.PictureBox1.TabIndex = 15
+        Me.PictureBox1.TabStop = False
+        '
+        'rad_Plus
+        '
+        Me.rad_Plus.AutoSize = True
+        Me.rad_Plus.Location = New System.Drawing.Point(9, 67)
+        Me.rad_Plus.Name = "rad_Plus"
+        Me.rad_Plus.Size = New System.Drawing.Size(14, 13)
+        Me.rad_Plus.TabIndex = 2
+        Me.rad_Plus.TabStop = True
+        Me.rad_Plus.UseVisualStyleBackColor = True
+        '
+        'rad_Minus
+        '
+        Me.rad_Minus.AutoSize = True
+        Me.rad_Minus.Checked = True
+        Me.rad_Minus.Location = New System.Drawing.Point(9, 34)
+        Me.rad_Minus.Name = "rad_Minus"
+        Me.rad_Minus.Size = New System.Drawing.Size(14, 13)
+        Me.rad_Minus.TabIndex = 1
+        Me.rad_Minus.TabStop = True
+        Me.rad_Minus.UseVisualStyleBackColor = True
+        '
+        'frm_PlusMinus
+        '
+        Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.ClientSize = New System.Drawing.Size(308, 254)
+        Me.Controls.Add(Me.grp_Zeichen)
+        Me.Controls.Add(Me.grp_Form)
+        Me.Controls.Add(Me.btn_OK)
+        Me.Controls.Add(Me.grp_Anzahl)
+        Me.Controls.Add(Me.grp_Farbe)
+        Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedDialog
+        Me.Icon = CType(resources.GetObject("$this.Icon"), System.Drawing.Icon)
+        Me.Location = New System.Drawing.Point(750, 150)
+        Me.MaximizeBox = False
+        Me.MinimizeBox = False
+        Me.Name = "frm_PlusMinus"
+        Me.SizeGripStyle = System.Windows.Forms.SizeGripStyle.Hide
+        Me.StartPosition = System.Windows.Forms.FormStartPosition.Manual
+        Me.Text = "Plus und Minus"
+        Me.grp_Anzahl.ResumeLayout(False)
+        CType(Me.NumericUpDown1, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.grp_Farbe.ResumeLayout(False)
+        Me.grp_Farbe.PerformLayout()
+        CType(Me.PictureBox3, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.PictureBox4, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.PictureBox5, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.grp_Form.ResumeLayout(False)
+        Me.grp_Form.PerformLayout()
+        Me.grp_Zeichen.ResumeLayout(False)
+        Me.grp_Zeichen.PerformLayout()
+        CType(Me.PictureBox8, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.PictureBox7, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.PictureBox6, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.PictureBox2, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.PictureBox1, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.ResumeLayout(False)
+
+    End Sub
+    Friend WithEvents btn_OK As System.Windows.Forms.Button
+    Friend WithEvents grp_Anzahl As System.Windows.Forms.GroupBox
+    Friend WithEvents NumericUpDown1 As System.Windows.Forms.NumericUpDown
+    Friend WithEvents grp_Farbe As System.Windows.Forms.GroupBox
+    Friend WithEvents rad_Farbe3 As System.Windows.Forms.RadioButton
+    Friend WithEvents rad_Farbe2 As System.Windows.Forms.RadioButton
+    Friend WithEvents rad_Farbe1 As System.Windows.Forms.RadioButton
+    Friend WithEvents grp_Form As System.Windows.Forms.GroupBox
+    Friend WithEvents Rad_Quadrat As System.Windows.Forms.RadioButton
+    Friend WithEvents Rad_Kreis As System.Windows.Forms.RadioButton
+    Friend WithEvents grp_Zeichen As System.Windows.Forms.GroupBox
+    Friend WithEvents rad_Plus As System.Windows.Forms.RadioButton
+    Friend WithEvents rad_Minus As System.Windows.Forms.RadioButton
+    Friend WithEvents PictureBox1 As System.Windows.Forms.PictureBox
+    Friend WithEvents rad_Geteilt As System.Windows.Forms.RadioButton
+    Friend WithEvents rad_Mal As System.Windows.Forms.RadioButton
+    Friend WithEvents PictureBox2 As System.Windows.Forms.PictureBox
+    Friend WithEvents PictureBox3 As System.Windows.Forms.PictureBox
+    Friend WithEvents PictureBox4 As System.Windows.Forms.PictureBox
+    Friend WithEvents PictureBox5 As System.Windows.Forms.PictureBox
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents PictureBox6 As System.Windows.Forms.PictureBox
+    Friend WithEvents PictureBox7 As System.Windows.Forms.PictureBox
+    Friend WithEvents PictureBox8 As System.Windows.Forms.PictureBox
+End Class
