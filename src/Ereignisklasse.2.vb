@@ -7,19 +7,22 @@ End Module
 
 ''' <summary>
 ''' Receives PowerPoint events once Ereignisse_aktivieren assigns Appl. The three protected-view
-''' handlers are empty, so only window activation has an effect.
+''' handlers hand on to the add-in's protected-view routines.
 ''' </summary>
-Public Class Ereignisklasse
+Partial Public Class Ereignisklasse
     Public WithEvents Appl As PowerPoint.Application
 
 
     Private Sub appl_protecteivewclose() Handles Appl.ProtectedViewWindowBeforeClose
+        Globals.ThisAddIn.app_ProtectedViewWindowClose()
     End Sub
 
     Private Sub appl_protecteivewchange_hin() Handles Appl.ProtectedViewWindowOpen
+        Globals.ThisAddIn.app_ProtectedViewWindowChange_hin()
     End Sub
 
     Private Sub appl_protecteivewchange_weg() Handles Appl.ProtectedViewWindowActivate
+        Globals.ThisAddIn.app_ProtectedViewWindowChange_weg()
     End Sub
 
     ''' <summary>

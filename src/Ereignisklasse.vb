@@ -5,17 +5,16 @@ Imports Microsoft.office.core
 Imports System.Drawing.Imaging
 Imports System.ComponentModel
 
-Public Class Ereignisklasse
-    Public WithEvents Appl As PowerPoint.Application
+Partial Public Class Ereignisklasse
     Dim PPT As PowerPoint.Application = New PowerPoint.Application
     Dim ribboninstanz_ereignis As New Ribbon()
     Dim farbfenster_ereignis As New Farbfenster
     Public ribbonUI As Office.IRibbonUI
-    Private Sub Appl_SlideShowBegin(ByVal Wn As PowerPoint.SlideShowWindow)
+    Private Sub Appl_SlideShowBegin(ByVal Wn As PowerPoint.SlideShowWindow) Handles Appl.SlideShowBegin
 
 
     End Sub
-    Private Sub ppApp_WindowSelectionChange(sel As PowerPoint.Selection)
+    Private Sub ppApp_WindowSelectionChange(sel As PowerPoint.Selection) Handles Appl.WindowSelectionChange
         ' Debug message boxes are modal and appear on every event while enabled.
         If localSettings.Default.debugmeldungen = True Then
             MsgBox("Selection geändert")
@@ -39,22 +38,22 @@ L0:
         localSettings.Default.timer_update_schnell = True
     End Sub
 
-    Private Sub ppApp_WindowClosed(sel As PowerPoint.Presentation)
+    Private Sub ppApp_WindowClosed(sel As PowerPoint.Presentation) Handles Appl.PresentationClose
         If localSettings.Default.debugmeldungen = True Then
             MsgBox("Präsentation geschlossen")
         End If
         ' HDL für Farbschemawechsel
         localSettings.Default.timer_update_schnell = True
     End Sub
-    Private Sub Pres_saved(ByVal Wn As PowerPoint.Presentation, ByRef canc As Boolean)
+    Private Sub Pres_saved(ByVal Wn As PowerPoint.Presentation, ByRef canc As Boolean) Handles Appl.PresentationBeforeSave
 
     End Sub
-    Private Sub ppApp_folie_hinzugefügt(ByVal folie As PowerPoint.Slide)
+    Private Sub ppApp_folie_hinzugefügt(ByVal folie As PowerPoint.Slide) Handles Appl.PresentationNewSlide
         If localSettings.Default.debugmeldungen = True Then
             MsgBox("Folie dazu")
         End If
     End Sub
-    Private Sub ppApp_folie_ausgewählt(ByVal folie As PowerPoint.SlideRange)
+    Private Sub ppApp_folie_ausgewählt(ByVal folie As PowerPoint.SlideRange) Handles Appl.SlideSelectionChanged
         If localSettings.Default.debugmeldungen = True Then
             MsgBox("Folie gewechselt")
         End If
@@ -66,7 +65,7 @@ L0:
             End If
         End If
     End Sub
-    Private Sub ppApp_farbschemawechsel(ByVal design As PowerPoint.SlideRange)
+    Private Sub ppApp_farbschemawechsel(ByVal design As PowerPoint.SlideRange) Handles Appl.ColorSchemeChanged
         If localSettings.Default.debugmeldungen = True Then
             MsgBox("Farbschema geändert")
         End If

@@ -3,7 +3,6 @@ Partial Class Farbfenster
 
     Friend WithEvents Label1 As System.Windows.Forms.Label
     Friend WithEvents ToolStripTextBox1 As System.Windows.Forms.ToolStripTextBox
-    Friend WithEvents Custom As System.Windows.Forms.TabPage
     Friend WithEvents CSTM_text10 As System.Windows.Forms.Label
     Friend WithEvents CSTM_text9 As System.Windows.Forms.Label
     Friend WithEvents CSTM_text8 As System.Windows.Forms.Label

@@ -58,7 +58,7 @@ Partial Public Class Farbfenster
     ''' Color.Black; farbe_theme starts at 0 until assigned.
     ''' </summary>
     Dim farbe As Color, farbe_theme As Microsoft.Office.Core.MsoThemeColorIndex
-    Dim ribboninstanz As Ribbon
+    Dim ribboninstanz As Ribbon = ThisAddIn.ribboninstanz
     ''' <summary>
     ''' invertiert starts as False.
     ''' </summary>

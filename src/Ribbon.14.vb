@@ -6,7 +6,6 @@ Partial Public Class Ribbon
     Implements Office.IRibbonExtensibility
 
     '_________________form modul_______________
-    Public Declare Function GetUserName Lib "advapi32.dll" Alias "GetUserNameA" (ByVal lpBuffer As String, ByRef nSize As Integer) As Integer
 
 
     ''' <summary>

@@ -67,7 +67,12 @@ fehler:
         strbuffer = New String(" ", 50)
         ' The API writes a null-terminated name into the 50-character buffer, and only the text
         ' before the first null is kept.
-        GetUserName(strbuffer, 50)
+        ' Without advapi32 (outside Windows) the name comes from the environment.
+        Try
+            GetUserName(strbuffer, 50)
+        Catch ex As DllNotFoundException
+            Return Environment.UserName
+        End Try
         GetUserName = strbuffer.Substring(0, strbuffer.IndexOf(ControlChars.NullChar))
     End Function
 

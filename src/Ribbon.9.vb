@@ -8,7 +8,6 @@ Partial Public Class Ribbon
     ''' <summary>
     ''' Also used as the title of every message box.
     ''' </summary>
-    Public Const TOOLBARNAME As String = ("ZalriNo-Toolbar")
 
 #Region "Callback-Methoden"
 

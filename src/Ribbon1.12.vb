@@ -571,8 +571,10 @@ Partial Public Class Ribbon
 
     Public Sub Ribbon_Load(ByVal ribbon As Office.IRibbonUI)
         ' Keeps the IRibbonUI handed over at load, so the ribbon can still be reached after the
-        ' load callback returns.
-        ribbon1 = ribbon
+        ' load callback returns. Only the ribbon Office loads hears the closing of presentations.
+        Me.ribbon = ribbon
+        AddHandler ppt.PresentationBeforeClose, AddressOf ppt_PresentationBeforeClose
+        AddHandler ppt.PresentationCloseFinal, AddressOf ppt_PresentationCloseFinal
     End Sub
 #End Region
 

@@ -10,7 +10,6 @@ Partial Public Class Ribbon
 
     'hier legst du deine Variablen und deine Instanzen an, um sie dann aufzurufen
 
-    Public Declare Function GetUserName Lib "advapi32.dll" Alias "GetUserNameA" (ByVal lpBuffer As String, ByRef nSize As Integer) As Integer
 
     Public nummer As Integer = 1
 

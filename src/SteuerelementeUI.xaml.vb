@@ -4,8 +4,6 @@ Imports Microsoft.Office.Interop.PowerPoint
 Partial Public Class Farbfenster
     Inherits System.Windows.Forms.UserControl
 
-    Friend WithEvents Custom As System.Windows.Forms.TabPage
-
     Private Sub Btn_info_Click(sender As Object, e As EventArgs) Handles Btn_info.Click
         ' Any failing line, for example with nothing selected, is skipped and its message box is
         ' not shown.

@@ -1,9 +1,11 @@
 Partial Public Class ThisAddIn
     ''' <summary>
-    ''' Office calls this to obtain the ribbon, and each call returns a new Ribbon.
+    ''' Office calls this to obtain the ribbon: the one Ribbon in ribboninstanz, created here if
+    ''' startup has not created it yet.
     ''' </summary>
     Protected Overrides Function CreateRibbonExtensibilityObject() As Microsoft.Office.Core.IRibbonExtensibility
-        Return New Ribbon()
+        If ribboninstanz Is Nothing Then ribboninstanz = New Ribbon()
+        Return ribboninstanz
     End Function
 
 End Class

@@ -48,7 +48,7 @@ Partial Public Class UserControl_Datenfelder
             ppApp.ActivePresentation.Slides(j).Shapes(i).Tags.Add("FC_Dataset_Name", Datenbank(no_pickeLine.Value, 1))
             ' A shape whose name starts with the 15-character prefix "FC_harvey_total" is a group
             ' whose second item also carries the dataset, under its own tag.
-            If Left(ppApp.ActivePresentation.Slides(j).Shapes(i).Name, 15) = "FC_harvey_total" Then
+            If Microsoft.VisualBasic.Left(ppApp.ActivePresentation.Slides(j).Shapes(i).Name, 15) = "FC_harvey_total" Then
                 ppApp.ActivePresentation.Slides(j).Shapes(i).GroupItems.Item(2).Tags.Add("FC_Dataset_Name_SubHarvey", Datenbank(no_pickeLine.Value, 1))
             End If
         End If
@@ -90,7 +90,7 @@ Partial Public Class UserControl_Datenfelder
             ppApp.ActiveWindow.Selection.ShapeRange.Item(1).Tags.Delete("FC_Datafield_Name")
             ppApp.ActiveWindow.Selection.ShapeRange.Item(1).Tags.Delete("FC_Dataset_Name")
             ppApp.ActiveWindow.Selection.ShapeRange.Item(1).Tags.Delete("FC_color_update")
-            If Left(ppApp.ActiveWindow.Selection.ShapeRange.Name, 15) = "FC_harvey_total" Then
+            If Microsoft.VisualBasic.Left(ppApp.ActiveWindow.Selection.ShapeRange.Name, 15) = "FC_harvey_total" Then
                 ppApp.ActiveWindow.Selection.ShapeRange.GroupItems.Item(2).Tags.Delete("FC_Datafield_Name_SubHarvey")
                 ppApp.ActiveWindow.Selection.ShapeRange.GroupItems.Item(2).Tags.Delete("FC_Dataset_Name_SubHarvey")
             End If

@@ -50,10 +50,11 @@ Namespace My
      Global.System.Runtime.CompilerServices.CompilerGeneratedAttribute()>  _
     Friend Module MySettingsProperty
         
+        ' My.Settings is the one store localSettings: Sprache, AdminPWD, nummer1 … are its values.
         <Global.System.ComponentModel.Design.HelpKeywordAttribute("My.Settings")>  _
-        Friend ReadOnly Property Settings() As My.MySettings
+        Friend ReadOnly Property Settings() As Global.BrasaVio.localSettings
             Get
-                Return My.MySettings.Default
+                Return Global.BrasaVio.localSettings.Default
             End Get
         End Property
     End Module
