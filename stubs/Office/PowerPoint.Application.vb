@@ -208,7 +208,7 @@ Namespace Microsoft.Office.Interop.PowerPoint
             Sitzung.Praesentationen.Clear()
             Sitzung.Aktiv = Nothing : Sitzung.Schutz = Nothing
             Sitzung.AblageFormen.Clear() : Sitzung.AblageFolien.Clear() : Sitzung.AblageText = ""
-            Sitzung.Befehle.LetzterBefehl = ""
+            Sitzung.Befehle.LetzterBefehl = "" : Sitzung.Warnungen = PpAlertLevel.ppAlertsAll
             Sitzung.Empfaenger.Clear()
         End Sub
 

@@ -118,7 +118,7 @@ Namespace Microsoft.Office.Interop.PowerPoint
         End Property
 
         ''' <summary>Ein Layout mit Titel gibt einer Folie ohne Titel einen Titelplatzhalter.</summary>
-        Public Property Layout As PpSlideLayout
+        Public Property Layout As PpSlideLayout Implements Slide.Layout
             Get
                 Return LayoutTyp
             End Get
@@ -196,10 +196,6 @@ Namespace Microsoft.Office.Interop.PowerPoint
                 Return Folien(CInt(Index) - 1)
             End Get
         End Property
-
-        Public Function GetEnumerator() As IEnumerator Implements IEnumerable.GetEnumerator
-            Return Folien.ToList().GetEnumerator()
-        End Function
 
         Public Property Layout As PpSlideLayout Implements SlideRange.Layout
             Get

@@ -149,6 +149,7 @@ Namespace Microsoft.Office.Interop.PowerPoint
         ReadOnly Property SlideIndex As Integer
         ReadOnly Property SlideNumber As Integer
         ReadOnly Property sectionIndex As Integer
+        Property Layout As PpSlideLayout
         ReadOnly Property Shapes As Shapes
         ReadOnly Property Tags As Tags
         ReadOnly Property HeadersFooters As HeadersFooters
@@ -160,7 +161,6 @@ Namespace Microsoft.Office.Interop.PowerPoint
     End Interface
 
     Public Interface SlideRange
-        Inherits IEnumerable
         ReadOnly Property Count As Integer
         Default ReadOnly Property Item(Index As Object) As Slide
         Property Layout As PpSlideLayout
@@ -193,7 +193,6 @@ Namespace Microsoft.Office.Interop.PowerPoint
     End Interface
 
     Public Interface Placeholders
-        Inherits IEnumerable
         ReadOnly Property Count As Integer
         Default ReadOnly Property Item(Index As Object) As Shape
     End Interface
