@@ -16,7 +16,6 @@ Friend Class PowerPointWindow
     Private ReadOnly _status As New ToolStripStatusLabel
     Private ReadOnly _view As PresentationView
     Private ReadOnly _timer As New Timer With {.Interval = 1000}
-    Private _ribbon As RibbonView
 
     Public Sub New(ppt As PowerPoint.Application)
         _ppt = ppt
@@ -26,9 +25,15 @@ Friend Class PowerPointWindow
         Dim file As New ToolStripMenuItem("Datei")
         file.DropDownItems.Add("Neue Präsentation", Nothing, AddressOf NewPresentation)
         file.DropDownItems.Add("Öffnen…", Nothing, AddressOf OpenFile)
-        file.DropDownItems.Add("Speichern", Nothing, AddressOf Save)
-        file.DropDownItems.Add("Speichern unter…", Nothing, AddressOf SaveAs)
-        file.DropDownItems.Add("Präsentation schließen", Nothing, AddressOf ClosePresentation)
+        Dim forActive = {file.DropDownItems.Add("Speichern", Nothing, AddressOf Save),
+                         file.DropDownItems.Add("Speichern unter…", Nothing, AddressOf SaveAs),
+                         file.DropDownItems.Add("Präsentation schließen", Nothing, AddressOf ClosePresentation)}
+        ' As in PowerPoint, these need an open presentation.
+        AddHandler file.DropDownOpening, Sub()
+                                             For Each it In forActive
+                                                 it.Enabled = _ppt.Presentations.Count > 0
+                                             Next
+                                         End Sub
         file.DropDownItems.Add(New ToolStripSeparator)
         file.DropDownItems.Add("In geschützter Ansicht öffnen…", Nothing, AddressOf OpenProtected)
         AddHandler _closeProtected.Click, AddressOf CloseProtected
@@ -48,6 +53,15 @@ Friend Class PowerPointWindow
         _timer.Start()
     End Sub
 
+    ''' <summary>
+    ''' PowerPoint's window is no WinForms form of the add-in: Application.Exit() called by the
+    ''' add-in (presentation_close_final) does not close it.
+    ''' </summary>
+    Protected Overrides Sub OnFormClosing(e As FormClosingEventArgs)
+        If e.CloseReason = CloseReason.ApplicationExitCall Then e.Cancel = True
+        MyBase.OnFormClosing(e)
+    End Sub
+
     Protected Overrides Sub OnLoad(e As EventArgs)
         MyBase.OnLoad(e)
         _view.SplitterDistance = 330
@@ -55,7 +69,6 @@ Friend Class PowerPointWindow
 
     ''' <summary>Shows the add-in's ribbon (built by RibbonView) under the menu.</summary>
     Public Sub ShowRibbon(ribbon As RibbonView)
-        _ribbon = ribbon
         ribbon.Tabs.Dock = DockStyle.Top
         Controls.Add(ribbon.Tabs)
         Controls.SetChildIndex(ribbon.Tabs, Controls.GetChildIndex(_menu))
@@ -66,12 +79,15 @@ Friend Class PowerPointWindow
     Public Sub RefreshAll()
         _view.RefreshLists()
         Dim name = "(keine Präsentation)"
+        Dim title = "PowerPoint"
         Try
             name = _ppt.ActivePresentation.FullName
+            title = _ppt.ActivePresentation.Name & " - PowerPoint"
         Catch
         End Try
-        Dim text = name & If(_ppt.ActiveProtectedViewWindow Is Nothing, "", "   |   Geschützte Ansicht: " & _protectedFile)
-        If _status.Text <> text Then _status.Text = text
+        If Text <> title Then Text = title
+        Dim line = name & If(_ppt.ActiveProtectedViewWindow Is Nothing, "", "   |   Geschützte Ansicht: " & _protectedFile)
+        If _status.Text <> line Then _status.Text = line
     End Sub
 
 #Region "Selection"
@@ -103,7 +119,11 @@ Friend Class PowerPointWindow
     Private Sub OpenFile(sender As Object, e As EventArgs)
         Using d As New OpenFileDialog With {.Filter = "Präsentationen (*.xml;*.pptx)|*.xml;*.pptx|Alle Dateien|*.*"}
             If d.ShowDialog(Me) <> DialogResult.OK Then Return
-            _ppt.Presentations.Open(d.FileName)
+            Try
+                _ppt.Presentations.Open(d.FileName)
+            Catch ex As Exception
+                MessageBox.Show(ex.Message, "PowerPoint", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            End Try
         End Using
         RefreshAll()
     End Sub
@@ -205,11 +225,10 @@ Friend Class PowerPointWindow
             If host Is Nothing Then
                 If floating Then
                     host = New Form With {.Text = pane.Title, .Owner = Me, .ShowInTaskbar = False, .FormBorderStyle = FormBorderStyle.SizableToolWindow}
-                    ' Closing the floating pane hides it, as the pane's close button does.
+                    ' The pane's close button hides it; the add-in's Application.Exit() leaves it.
                     AddHandler DirectCast(host, Form).FormClosing, Sub(s, ev)
-                                                                       If ev.CloseReason <> CloseReason.UserClosing Then Return
-                                                                       ev.Cancel = True
-                                                                       pane.Visible = False
+                                                                       If ev.CloseReason = CloseReason.UserClosing Then pane.Visible = False
+                                                                       ev.Cancel = ev.CloseReason = CloseReason.UserClosing OrElse ev.CloseReason = CloseReason.ApplicationExitCall
                                                                    End Sub
                 Else
                     host = New Panel
@@ -244,14 +263,8 @@ Friend Class PowerPointWindow
     Private Sub RemovePaneHost(pane As CustomTaskPane)
         Dim host = _paneHosts(pane)
         _paneHosts.Remove(pane)
-        host.Controls.Clear()
-        If TypeOf host Is Form Then
-            DirectCast(host, Form).Owner = Nothing
-            host.Dispose()
-        Else
-            Controls.Remove(host)
-            host.Dispose()
-        End If
+        host.Controls.Remove(pane.Control)
+        host.Dispose()
     End Sub
 #End Region
 

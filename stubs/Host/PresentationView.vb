@@ -15,6 +15,8 @@ Friend Class PresentationView
     Private ReadOnly _ppt As PowerPoint.Application
     Private ReadOnly _slides As New ListView With {.Dock = DockStyle.Fill, .View = View.Details, .FullRowSelect = True, .HideSelection = False}
     Private ReadOnly _shapes As New ListView With {.Dock = DockStyle.Fill, .View = View.Details, .FullRowSelect = True, .HideSelection = False}
+    ''' <summary>The host that turns a selection into the model's selection and its events.</summary>
+    Public Host As PowerPointWindow
     Private _filling As Boolean
     Private _shownSlideId As Integer = -1
 
@@ -25,7 +27,7 @@ Friend Class PresentationView
             _slides.Columns.Add(c, If(c = "Tags", 120, 50))
         Next
         For Each c In {"Name", "Typ", "Links", "Oben", "Breite", "Höhe", "Füllung", "Linie", "Text", "Tags"}
-            _shapes.Columns.Add(c, If(c = "Text" OrElse c = "Tags" OrElse c = "Name", 160, 60))
+            _shapes.Columns.Add(c, If(c = "Text" OrElse c = "Tags" OrElse c = "Name", 160, If(c = "Typ", 90, 60)))
         Next
         Panel1.Controls.Add(_slides)
         Panel2.Controls.Add(_shapes)
@@ -154,7 +156,7 @@ Friend Class PresentationView
         RefreshLists()
     End Sub
 
-    ''' <summary>Clicking shapes selects them on the current slide (the top-level shapes of child rows).</summary>
+    ''' <summary>Clicking shapes selects them on the current slide; the indented rows of group members only show.</summary>
     Private Sub ShapesSelected(sender As Object, e As EventArgs)
         If _filling Then Return
         Dim cur = CurrentSlide()
@@ -163,6 +165,4 @@ Friend Class PresentationView
         Host.SelectShapes(cur, names)
     End Sub
 
-    ''' <summary>The host that turns a selection into the model's selection and its events.</summary>
-    Public Host As PowerPointWindow
 End Class

@@ -1,36 +1,34 @@
 ' Stand-in for PowerPoint's start and VSTO's loader: starts the stand-in PowerPoint application with
 ' one new presentation (or the file given on the command line), loads the add-in as VSTO does
-' (ThisAddIn(factory, serviceProvider), Initialize, InitializeDataBindings, FinishInitialization,
-' then the ribbon through CreateRibbonExtensibilityObject and GetCustomUI) and shows PowerPoint's
-' window until it is closed, then shuts the add-in down. Part of the host program.
+' (ThisAddIn(factory, serviceProvider); Initialize, InitializeDataBindings and FinishInitialization
+' through RunStartup; the ribbon through CreateRibbonExtensibilityObject and GetCustomUI) and shows
+' PowerPoint's window until it is closed, then shuts the add-in down. Part of the host program.
 Imports Microsoft.Office.Tools
 Imports PowerPoint = Microsoft.Office.Interop.PowerPoint
 
 Friend Module Program
 
-    ''' <summary>
-    ''' VSTO runs each add-in in an AppDomain of its own, in a native host: there is no entry assembly,
-    ''' so My.Application.Info reads the add-in's attributes (title, version, edition). The domain
-    ''' reads the host's config file.
-    ''' </summary>
     <STAThread>
     Sub Main(args As String())
+        ' VSTO loads an add-in into an AppDomain of its own, with the configuration file it names and
+        ' no entry assembly, so that My.Application.Info describes the add-in. The host does the same.
         Dim setup As New AppDomainSetup With {.ApplicationBase = AppDomain.CurrentDomain.BaseDirectory,
             .ConfigurationFile = AppDomain.CurrentDomain.SetupInformation.ConfigurationFile}
         Dim domain = AppDomain.CreateDomain("BrasaVio", Nothing, setup)
         domain.SetData("args", args)
-        domain.DoCallBack(AddressOf Run)
+        domain.DoCallBack(AddressOf Starten)
     End Sub
 
-    Private Sub Run()
-        Dim args = DirectCast(AppDomain.CurrentDomain.GetData("args"), String())
+    Private Sub Starten()
+        Dim args = CType(AppDomain.CurrentDomain.GetData("args"), String())
         System.Windows.Forms.Application.EnableVisualStyles()
         Dim ppt As New PowerPoint.Application
-        If args.Length > 0 Then
-            ppt.Presentations.Open(IO.Path.GetFullPath(args(0)))
-        Else
-            ppt.NewPresentation()
-        End If
+        Try
+            If args.Length > 0 Then ppt.Presentations.Open(IO.Path.GetFullPath(args(0)))
+        Catch ex As Exception
+            MessageBox.Show(ex.Message, "PowerPoint", MessageBoxButtons.OK, MessageBoxIcon.Error)
+        End Try
+        If ppt.Presentations.Count = 0 Then ppt.NewPresentation()
         Dim window As New PowerPointWindow(ppt)
         window.Show()
         Dim showPanes As EventHandler = Sub(s, e) window.PanesChanged(DirectCast(s, CustomTaskPaneCollection))

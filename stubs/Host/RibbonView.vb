@@ -83,7 +83,6 @@ Friend Class RibbonView
     Public Event ActionDone()
 
     Private ReadOnly _ribbon As Object
-    Private _loadImage As String
     Private ReadOnly _entries As New List(Of Entry)
     Private ReadOnly _tips As New ToolTip()
     Private ReadOnly _timer As New Timer With {.Interval = 300}
@@ -103,7 +102,6 @@ Friend Class RibbonView
     ''' </summary>
     Public Sub Build(xml As String)
         Dim root = XDocument.Parse(xml).Root
-        _loadImage = Att(root, "loadImage")
         Dim tabEls = root.Descendants().Where(Function(x) x.Name.LocalName = "tab").ToList()
         If Not tabEls.Any(Function(t) Att(t, "idMso") = "TabHome") Then
             Tabs.TabPages.Add(New TabPage("Start") With {.Name = "idMso:TabHome", .Enabled = False})
@@ -189,9 +187,8 @@ Friend Class RibbonView
                 If el.Name.LocalName = "dialogBoxLauncher" Then el = el.Elements().First()
                 AddHandler b.Click, Sub() DoAction(el, "onAction")
                 ctl = b
-            Case "toggleButton", "checkBox"
-                Dim cb As New CheckBox With {.AutoSize = True}
-                If el.Name.LocalName = "toggleButton" Then cb.Appearance = Appearance.Button
+            Case "toggleButton"
+                Dim cb As New CheckBox With {.AutoSize = True, .Appearance = Appearance.Button}
                 AddHandler cb.Click, Sub() DoAction(el, "onAction", cb.Checked)
                 ctl = cb
             Case "labelControl"
@@ -233,14 +230,6 @@ Friend Class RibbonView
                 p.Controls.Add(arrow)
                 Register(el, p)
                 Return p
-            Case "box", "buttonGroup"
-                Dim p As New FlowLayoutPanel With {.AutoSize = True, .WrapContents = False, .Margin = Padding.Empty,
-                    .FlowDirection = If(Att(el, "boxStyle") = "vertical", FlowDirection.TopDown, FlowDirection.LeftToRight)}
-                For Each c In el.Elements()
-                    Dim cc = BuildControl(c)
-                    If cc IsNot Nothing Then p.Controls.Add(cc)
-                Next
-                ctl = p
             Case Else
                 Return Nothing
         End Select
@@ -288,7 +277,7 @@ Friend Class RibbonView
             Case "button"
                 it = New ToolStripMenuItem
                 AddHandler it.Click, Sub() DoAction(el, "onAction")
-            Case "toggleButton", "checkBox"
+            Case "toggleButton"
                 it = New ToolStripMenuItem With {.CheckOnClick = True}
                 AddHandler it.Click, Sub() DoAction(el, "onAction", it.Checked)
             Case "menu", "gallery"
@@ -322,7 +311,6 @@ Friend Class RibbonView
         For i = 0 To count - 1
             Dim index = i
             Dim itemId = If(i < items.Count, Att(items(i), "id"), Nothing)
-            If Att(el, "getItemID") IsNot Nothing Then itemId = CStr(CallBack(Att(el, "getItemID"), False, rc, i))
             Dim label = If(Att(el, "getItemLabel") Is Nothing, If(i < items.Count, Att(items(i), "label"), Nothing), CStr(CallBack(Att(el, "getItemLabel"), False, rc, i)))
             Dim tip = If(Att(el, "getItemScreentip") Is Nothing, Nothing, CStr(CallBack(Att(el, "getItemScreentip"), False, rc, i)))
             Dim img = If(Att(el, "getItemImage") Is Nothing, Nothing, TryCast(CallBack(Att(el, "getItemImage"), False, rc, i), Image))
@@ -331,7 +319,12 @@ Friend Class RibbonView
                 .TextImageRelation = TextImageRelation.ImageBeforeText, .Tag = i}
             _tips.SetToolTip(b, tip)
             AddHandler b.Click, Sub()
-                                    strip.Close()
+                                    ' Choosing an item closes the gallery and the menus it sits in.
+                                    Dim d As ToolStripDropDown = strip
+                                    While d IsNot Nothing
+                                        d.Close()
+                                        d = If(d.OwnerItem Is Nothing, Nothing, TryCast(d.OwnerItem.Owner, ToolStripDropDown))
+                                    End While
                                     DoAction(el, "onAction", If(itemId, ""), index)
                                 End Sub
             grid.Controls.Add(b)
@@ -348,7 +341,7 @@ Friend Class RibbonView
     End Sub
 
     Private Shared Function RcOf(el As XElement) As HostRibbonControl
-        Return New HostRibbonControl(If(Att(el, "id"), If(Att(el, "idMso"), Att(el, "idQ"))), Att(el, "tag"))
+        Return New HostRibbonControl(If(Att(el, "id"), Att(el, "idMso")), Att(el, "tag"))
     End Function
 
     Private Shared Function Key(el As XElement) As String
@@ -378,9 +371,9 @@ Friend Class RibbonView
             Dim t = LabelOf(e)
             If e.Item.Text <> t Then e.Item.Text = t
             e.Item.ToolTipText = TipOf(e)
-            If Att(el, "getImage") IsNot Nothing OrElse Att(el, "image") IsNot Nothing Then
+            If Att(el, "getImage") IsNot Nothing Then
                 Dim old = e.Item.Image
-                e.Item.Image = Scaled(GetImage(e), 16)
+                e.Item.Image = Scaled(TryCast(CallBack(Att(el, "getImage"), False, e.Rc), Image), 16)
                 If old IsNot Nothing Then old.Dispose()
             End If
             If Att(el, "getPressed") IsNot Nothing Then DirectCast(e.Item, ToolStripMenuItem).Checked = Bool(e, "pressed", "getPressed")
@@ -402,15 +395,15 @@ Friend Class RibbonView
                 c.Enabled = enabled
                 If Not c.Focused AndAlso Att(el, "getText") IsNot Nothing Then c.Text = CStr(CallBack(Att(el, "getText"), False, e.Rc))
                 _tips.SetToolTip(c, TipOf(e))
-            Case "splitButton", "box", "buttonGroup"
+            Case "splitButton"
             Case Else
                 c.Enabled = enabled
-                Dim t = If(Att(el, "showLabel") = "false", "", LabelOf(e)) & TryCast(c.Tag, String)
+                Dim t = LabelOf(e) & TryCast(c.Tag, String)
                 If c.Text <> t Then c.Text = t
                 _tips.SetToolTip(c, TipOf(e))
-                If TypeOf c Is ButtonBase AndAlso (Att(el, "getImage") IsNot Nothing OrElse Att(el, "image") IsNot Nothing) Then
+                If TypeOf c Is ButtonBase AndAlso Att(el, "getImage") IsNot Nothing Then
                     Dim old = DirectCast(c, ButtonBase).Image
-                    DirectCast(c, ButtonBase).Image = Scaled(GetImage(e), If(Att(el, "size") = "large", 32, 16))
+                    DirectCast(c, ButtonBase).Image = Scaled(TryCast(CallBack(Att(el, "getImage"), False, e.Rc), Image), If(Att(el, "size") = "large", 32, 16))
                     If old IsNot Nothing Then old.Dispose()
                 End If
                 If TypeOf c Is CheckBox Then DirectCast(c, CheckBox).Checked = Bool(e, "pressed", "getPressed")
@@ -441,12 +434,6 @@ Friend Class RibbonView
         Dim s = Att(e.El, plain)
         If s Is Nothing Then Return plain <> "pressed"
         Return s = "true" OrElse s = "1"
-    End Function
-
-    Private Function GetImage(e As Entry) As Image
-        If Att(e.El, "getImage") IsNot Nothing Then Return TryCast(CallBack(Att(e.El, "getImage"), False, e.Rc), Image)
-        If _loadImage Is Nothing Then Return Nothing
-        Return TryCast(CallBack(_loadImage, False, Att(e.El, "image")), Image)
     End Function
 
     ''' <summary>A copy of the image at the ribbon's icon size (the add-in keeps its own).</summary>
