@@ -26,10 +26,12 @@ Partial Public Class Ereignisklasse
     End Sub
 
     ''' <summary>
-    ''' Every window activation rebuilds the colour pane through neue_Presi.
+    ''' Every window activation rebuilds the colour pane through neue_Presi and sets the proofing
+    ''' language the presentation's tag FC_Sprache asks for.
     ''' </summary>
     Private Sub app_depresentationwindowactivat(Pres As PowerPoint.Presentation, wn As PowerPoint.DocumentWindow) Handles Appl.WindowActivate
         Call Globals.ThisAddIn.neue_Presi()
+        Globals.ThisAddIn.Deactivated_SystemRechtschreibsprache()
     End Sub
 
 End Class

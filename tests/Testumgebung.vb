@@ -34,6 +34,8 @@ Public Module Testumgebung
     Public Function Starten(Optional schluessel As String = GueltigerSchluessel) As BrasaVio.Ribbon
         Dim unused = AddIn
         Dim ppt As New PowerPoint.Application
+        ' Closing the last presentation would end the application (presentation_close_final).
+        BrasaVio.localSettings.Default.nocompleteshutdown = True
         Do While ppt.Presentations.Count > 0
             ppt.Presentations(1).Close()
         Loop

@@ -53,15 +53,6 @@ Friend Class PowerPointWindow
         _timer.Start()
     End Sub
 
-    ''' <summary>
-    ''' PowerPoint's window is no WinForms form of the add-in: Application.Exit() called by the
-    ''' add-in (presentation_close_final) does not close it.
-    ''' </summary>
-    Protected Overrides Sub OnFormClosing(e As FormClosingEventArgs)
-        If e.CloseReason = CloseReason.ApplicationExitCall Then e.Cancel = True
-        MyBase.OnFormClosing(e)
-    End Sub
-
     Protected Overrides Sub OnLoad(e As EventArgs)
         MyBase.OnLoad(e)
         _view.SplitterDistance = 330

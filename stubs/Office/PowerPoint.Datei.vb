@@ -172,8 +172,9 @@ Namespace Microsoft.Office.Interop.PowerPoint
         Public Sub Close() Implements Presentation.Close
             If Application.RaisePresentationBeforeClose(Me) Then Exit Sub
             Application.RaisePresentationClose(Me)
-            Sitzung.Schliessen(Me)
+            ' PresentationCloseFinal still counts the closing presentation among Presentations.
             Application.RaisePresentationCloseFinal(Me)
+            Sitzung.Schliessen(Me)
         End Sub
 
         Public Sub Save() Implements Presentation.Save
