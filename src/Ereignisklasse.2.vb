@@ -21,7 +21,7 @@ Partial Public Class Ereignisklasse
         Globals.ThisAddIn.app_ProtectedViewWindowChange_hin()
     End Sub
 
-    Private Sub appl_protecteivewchange_weg() Handles Appl.ProtectedViewWindowActivate
+    Private Sub appl_protecteivewchange_weg() Handles Appl.ProtectedViewWindowDeactivate
         Globals.ThisAddIn.app_ProtectedViewWindowChange_weg()
     End Sub
 

@@ -22,6 +22,7 @@ Public Class HintergrundTest
         Dim ribbon = Starten()
         PPT.OpenProtectedView()
         PowerPoint.Application.RaiseProtectedViewWindowOpen()
+        PowerPoint.Application.RaiseProtectedViewWindowActivate()
         Try
             Assert.True(BrasaVio.localSettings.Default.test_GeschAns_aktiv)
             Assert.True(ribbon.getvisible(Knopf("grp_protected")))

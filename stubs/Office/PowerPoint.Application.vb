@@ -42,6 +42,7 @@ Namespace Microsoft.Office.Interop.PowerPoint
     Public Delegate Sub EApplication_SlideShowBeginEventHandler(Wn As SlideShowWindow)
     Public Delegate Sub EApplication_ProtectedViewWindowOpenEventHandler(PvWindow As ProtectedViewWindow)
     Public Delegate Sub EApplication_ProtectedViewWindowActivateEventHandler(PvWindow As ProtectedViewWindow)
+    Public Delegate Sub EApplication_ProtectedViewWindowDeactivateEventHandler(PvWindow As ProtectedViewWindow)
     Public Delegate Sub EApplication_ProtectedViewWindowBeforeCloseEventHandler(PvWindow As ProtectedViewWindow, ByRef Cancel As Boolean)
 
     ''' <summary>Zustand der laufenden Anwendung: Präsentationen, aktives Fenster, Zwischenablage.</summary>
@@ -380,6 +381,18 @@ Namespace Microsoft.Office.Interop.PowerPoint
             End RaiseEvent
         End Event
 
+        Public Custom Event ProtectedViewWindowDeactivate As EApplication_ProtectedViewWindowDeactivateEventHandler
+            AddHandler(value As EApplication_ProtectedViewWindowDeactivateEventHandler)
+                Anmelden(value)
+            End AddHandler
+            RemoveHandler(value As EApplication_ProtectedViewWindowDeactivateEventHandler)
+                Abmelden(value)
+            End RemoveHandler
+            RaiseEvent(PvWindow As ProtectedViewWindow)
+                RaiseProtectedViewWindowDeactivate(PvWindow)
+            End RaiseEvent
+        End Event
+
         Public Custom Event ProtectedViewWindowBeforeClose As EApplication_ProtectedViewWindowBeforeCloseEventHandler
             AddHandler(value As EApplication_ProtectedViewWindowBeforeCloseEventHandler)
                 Anmelden(value)
@@ -446,6 +459,11 @@ Namespace Microsoft.Office.Interop.PowerPoint
         ''' <summary>Ohne Fenster: das geöffnete der geschützten Ansicht.</summary>
         Public Shared Sub RaiseProtectedViewWindowActivate(Optional PvWindow As ProtectedViewWindow = Nothing)
             For Each h In Liste(Of EApplication_ProtectedViewWindowActivateEventHandler)() : h(If(PvWindow, Sitzung.Schutz)) : Next
+        End Sub
+
+        ''' <summary>Ohne Fenster: das geöffnete der geschützten Ansicht.</summary>
+        Public Shared Sub RaiseProtectedViewWindowDeactivate(Optional PvWindow As ProtectedViewWindow = Nothing)
+            For Each h In Liste(Of EApplication_ProtectedViewWindowDeactivateEventHandler)() : h(If(PvWindow, Sitzung.Schutz)) : Next
         End Sub
 
         Public Shared Function RaiseProtectedViewWindowBeforeClose(Optional PvWindow As ProtectedViewWindow = Nothing) As Boolean
