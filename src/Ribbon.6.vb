@@ -123,7 +123,7 @@ jump3:
         If currentObj Is Nothing Then
             For Each obj In ppt.ActiveWindow.Selection.SlideRange.Shapes
 
-                If (ppt.ActiveWindow.Selection.SlideRange.Shapes(i).Type = MsoShapeType.msoAutoShape Or ppt.ActiveWindow.Selection.ShapeRange.Item(1).Type = MsoShapeType.msoTextBox) And ppt.ActiveWindow.Selection.SlideRange.Shapes(i).Connector <> MsoTriState.msoTrue Or ppt.ActiveWindow.Selection.SlideRange.Shapes(i).Type = MsoShapeType.msoFreeform Then
+                If (ppt.ActiveWindow.Selection.SlideRange.Shapes(i).Type = MsoShapeType.msoAutoShape Or ppt.ActiveWindow.Selection.SlideRange.Shapes(i).Type = MsoShapeType.msoTextBox) And ppt.ActiveWindow.Selection.SlideRange.Shapes(i).Connector <> MsoTriState.msoTrue Or ppt.ActiveWindow.Selection.SlideRange.Shapes(i).Type = MsoShapeType.msoFreeform Then
                     ' Placeholders are never collected.
                     If ppt.ActiveWindow.Selection.SlideRange.Shapes(i).Type = MsoShapeType.msoPlaceholder Then GoTo Weiter
                     ReDim Preserve shapeArr(Count)
@@ -156,7 +156,7 @@ Weiter:
 
                         ' Collects the shapes whose fill fore colour equals that of the selected
                         ' shape.
-                        If (ppt.ActiveWindow.Selection.SlideRange.Shapes(i).Type = MsoShapeType.msoAutoShape Or ppt.ActiveWindow.Selection.ShapeRange.Item(1).Type = MsoShapeType.msoTextBox) And ppt.ActiveWindow.Selection.SlideRange.Shapes(i).Connector <> MsoTriState.msoTrue And ppt.ActiveWindow.Selection.SlideRange.Shapes(i).Fill.ForeColor.RGB = ppt.ActiveWindow.Selection.ShapeRange.Fill.ForeColor.RGB Or ppt.ActiveWindow.Selection.SlideRange.Shapes(i).Type = MsoShapeType.msoFreeform And ppt.ActiveWindow.Selection.SlideRange.Shapes(i).Fill.ForeColor.RGB = ppt.ActiveWindow.Selection.ShapeRange.Fill.ForeColor.RGB Or ppt.ActiveWindow.Selection.SlideRange.Shapes(i).Type = MsoShapeType.msoTextBox And ppt.ActiveWindow.Selection.SlideRange.Shapes(i).Fill.ForeColor.RGB = ppt.ActiveWindow.Selection.ShapeRange.Fill.ForeColor.RGB Then
+                        If (ppt.ActiveWindow.Selection.SlideRange.Shapes(i).Type = MsoShapeType.msoAutoShape Or ppt.ActiveWindow.Selection.SlideRange.Shapes(i).Type = MsoShapeType.msoTextBox) And ppt.ActiveWindow.Selection.SlideRange.Shapes(i).Connector <> MsoTriState.msoTrue And ppt.ActiveWindow.Selection.SlideRange.Shapes(i).Fill.ForeColor.RGB = ppt.ActiveWindow.Selection.ShapeRange.Fill.ForeColor.RGB Or ppt.ActiveWindow.Selection.SlideRange.Shapes(i).Type = MsoShapeType.msoFreeform And ppt.ActiveWindow.Selection.SlideRange.Shapes(i).Fill.ForeColor.RGB = ppt.ActiveWindow.Selection.ShapeRange.Fill.ForeColor.RGB Or ppt.ActiveWindow.Selection.SlideRange.Shapes(i).Type = MsoShapeType.msoTextBox And ppt.ActiveWindow.Selection.SlideRange.Shapes(i).Fill.ForeColor.RGB = ppt.ActiveWindow.Selection.ShapeRange.Fill.ForeColor.RGB Then
 
                             If ppt.ActiveWindow.Selection.SlideRange.Shapes(i).Type = MsoShapeType.msoPlaceholder Then GoTo Continue2
                             ReDim Preserve shapeArr(Count)

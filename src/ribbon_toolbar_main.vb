@@ -88,7 +88,7 @@ Partial Public Class Ribbon
                 ' Selektion, wenn nichts ausgewählt ist
                 For Each oShape In PPApp.ActiveWindow.Selection.SlideRange.Shapes
                     ' Check to see if the shape is a text box
-                    If PPApp.ActiveWindow.Selection.SlideRange.Shapes(shape_sel_tf_nr).TextFrame.HasText = MsoTriState.msoTrue Then
+                    If PPApp.ActiveWindow.Selection.SlideRange.Shapes(shape_sel_tf_nr).HasTextFrame AndAlso PPApp.ActiveWindow.Selection.SlideRange.Shapes(shape_sel_tf_nr).TextFrame.HasText = MsoTriState.msoTrue Then
                         MsgBox(PPApp.ActiveWindow.Selection.ShapeRange(shape_sel_tf_nr).Name)
                         'Textfäler in denen der gleiche Text vorkommt nicht selektieren
                         If Left(PPApp.ActiveWindow.Selection.SlideRange.Shapes(shape_sel_tf_nr).Name, 20) <> "Fußzeilenplatzhalter" Then
