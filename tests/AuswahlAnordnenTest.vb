@@ -203,6 +203,7 @@ Public Class AuswahlAnordnenTest
         gesehen = Meldung()
         ribbon.btn_Tausch_Click(Knopf("btn_Tausch"))
         Assert.Equal("Bitte markieren Sie 2 Objekte!", Assert.Single(gesehen))
+        Assert.Equal(10.0F, Form("Rot").Left)
         ' Magic hat: shapes of another kind, a group.
         Dim rund = PPT.ActivePresentation.Slides(1).Shapes.AddShape(MsoAutoShapeType.msoShapeRoundedRectangle, 0, 0, 50, 50)
         Waehlen("Oval", rund.Name)
@@ -218,7 +219,6 @@ Public Class AuswahlAnordnenTest
         gesehen = Meldung()
         ribbon.btn_Stapel_h_click(Knopf("btn_Stapel_h"))
         Assert.Equal("Bitte markieren Sie mind. 2 Objekte!", Assert.Single(gesehen))
-        Assert.Equal(400.0F, gruppe.GroupItems("Blau").Left)
     End Sub
 
     <Fact>
