@@ -29,6 +29,7 @@ Public Class AuswahlAnordnenTest
             "</Slide><Slide id=""257"" design=""2""/></Presentation>")
         PPT.ActivePresentation.Close()
         PPT.Presentations.Open(datei)
+        IO.File.Delete(datei)
     End Sub
 
     Private Function Form(name As String) As PowerPoint.Shape
