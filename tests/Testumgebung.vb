@@ -29,7 +29,8 @@ Public Module Testumgebung
 
     ''' <summary>
     ''' The add-in's ribbon on a fresh presentation with one blank slide, the given key, German
-    ''' messages and default settings.
+    ''' messages and default settings, except that closing the last presentation does not end
+    ''' the application (nocompleteshutdown).
     ''' </summary>
     Public Function Starten(Optional schluessel As String = GueltigerSchluessel) As BrasaVio.Ribbon
         Dim unused = AddIn
@@ -40,6 +41,7 @@ Public Module Testumgebung
             ppt.Presentations(1).Close()
         Loop
         BrasaVio.localSettings.Default.Reset()
+        BrasaVio.localSettings.Default.nocompleteshutdown = True
         BrasaVio.localSettings.Default.user_licence = schluessel
         ppt.NewPresentation()
         Return BrasaVio.ThisAddIn.ribboninstanz
@@ -63,11 +65,15 @@ Public Module Testumgebung
     Public Function Antworten(Optional aktion As Action(Of Form) = Nothing) As List(Of String)
         Dim gesehen As New List(Of String)
         Dim uhr As New Timer With {.Interval = 50}
+        Dim bis = Now.AddSeconds(10)
         AddHandler uhr.Tick, Sub()
+                                 If Now > bis Then uhr.Stop()
                                  For Each f As Form In Application.OpenForms
                                      If f.Modal AndAlso f.Visible Then
                                          uhr.Stop()
-                                         gesehen.Add(f.Text & "|" & String.Join("|", Texte(f)))
+                                         ' Mono draws a message box's text itself and keeps it in msgbox_text.
+                                         Dim meldung = f.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+                                         gesehen.Add(f.Text & "|" & If(meldung Is Nothing, "", meldung.GetValue(f) & "|") & String.Join("|", Texte(f)))
                                          If aktion IsNot Nothing Then aktion(f)
                                          If f.Visible Then f.Close()
                                          Exit For
