@@ -29,8 +29,8 @@ Partial Class ThisAddIn
             MsgBox("config-Filepath: " & config.FilePath)
         End If
 
-        If Not System.IO.Directory.Exists(Environ("appdata") & "\BrasaVio\") Then
-            System.IO.Directory.CreateDirectory(Environ("appdata") & "\BrasaVio\")
+        If Not System.IO.Directory.Exists(Environ("APPDATA") & "\BrasaVio\") Then
+            System.IO.Directory.CreateDirectory(Environ("APPDATA") & "\BrasaVio\")
         End If
 
         If System.IO.File.Exists(config.FilePath) Then
@@ -39,14 +39,14 @@ Partial Class ThisAddIn
                 MsgBox("config-Filepath gefunden.")
             End If
             If localSettings.Default.debugmeldungen = True Then
-                MsgBox("Backup-Pfad:" & Environ("appdata") & "\BrasaVio\config.bak")
+                MsgBox("Backup-Pfad:" & Environ("APPDATA") & "\BrasaVio\config.bak")
             End If
             ' The old backup is deleted first because File.Copy without overwrite throws when the
             ' target exists. config.bak therefore only ever holds the latest copy.
-            If System.IO.File.Exists(Environ("appdata") & "\BrasaVio\config.bak") Then
-                System.IO.File.Delete(Environ("appdata") & "\BrasaVio\config.bak")
+            If System.IO.File.Exists(Environ("APPDATA") & "\BrasaVio\config.bak") Then
+                System.IO.File.Delete(Environ("APPDATA") & "\BrasaVio\config.bak")
             End If
-            System.IO.File.Copy(config.filepath, Environ("appdata") & "\BrasaVio\config.bak")
+            System.IO.File.Copy(config.filepath, Environ("APPDATA") & "\BrasaVio\config.bak")
 
         Else
             'file doesn't exist
