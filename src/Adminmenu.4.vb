@@ -279,7 +279,7 @@ Partial Public Class Adminmenu
     ''' <summary>
     ''' Copies the slide master theme of the active presentation into the ten swatches of the
     ''' selected store, in this order: 1 Light1, 2 Dark1, 3 Light2, 4 Dark2, 5 to 10 Accent1 to
-    ''' Accent6. The lookups throw if ppt is Nothing or no presentation is open. A failure partway
+    ''' Accent6. The lookups throw if no presentation is open. A failure partway
     ''' leaves the slots before it already updated and skips neue_Presi.
     ''' </summary>
     Private Sub btn_getcolors_Click(sender As Object, e As EventArgs) Handles btn_getcolors.Click

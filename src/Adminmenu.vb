@@ -8,9 +8,9 @@ Partial Public Class Adminmenu
 
     ''' <summary>
     ''' Dim at class level makes this field Private to the form, so all parts of this partial class
-    ''' can use it but nothing outside can. It starts as Nothing, and since it is not declared
-    ''' WithEvents, no PowerPoint application events reach this form through it.
+    ''' can use it but nothing outside can. It attaches to the running PowerPoint, and since it is
+    ''' not declared WithEvents, no PowerPoint application events reach this form through it.
     ''' </summary>
-    Dim ppt As PowerPoint.Application
+    Dim ppt As New PowerPoint.Application
 
 End Class

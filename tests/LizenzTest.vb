@@ -195,7 +195,11 @@ Public Module Issue4Dialoge
         Dim gesehen As New List(Of String)
         Dim offen = Application.OpenForms.Cast(Of Form)().Where(Function(f) f.Modal AndAlso f.Visible).ToList()
         Dim uhr As New Timer With {.Interval = 50}
+        Dim ticks = 0
         AddHandler uhr.Tick, Sub()
+                                 ' A dialog that never comes must not be answered in a later test.
+                                 ticks += 1
+                                 If ticks > 200 Then uhr.Stop()
                                  For Each f As Form In Application.OpenForms.Cast(Of Form)().Reverse()
                                      If f.Modal AndAlso f.Visible AndAlso Not offen.Contains(f) Then
                                          offen.Add(f)
@@ -228,10 +232,33 @@ Public Module Issue4Dialoge
         Return f.Controls.Find(name, True).Single()
     End Function
 
-    ''' <summary>Clicks the button of that name, or the message box button with that result.</summary>
+    ''' <summary>
+    ''' Clicks the button of that name (first showing the tab page it is on, as a user would), or
+    ''' the message box button with that result.
+    ''' </summary>
     Public Sub Klick(f As Form, name As String)
-        DirectCast(Teil(f, name), Button).PerformClick()
+        Dim knopf = Teil(f, name)
+        Dim seite = knopf.Parent
+        Do Until seite Is Nothing OrElse TypeOf seite Is TabPage
+            seite = seite.Parent
+        Loop
+        If seite IsNot Nothing Then DirectCast(seite.Parent, TabControl).SelectedTab = DirectCast(seite, TabPage)
+        DirectCast(knopf, Button).PerformClick()
     End Sub
+
+    ''' <summary>
+    ''' Types the path into a file dialog the way a Windows user would (backslashes, which
+    ''' MONO_IOMAP maps) and presses Open or Save.
+    ''' </summary>
+    Public Sub Datei(f As Form, pfad As String)
+        f.Controls.OfType(Of ComboBox)().First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = Win(pfad)
+        f.Controls.OfType(Of Button)().First(Function(b) b.Text = "Open" OrElse b.Text = "Save").PerformClick()
+    End Sub
+
+    ''' <summary>The path with backslashes, as the add-in builds and splits its paths.</summary>
+    Public Function Win(pfad As String) As String
+        Return pfad.Replace("/", "\")
+    End Function
 
     Public Sub Klick(f As Form, ergebnis As DialogResult)
         f.Controls.OfType(Of Button)().First(Function(b) b.DialogResult = ergebnis OrElse b.Text = ergebnis.ToString()).PerformClick()
