@@ -51,14 +51,17 @@ Public Class EinstellungenTest
     End Sub
 
     <Fact>
-    Public Sub Adminmenu_Farben_aus_dem_Design_und_OK()
+    Public Sub Adminmenu_CD_und_Custom_einstellen_und_OK()
         Dim ribbon = Starten()
-        Dim akzent1 = PPT.ActivePresentation.SlideMaster.Theme.ThemeColorScheme.Colors(Microsoft.Office.Core.MsoThemeColorSchemeIndex.msoThemeAccent1).RGB
+        Dim praesentation = PPT.ActivePresentation
+        praesentation.Tags.Add("FC_raster", "an")
+        Dim akzent1 = praesentation.SlideMaster.Theme.ThemeColorScheme.Colors(Microsoft.Office.Core.MsoThemeColorSchemeIndex.msoThemeAccent1).RGB
         Dim admin As List(Of String) = Nothing
         Dim kennwort As List(Of String) = Nothing
         Dialog(Sub(einstellungen)
                    kennwort = Dialog(Sub(pwd)
                                          admin = Dialog(Sub(a)
+                                                            DirectCast(Teil(a, "NumericUpDown1"), NumericUpDown).Value = 100
                                                             DirectCast(Teil(a, "Cmb_optionsmodus"), ComboBox).SelectedItem = "Custom settings"
                                                             Klick(a, "btn_getcolors")
                                                             Klick(a, "OK_Button")
@@ -74,8 +77,13 @@ Public Class EinstellungenTest
 
         Assert.StartsWith("Admin Menü", kennwort.Single())
         Assert.StartsWith("Admin - Corporate Design (CD)", admin.Single())
+        BrasaVio.globalSettings.Default.Reload()
         BrasaVio.customSettings.Default.Reload()
+        Assert.Equal(100, BrasaVio.globalSettings.Default.rasterabstand_oben)
         Assert.Equal(ColorTranslator.FromOle(akzent1), BrasaVio.customSettings.Default.color_CD_shape5)
+        ' OK redraws an open grid with the new values: removed, then drawn again.
+        Assert.Equal("an", praesentation.Tags("FC_raster"))
+        Assert.Equal(100.0F, praesentation.SlideMaster.Shapes("FC_h_oben").Top)
     End Sub
 
     <Fact>

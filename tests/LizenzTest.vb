@@ -51,6 +51,9 @@ Public Class LizenzTest
                                             DirectCast(Teil(l, "chk_accept"), CheckBox).Checked = True
                                             Klick(l, "OKButton")
                                         End Sub)
+                                 ' The flag switches the language, as in the settings dialog.
+                                 GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Teil(f, "btn_translate"), {EventArgs.Empty})
+                                 Assert.Equal("ZalriNo-Toolbar (test version)", f.Text)
                                  Klick(f, "Button1")
                              End Sub)
 
@@ -60,6 +63,7 @@ Public Class LizenzTest
         Assert.Equal(BrasaVio.localSettings.Default.internal36, IO.File.ReadAllText(check))
         Assert.True(BrasaVio.localSettings.Default.freetestlicencedownloaded)
         Assert.Equal(GueltigerSchluessel, BrasaVio.localSettings.Default.user_licence)
+        Assert.Equal("EN", BrasaVio.localSettings.Default.Sprache)
     End Sub
 
     <Fact>
