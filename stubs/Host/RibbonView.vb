@@ -200,10 +200,9 @@ Friend Class RibbonView
                 ctl = New Label With {.BorderStyle = BorderStyle.Fixed3D, .Width = 2, .Height = 90}
             Case "editBox"
                 Dim tb As New TextBox With {.Width = If(Att(el, "sizeString") Is Nothing, 100, TextRenderer.MeasureText(Att(el, "sizeString"), Tabs.Font).Width + 8)}
-                Dim last As String = Nothing
                 Dim change = Sub()
-                                 If tb.Text = last Then Return
-                                 last = tb.Text
+                                 If Not tb.Modified Then Return
+                                 tb.Modified = False
                                  DoAction(el, "onChange", tb.Text)
                              End Sub
                 AddHandler tb.Leave, Sub() change()
