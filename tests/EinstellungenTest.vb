@@ -2,6 +2,7 @@
 Imports Xunit
 
 Public Class EinstellungenTest
+    Inherits Issue4Dialoge
     Implements IDisposable
 
     ''' <summary>Starten resets only localSettings: these tests leave the other two sets at their defaults.</summary>

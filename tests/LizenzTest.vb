@@ -2,6 +2,7 @@
 Imports Xunit
 
 Public Class LizenzTest
+    Inherits Issue4Dialoge
 
     <Fact>
     Public Sub Lizenzkey_eingeben_und_Bedingungen_annehmen()
@@ -183,19 +184,22 @@ Public Class LizenzTest
 
 End Class
 
-''' <summary>Dialogs of issue 4's tests: nested modal dialogs, each answered by its own timer.</summary>
-Public Module Issue4Dialoge
+''' <summary>
+''' Dialogs of issue 4's tests: nested modal dialogs, each answered by its own timer. A base class,
+''' so that its names go before like-named helpers of other test files.
+''' </summary>
+Public MustInherit Class Issue4Dialoge
     ''' <summary>
     ''' Answers the next modal dialog that is not open yet when this is called (so a dialog can
     ''' answer one it opens itself): the action gets the form, then the form is closed if the
     ''' action left it open. Returns the title and texts (the message of a message box) it saw.
     ''' </summary>
-    Public Function Dialog(Optional aktion As Action(Of Form) = Nothing) As List(Of String)
+    Protected Shared Function Dialog(Optional aktion As Action(Of Form) = Nothing) As List(Of String)
         Return Dialoge(aktion)
     End Function
 
     ''' <summary>Answers the next dialogs one after the other, each with its action (Nothing: close it).</summary>
-    Public Function Dialoge(ParamArray aktionen As Action(Of Form)()) As List(Of String)
+    Protected Shared Function Dialoge(ParamArray aktionen As Action(Of Form)()) As List(Of String)
         Dim gesehen As New List(Of String)
         Dim offen = Application.OpenForms.Cast(Of Form)().Where(Function(f) f.Modal AndAlso f.Visible).ToList()
         Dim uhr As New Timer With {.Interval = 50}
@@ -219,7 +223,7 @@ Public Module Issue4Dialoge
         Return gesehen
     End Function
 
-    Private Function Inhalt(c As Control) As String
+    Private Shared Function Inhalt(c As Control) As String
         Dim feld = c.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
         Dim liste As New List(Of String)
         If feld IsNot Nothing Then liste.Add(CStr(feld.GetValue(c)))
@@ -232,7 +236,7 @@ Public Module Issue4Dialoge
     End Function
 
     ''' <summary>The control of that name on the form.</summary>
-    Public Function Teil(f As Form, name As String) As Control
+    Protected Shared Function Teil(f As Form, name As String) As Control
         Return f.Controls.Find(name, True).Single()
     End Function
 
@@ -240,7 +244,7 @@ Public Module Issue4Dialoge
     ''' Clicks the button of that name (first showing the tab page it is on, as a user would), or
     ''' the message box button with that result.
     ''' </summary>
-    Public Sub Klick(f As Form, name As String)
+    Protected Shared Sub Klick(f As Form, name As String)
         Dim knopf = Teil(f, name)
         Dim seite = knopf.Parent
         Do Until seite Is Nothing OrElse TypeOf seite Is TabPage
@@ -254,17 +258,17 @@ Public Module Issue4Dialoge
     ''' Types the path into a file dialog the way a Windows user would (backslashes, which
     ''' MONO_IOMAP maps) and presses Open or Save.
     ''' </summary>
-    Public Sub Datei(f As Form, pfad As String)
+    Protected Shared Sub Datei(f As Form, pfad As String)
         f.Controls.OfType(Of ComboBox)().First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = Win(pfad)
         f.Controls.OfType(Of Button)().First(Function(b) b.Text = "Open" OrElse b.Text = "Save").PerformClick()
     End Sub
 
     ''' <summary>The path with backslashes, as the add-in builds and splits its paths.</summary>
-    Public Function Win(pfad As String) As String
+    Protected Shared Function Win(pfad As String) As String
         Return pfad.Replace("/", "\")
     End Function
 
-    Public Sub Klick(f As Form, ergebnis As DialogResult)
+    Protected Shared Sub Klick(f As Form, ergebnis As DialogResult)
         f.Controls.OfType(Of Button)().First(Function(b) b.DialogResult = ergebnis OrElse b.Text = ergebnis.ToString()).PerformClick()
     End Sub
-End Module
+End Class
