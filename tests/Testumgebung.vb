@@ -7,7 +7,7 @@ Imports PowerPoint = Microsoft.Office.Interop.PowerPoint
 Public Module Testumgebung
     ''' <summary>Listed key, valid until 1.6.2014; the test command fakes 1.3.2014.</summary>
     Public Const GueltigerSchluessel As String = "T0DNQ-L1r2L-x81hB-ZnGa9-9WpW9"
-    ''' <summary>Listed key, expired on 28.2.2014.</summary>
+    ''' <summary>Listed key, expired on 1.9.2013.</summary>
     Public Const AbgelaufenerSchluessel As String = "PPHt9-WnNNw-244YD-31Tbi-G9q91"
 
     Private _addIn As BrasaVio.ThisAddIn
