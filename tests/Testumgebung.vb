@@ -43,6 +43,9 @@ Public Module Testumgebung
         BrasaVio.localSettings.Default.Reset()
         BrasaVio.localSettings.Default.nocompleteshutdown = True
         BrasaVio.localSettings.Default.user_licence = schluessel
+        ' c:\temp\ is no folder here; Mono reads no .config in the tests' AppDomain.
+        BrasaVio.globalSettings.Default("TempOrdner") = IO.Path.GetTempPath()
+        BrasaVio.customSettings.Default("TempOrdner") = IO.Path.GetTempPath()
         ppt.NewPresentation()
         Return BrasaVio.ThisAddIn.ribboninstanz
     End Function

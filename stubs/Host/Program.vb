@@ -21,6 +21,7 @@ Friend Module Program
 
     Private Sub Starten()
         Dim args = CType(AppDomain.CurrentDomain.GetData("args"), String())
+        EinstellungenUebernehmen()
         System.Windows.Forms.Application.EnableVisualStyles()
         Dim ppt As New PowerPoint.Application
         Try
@@ -53,6 +54,21 @@ Friend Module Program
         System.Windows.Forms.Application.Run(window)
         RemoveHandler CustomTaskPaneCollection.Changed, showPanes
         addIn.Dispose()
+    End Sub
+
+    ''' <summary>
+    ''' Mono reads no configuration file in an AppDomain without entry assembly, so the host hands
+    ''' the add-in's application settings from its .exe.config on (TempOrdner → /tmp/).
+    ''' </summary>
+    Private Sub EinstellungenUebernehmen()
+        Dim xml = XDocument.Load(AppDomain.CurrentDomain.SetupInformation.ConfigurationFile)
+        For Each gruppe In xml.Root.Element("applicationSettings").Elements()
+            Dim typ = GetType(BrasaVio.ThisAddIn).Assembly.GetType(gruppe.Name.LocalName)
+            Dim einstellungen = CType(typ.GetProperty("Default").GetValue(Nothing), Configuration.ApplicationSettingsBase)
+            For Each s In gruppe.Elements("setting")
+                einstellungen(s.@name) = s.<value>.Value
+            Next
+        Next
     End Sub
 
 End Module
