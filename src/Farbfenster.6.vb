@@ -127,7 +127,7 @@ Partial Public Class Farbfenster
             file = Globals.ThisAddIn.myleft(file, InStrRev(file, "\"))
             ' The sync target is set before loading, so customsettings_laden runs with this path.
             localSettings.Default.Synczielpfad = Environ("APPDATA") & "\BrasaVio\"
-            Globals.ThisAddIn.customsettings_laden(file)
+            Globals.ThisAddIn.customsettings_laden(file & filename)
             ' Saved only after a file was actually chosen.
             customSettings.Default.Save()
         End If

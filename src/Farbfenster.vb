@@ -52,7 +52,7 @@ Partial Public Class Farbfenster
     ''' Dim at class level is Private, so PPT, farbe, farbe_theme, ribboninstanz and invertiert are
     ''' reachable only inside Farbfenster, unlike the Public color picker fields below.
     ''' </summary>
-    Dim PPT As Microsoft.Office.Interop.PowerPoint.Application
+    Dim PPT As New Microsoft.Office.Interop.PowerPoint.Application
     ''' <summary>
     ''' farbe starts as Color.Empty, whose ToArgb() is 0 but which does not compare equal to
     ''' Color.Black; farbe_theme starts at 0 until assigned.
