@@ -366,6 +366,19 @@ L1:
 
     End Sub
 
+    ''' <summary>
+    ''' Öffnet FarbSwitch: tauscht die Themenfarben der Objekte auf der aktiven Folie gegen andere
+    ''' Themenfarben der Präsentation.
+    ''' </summary>
+    Sub btn_FarbSwitch_click(ByVal control As Microsoft.Office.Core.IRibbonControl)
+        If licence_ok() = False Then
+            ablaufinfo()
+            Exit Sub
+        End If
+        Dim farbwechsel As New FarbSwitch
+        farbwechsel.ShowDialog()
+    End Sub
+
 
     Sub btn_Vorlage_click(ByVal control As Microsoft.Office.Core.IRibbonControl)
 
