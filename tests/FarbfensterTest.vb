@@ -108,7 +108,6 @@ Public Class FarbfensterTest
     <Fact>
     Public Sub Palette_wird_Farbschema_der_Praesentation_nur_nach_Ja()
         Starten()
-        IO.Directory.CreateDirectory(BrasaVio.globalSettings.Default.TempOrdner.Replace("\"c, "/"c))
         Dim pane = Farbfenster()
         pane.TabControl1.SelectedTab = pane.CD
         Dim akzent = Themenfarbe(MsoThemeColorSchemeIndex.msoThemeAccent3)
