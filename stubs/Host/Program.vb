@@ -58,14 +58,18 @@ Friend Module Program
 
     ''' <summary>
     ''' Mono reads no configuration file in an AppDomain without entry assembly, so the host hands
-    ''' the add-in's application settings from its .exe.config on (TempOrdner → /tmp/).
+    ''' the add-in's application settings from its .exe.config on (TempOrdner → /tmp/). Mono also
+    ''' saves a setting the program never assigned as an empty value: each is assigned once.
     ''' </summary>
     Private Sub EinstellungenUebernehmen()
         Dim xml = XDocument.Load(AppDomain.CurrentDomain.SetupInformation.ConfigurationFile)
-        For Each gruppe In xml.Root.Element("applicationSettings").Elements()
-            Dim typ = GetType(BrasaVio.ThisAddIn).Assembly.GetType(gruppe.Name.LocalName)
+        For Each name In {"BrasaVio.localSettings", "BrasaVio.globalSettings", "BrasaVio.customSettings"}
+            Dim typ = GetType(BrasaVio.ThisAddIn).Assembly.GetType(name)
             Dim einstellungen = CType(typ.GetProperty("Default").GetValue(Nothing), Configuration.ApplicationSettingsBase)
-            For Each s In gruppe.Elements("setting")
+            For Each p As Configuration.SettingsProperty In einstellungen.Properties
+                einstellungen(p.Name) = einstellungen(p.Name)
+            Next
+            For Each s In xml.Root.Element("applicationSettings").Elements(name).Elements("setting")
                 einstellungen(s.@name) = s.<value>.Value
             Next
         Next
