@@ -350,10 +350,10 @@ agendendefinitionen_bleiben_im_ppt:
                     If ppt.ActivePresentation.Slides(zaehler1).Shapes(zaehler2).Tags("FC_AgendaItem") <> "" Then
                         ppt.DisplayAlerts = 0
                         If ppt.ActivePresentation.Slides(zaehler1).Shapes(zaehler2).Type = MsoShapeType.msoPlaceholder Then
+                            Dim z1 As Integer = ppt.ActivePresentation.Slides(zaehler1).Shapes.Placeholders.Count '(muss auf einem anderen Slidelayout als deutsch funktionieren)
 
                             ppt.ActivePresentation.Slides(zaehler1).Shapes(zaehler2).Delete()
 
-                            Dim z1 As Integer = ppt.ActivePresentation.Slides(zaehler1).Shapes.Placeholders.Count '(muss auf einem anderen Slidelayout als deutsch funktionieren)
                             If ppt.ActivePresentation.Slides(zaehler1).Shapes.Placeholders.Count = z1 Then ppt.ActivePresentation.Slides(zaehler1).Shapes.Placeholders(ppt.ActivePresentation.Slides(zaehler1).Shapes.Placeholders.Count).Delete()
 
                         Else

@@ -267,7 +267,7 @@ Public Class AgendaTest
     End Sub
 
     <Fact>
-    Public Sub Eigene_Folie_braucht_gewaehlten_Agendatext()
+    Public Sub Eigene_Folie_braucht_gewaehlten_Agendatext_Platzhalter_behaelt_Titel()
         Dim ribbon = Bereit()
         Dim eigene As Action(Of Form) = Sub(f)
                                             Dim a = DirectCast(f, BrasaVio.Agenda)
@@ -279,13 +279,17 @@ Public Class AgendaTest
         ribbon.btn_agenda_click(Knopf("btn_agenda"))
         Assert.Equal("ZalriNo-Toolbar|Bitte ein Objekt, dass den Agenda-Text enthält, auswählen.", gesehen(1))
 
-        Dim text = PPT.ActivePresentation.Slides(1).Shapes.AddTextbox(MsoTextOrientation.msoTextOrientationHorizontal, 50, 50, 300, 100)
-        text.TextFrame.TextRange.Text = "Start" & vbCr & "Mitte" & vbCr & "Ende"
-        text.Select()
+        Dim datei = IO.Path.Combine(IO.Path.GetTempPath(), "EigeneAgenda.xml")
+        IO.File.WriteAllText(datei, "<Presentation><Slide layout=""2""><Shape name=""Titel 1"" type=""14"" placeholderType=""1""><Text>Agenda</Text></Shape>" &
+                                    "<Shape name=""Inhalt 2"" type=""14"" placeholderType=""2""><Text>Start&#13;Mitte&#13;Ende</Text></Shape></Slide></Presentation>")
+        PPT.Presentations.Open(datei).Slides(1).Shapes("Inhalt 2").Select()
         Dialoge(eigene, Ignorieren, Nothing)
         ribbon.btn_agenda_click(Knopf("btn_agenda"))
         Assert.Equal({"1", "2", "3"}, Agendanummern())
-        Assert.Equal("1", PPT.ActivePresentation.Slides(3).Shapes(1).Tags("FC_AgendaItem"))
+        For Each folie As PowerPoint.Slide In PPT.ActivePresentation.Slides
+            Assert.Equal({"Titel 1", "Inhalt 2"}, folie.Shapes.Cast(Of PowerPoint.Shape)().Select(Function(f) f.Name).OrderByDescending(Function(n) n))
+            Assert.Equal("1", folie.Shapes("Inhalt 2").Tags("FC_AgendaItem"))
+        Next
     End Sub
 
     <Fact>
