@@ -255,13 +255,4 @@ Friend Class PowerPointWindow
     End Sub
 #End Region
 
-    ''' <summary>
-    ''' The window is PowerPoint's, not the add-in's: the add-in's Application.Exit (its handler of
-    ''' PresentationCloseFinal calls it) does not close PowerPoint.
-    ''' </summary>
-    Protected Overrides Sub OnFormClosing(e As FormClosingEventArgs)
-        If e.CloseReason = CloseReason.ApplicationExitCall Then e.Cancel = True
-        MyBase.OnFormClosing(e)
-    End Sub
-
 End Class
