@@ -12,9 +12,9 @@ Public Class AgendaTest
     ''' <summary>
     ''' The ribbon on a fresh presentation. TempOrdner (application setting, c:\temp\ by default)
     ''' points at this machine's temp folder, as the host's config means to (Mono reads application
-    ''' settings from the entry assembly's config, and a test run has none). Closing the sample deck
-    ''' or template raises PresentationCloseFinal with one presentation left, whose handler calls
-    ''' Application.Exit unless the add-in may keep running; here that would end the next dialog.
+    ''' settings from the entry assembly's config, and a test run has none). When the add-in sees the
+    ''' last presentation close it calls Application.Exit unless it may keep running
+    ''' (nocompleteshutdown); in a test run that would end the next dialog.
     ''' </summary>
     Private Function Bereit(Optional schluessel As String = GueltigerSchluessel) As BrasaVio.Ribbon
         BrasaVio.globalSettings.Default("TempOrdner") = IO.Path.GetTempPath()
