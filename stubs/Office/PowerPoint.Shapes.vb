@@ -344,6 +344,8 @@ Namespace Microsoft.Office.Interop.PowerPoint
     Public Class PptAdjustments
         Implements Adjustments
         Private ReadOnly Ziele As Func(Of List(Of List(Of Single)))
+        ''' <summary>Bogen: seine Anpassungen sind Winkel, die PowerPoint zwischen -180 und 180 Grad hält (270 wird -90).</summary>
+        Friend Winkel As Boolean
 
         Friend Sub New(ziele As Func(Of List(Of List(Of Single))))
             Me.Ziele = ziele
@@ -364,7 +366,7 @@ Namespace Microsoft.Office.Interop.PowerPoint
             Set(value As Single)
                 For Each a In Ziele()
                     If Index < 1 OrElse Index > a.Count Then Throw Fehler("The index into the specified collection is out of bounds.")
-                    a(Index - 1) = value
+                    a(Index - 1) = If(Winkel, ((value + 180) Mod 360 + 360) Mod 360 - 180, value)
                 Next
             End Set
         End Property
@@ -731,7 +733,7 @@ Namespace Microsoft.Office.Interop.PowerPoint
 
         Public ReadOnly Property Adjustments As Adjustments Implements Shape.Adjustments
             Get
-                Return New PptAdjustments(Function() New List(Of List(Of Single)) From {Anpassungen})
+                Return New PptAdjustments(Function() New List(Of List(Of Single)) From {Anpassungen}) With {.Winkel = Form = MsoAutoShapeType.msoShapeArc}
             End Get
         End Property
 
@@ -988,7 +990,7 @@ Namespace Microsoft.Office.Interop.PowerPoint
 
         Public ReadOnly Property Adjustments As Adjustments Implements ShapeRange.Adjustments, Shape.Adjustments
             Get
-                Return New PptAdjustments(Alle(Formen, Function(f) f.Anpassungen))
+                Return New PptAdjustments(Alle(Formen, Function(f) f.Anpassungen)) With {.Winkel = Formen.All(Function(f) f.Form = MsoAutoShapeType.msoShapeArc)}
             End Get
         End Property
 
