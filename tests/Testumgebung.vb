@@ -46,6 +46,8 @@ Public Module Testumgebung
         ' c:\temp\ is no folder here; Mono reads no .config in the tests' AppDomain.
         BrasaVio.globalSettings.Default("TempOrdner") = IO.Path.GetTempPath()
         BrasaVio.customSettings.Default("TempOrdner") = IO.Path.GetTempPath()
+        ' The colour pane keeps its tab, the profile, across presentations: each test starts on CD.
+        DirectCast(AddIn.Aufgabenbereich_global.Control, BrasaVio.Farbfenster).TabControl1.SelectedIndex = 0
         ppt.NewPresentation()
         Return BrasaVio.ThisAddIn.ribboninstanz
     End Function
