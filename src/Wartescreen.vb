@@ -5,7 +5,7 @@ Partial Public Class Wartescreen
         ProgressBar2.Style = ProgressBarStyle.Blocks
         ProgressBar2.Minimum = 1
         ProgressBar2.Step = 1
-        ProgressBar2.Maximum = My.Settings.nummer3
+        ProgressBar2.Maximum = Math.Max(1, My.Settings.nummer3)
         ProgressBar2.Value = 1
         Timer1.Start()
     End Sub

@@ -383,7 +383,20 @@ Namespace Microsoft.Office.Interop.PowerPoint
 
     Public Class PptHeaderFooter
         Implements HeaderFooter
+        Private _Visible As MsoTriState
+        ''' <summary>Die Folie, deren Foliennummer dies ist (gesetzt, sobald Slide.HeadersFooters sie reicht).</summary>
+        Friend Folie As PptSlide
+
+        ''' <summary>Bei der Foliennummer einer Folie legt Ein ihren Platzhalter an, Aus entfernt ihn.</summary>
         Public Property Visible As MsoTriState Implements HeaderFooter.Visible
+            Get
+                Return _Visible
+            End Get
+            Set(value As MsoTriState)
+                _Visible = value
+                If Folie IsNot Nothing Then Folie.Nummernplatzhalter(value <> MsoTriState.msoFalse)
+            End Set
+        End Property
         Public Property Text As String = "" Implements HeaderFooter.Text
     End Class
 

@@ -143,6 +143,7 @@ Namespace Microsoft.Office.Interop.PowerPoint
 
         Public ReadOnly Property HeadersFooters As HeadersFooters Implements Slide.HeadersFooters
             Get
+                Kopf.Nummer.Folie = Me
                 Return Kopf
             End Get
         End Property
@@ -173,6 +174,16 @@ Namespace Microsoft.Office.Interop.PowerPoint
 
         Public Sub [Select]() Implements Slide.Select
             Sitzung.FolienWaehlen({Me})
+        End Sub
+
+        ''' <summary>Foliennummer ein: die Folie bekommt, wenn sie keinen hat, einen Platzhalter mit ihrer Nummer; aus: er wird entfernt.</summary>
+        Friend Sub Nummernplatzhalter(zeigen As Boolean)
+            Dim da = Formen.Liste.Where(Function(f) f.Platzhalter = 13).ToList()
+            If Not zeigen Then da.ForEach(Sub(f) f.Delete())
+            If Not zeigen OrElse da.Count > 0 Then Exit Sub
+            Dim n = Formen.NeueForm(MsoShapeType.msoPlaceholder, MsoAutoShapeType.msoShapeRectangle, Praes.Breite - 192, Praes.Hoehe - 40, 168, 28, True)
+            n.Fuell.Sichtbar = MsoTriState.msoFalse : n.Lin.Sichtbar = MsoTriState.msoFalse : n.Platzhalter = 13
+            Formen.Hinzufuegen(n, "Foliennummernplatzhalter").TextFrame.TextRange.Text = CStr(SlideNumber)
         End Sub
     End Class
 
