@@ -25,7 +25,6 @@ Friend Module Program
     Private Sub Run()
         Dim args = DirectCast(AppDomain.CurrentDomain.GetData("args"), String())
         System.Windows.Forms.Application.EnableVisualStyles()
-        Einstellungen_aus_der_Konfiguration()
         Dim ppt As New PowerPoint.Application
         If args.Length > 0 Then
             ppt.Presentations.Open(IO.Path.GetFullPath(args(0)))
@@ -56,23 +55,6 @@ Friend Module Program
         System.Windows.Forms.Application.Run(window)
         RemoveHandler CustomTaskPaneCollection.Changed, showPanes
         addIn.Dispose()
-    End Sub
-
-    ''' <summary>
-    ''' Mono's settings provider reads the entry assembly's config, and this domain has none: the
-    ''' application settings in the domain's config file (e.g. TempOrdner) are handed to the add-in's
-    ''' settings classes here, as VSTO's domain would read them.
-    ''' </summary>
-    Private Sub Einstellungen_aus_der_Konfiguration()
-        Dim gruppe = Configuration.ConfigurationManager.OpenExeConfiguration(Configuration.ConfigurationUserLevel.None).GetSectionGroup("applicationSettings")
-        If gruppe Is Nothing Then Return
-        For Each abschnitt As Configuration.ClientSettingsSection In gruppe.Sections
-            Dim typ = GetType(BrasaVio.ThisAddIn).Assembly.GetType(abschnitt.SectionInformation.Name)
-            Dim werte = DirectCast(typ?.GetProperty("Default").GetValue(Nothing), Configuration.SettingsBase)
-            For Each e As Configuration.SettingElement In If(werte Is Nothing, New Configuration.SettingElementCollection, abschnitt.Settings)
-                werte(e.Name) = Convert.ChangeType(e.Value.ValueXml.InnerText, werte.Properties(e.Name).PropertyType)
-            Next
-        Next
     End Sub
 
 End Module
