@@ -47,8 +47,7 @@ Public Class DateiTest
     ''' <summary>
     ''' Starten with the task kept in the background, before and after: on PresentationCloseFinal with
     ''' one presentation counted the add-in ends the whole program (Application.Exit), which closes the
-    ''' next dialog at once. The stand-in raises that event after it has removed the closed presentation,
-    ''' so it fires when Starten or a job closes one of two presentations.
+    ''' next dialog at once; Starten and the jobs close presentations.
     ''' </summary>
     Private Function ImHintergrund() As BrasaVio.Ribbon
         BrasaVio.localSettings.Default.nocompleteshutdown = True
