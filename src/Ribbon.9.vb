@@ -232,6 +232,8 @@ Partial Public Class Ribbon
                         End If
 
                         titelformat()
+                        ' Der neu angelegte Titel trägt einen neuen Namen; unter ihm wird die Auswahl wiederhergestellt.
+                        shapename(Ic) = ppt.ActiveWindow.Selection.SlideRange.Shapes.Title.Name
                     End If
                 End If
             Next
