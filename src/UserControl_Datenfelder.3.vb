@@ -96,7 +96,7 @@ Partial Public Class UserControl_Datenfelder
 
         area.Value = Datenbank(no_pickeLine.Value, 1)
         ' Frees this range's COM reference right away rather than waiting for garbage collection.
-        System.Runtime.InteropServices.Marshal.ReleaseComObject(area)
+        If Marshal.IsComObject(area) Then System.Runtime.InteropServices.Marshal.ReleaseComObject(area)
 
 
         'Abmessungen durch Berechnen bestimmen zur Geschwindigkeitserhöhung
@@ -265,7 +265,7 @@ Partial Public Class UserControl_Datenfelder
                 FC_EXC.Quit()
 
                 ' Suchen aller Prozesse unter diesem Namen
-                For Each proc As Process In Process.GetProcesses
+                For Each proc As Process In Process.GetProcessesByName("EXCEL")
                     ' Beenden Sie Prozesse mit dem angegebenen Namen,
                     ' aber denken Sie daran, dass Prozesse für andere Benutzer nicht 
                     ' freigegeben werden können!
