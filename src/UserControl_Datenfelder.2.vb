@@ -209,15 +209,17 @@ L1:
 L0:
         ' From here on, an error from Workbooks.Open goes to L1, which reports the load failure.
         ' The file name already in lbl_quelldatei is kept and the failure note is appended to it.
+        ' Resume leaves the handler first; an error inside an active handler would not reach L1.
+        Resume L0_oeffnen
+L0_oeffnen:
         On Error GoTo L1
 
-        ' No open is tried when the path does not exist. Execution then resumes after the failed
-        ' lookup.
+        ' No open is tried when the path does not exist. The function then returns True.
         If My.Computer.FileSystem.FileExists(filename) Then
             FC_Datei = FC_EXC.Workbooks.Open(filename)
         End If
 
-        Resume Next
+        Exit Function
 L1:
 
         If localSettings.Default.Sprache = "DE" Then

@@ -20,18 +20,21 @@ Public Class DatenfelderTest
         IO.Directory.Delete(Ordner, True)
     End Sub
 
-    ''' <summary>A workbook with the sheet FC_Datafields: records Nord and Süd, fields Umsatz and Status.</summary>
+    ''' <summary>
+    ''' A workbook with the sheet FC_Datafields: records Nord and Süd, fields Umsatz, Status and Bild
+    ''' (a picture path, Nord.png beside the workbook).
+    ''' </summary>
     Private Function Mappe(Optional umsatzNord As String = "100") As String
         Dim pfad = IO.Path.Combine(Ordner, "Quelle.xlsx")
         Dim xl As New Excel.Application
         Dim wb = xl.Workbooks.Add()
         Dim blatt = wb.Worksheets(1)
         blatt.Name = "FC_Datafields"
-        Dim werte = {({"FC_Datafield_Name", "FC_Dataset_Name", "Umsatz", "Status"}),
-                     ({"", "Nord", umsatzNord, "grün"}),
-                     ({"", "Süd", "200", "rot"})}
+        Dim werte = {({"FC_Datafield_Name", "FC_Dataset_Name", "Umsatz", "Status", "Bild"}),
+                     ({"", "Nord", umsatzNord, "grün", IO.Path.Combine(Ordner, "Nord.png")}),
+                     ({"", "Süd", "200", "rot", ""})}
         For z = 0 To 2
-            For s = 0 To 3
+            For s = 0 To 4
                 blatt.Cells(z + 1, s + 1).Value = werte(z)(s)
             Next
         Next
@@ -178,32 +181,39 @@ Public Class DatenfelderTest
     End Sub
 
     <Fact>
-    Public Sub Aktualisieren_setzt_Text_Farbe_und_Ampel_aus_der_Mappe()
+    Public Sub Aktualisieren_setzt_Text_Farbe_Bild_und_Ampel_aus_der_Mappe()
         Dim ribbon = Starten()
         Dim folie = PPT.ActivePresentation.Slides(1)
         Dim form = folie.Shapes.AddShape(MsoAutoShapeType.msoShapeRectangle, 10, 10, 100, 40)
         Verlinken(form, "Umsatz", "Nord")
         form.Tags.Add("FC_color_update", "True")
         form.Fill.ForeColor.RGB = 255
-        Dim bild = IO.Path.Combine(Ordner, "ampel.png")
+        Dim bild = IO.Path.Combine(Ordner, "Nord.png")
         Using b As New Bitmap(4, 4)
             b.Save(bild)
         End Using
         Dim ampel = folie.Shapes.AddPicture(bild, MsoTriState.msoFalse, MsoTriState.msoTrue, 300, 10, 20, 50)
         ampel.Name = "ampelgr"
         Verlinken(ampel, "Status", "Süd")
+        Dim foto = folie.Shapes.AddPicture(bild, MsoTriState.msoFalse, MsoTriState.msoTrue, 400, 100, 80, 60)
+        foto.Name = "Foto"
+        Verlinken(foto, "Bild", "Nord")
         Dim bereich = Verknuepft(ribbon, Mappe(umsatzNord:="150"))
 
         Using d As New Dialoge()
             Klicken(bereich, "btn_ppt_update")
-            Assert.Equal({"ZalriNo-Toolbar|2 von 2 Feldern wurden aktualisiert.|OK"}, d.Gesehen)
+            Assert.Equal({"ZalriNo-Toolbar|3 von 3 Feldern wurden aktualisiert.|OK"}, d.Gesehen)
         End Using
 
         Assert.Equal("150", form.TextFrame.TextRange.Text)
         Assert.Equal(16777215, form.Fill.ForeColor.RGB)
-        Dim neu = folie.Shapes(folie.Shapes.Count)
+        Assert.Equal(3, folie.Shapes.Count)
+        Dim neu = folie.Shapes(2)
         Assert.Equal({"ampelr", "Status", "Süd"}, {neu.Name, neu.Tags("FC_Datafield_Name"), neu.Tags("FC_Dataset_Name")})
-        Assert.Equal(2, folie.Shapes.Count)
+        neu = folie.Shapes(3)
+        Assert.Equal({"Bild", "Nord"}, {neu.Tags("FC_Datafield_Name"), neu.Tags("FC_Dataset_Name")})
+        Assert.NotEqual("Foto", neu.Name)
+        Assert.Equal({400.0F, 100, 80, 60}, {neu.Left, neu.Top, neu.Width, neu.Height})
     End Sub
 
     <Fact>
@@ -260,6 +270,124 @@ Public Class DatenfelderTest
         Assert.Equal({quelle}, PPT.Presentations.Cast(Of PowerPoint.Presentation).Select(Function(p) p.FullName))
         Dim sued = PPT.Presentations.Open(IO.Path.Combine(Ordner, "Bericht_Süd.pdf"))
         Assert.Equal("200", sued.Slides(1).Shapes(1).TextFrame.TextRange.Text)
+        ' Closed while the pane's window stands: with one presentation left the add-in calls
+        ' Application.Exit(), which without an open window would end the next test's dialog.
+        sued.Close()
+    End Sub
+
+    ''' <summary>The ribbon button; what it showed, and whether a new pane came up.</summary>
+    Private Shared Function Knopf_ohne_Fenster(ribbon As BrasaVio.Ribbon) As String
+        Dim vorher = AddIn.Aufgabenbereich_Datenfelder_global
+        Using d As New Dialoge()
+            ribbon.btn_datafieldexplorer_click(Knopf("btn_datafieldexplorer"))
+            Assert.Same(vorher, AddIn.Aufgabenbereich_Datenfelder_global)
+            Return d.Gesehen.Single()
+        End Using
+    End Function
+
+    <Fact>
+    Public Sub Knopf_verlangt_Lizenz_Praesentation_und_Normalansicht()
+        Assert.StartsWith("Info", Knopf_ohne_Fenster(Starten(AbgelaufenerSchluessel)))
+
+        Dim ribbon = Starten()
+        PPT.ActiveWindow.ViewType = PowerPoint.PpViewType.ppViewSlideSorter
+        Assert.Contains("Bitte eine Folie in der Standardansicht auswählen.", Knopf_ohne_Fenster(ribbon))
+
+        PPT.ActivePresentation.Close()
+        Assert.Contains("Keine Presentation geöffnet!", Knopf_ohne_Fenster(ribbon))
+    End Sub
+
+    <Fact>
+    Public Sub Unlesbare_oder_zu_grosse_Mappe_wird_nicht_geladen()
+        Dim ribbon = Starten()
+        Dim kaputt = IO.Path.Combine(Ordner, "Kaputt.xlsx")
+        IO.File.WriteAllText(kaputt, "kein Excel")
+        PPT.ActivePresentation.Tags.Add("FC_datasetSourceFile", kaputt)
+        Dim bereich As BrasaVio.UserControl_Datenfelder
+        Using d As New Dialoge()
+            bereich = Me.Bereich(ribbon)
+            Assert.Contains("Excel-Datei nicht gefunden.", d.Gesehen.Single())
+        End Using
+        Assert.Equal("Quelle: " & kaputt & " konnte nicht geladen werden!", Teil(Of Label)(bereich, "lbl_quelldatei").Text)
+        Assert.False(Teil(Of Button)(bereich, "btn_Serie").Enabled)
+
+        ' 201 records × 101 fields: more than 20,000 values.
+        Dim gross = IO.Path.Combine(Ordner, "Gross.xlsx")
+        Dim wb = New Excel.Application().Workbooks.Add()
+        Dim blatt = wb.Worksheets(1)
+        blatt.Name = "FC_Datafields"
+        blatt.Cells(1, 2).Value = "FC_Dataset_Name"
+        blatt.Cells(1, 102).Value = "Feld101"
+        blatt.Cells(202, 2).Value = "Satz201"
+        wb.SaveAs(gross)
+        PPT.ActivePresentation.Tags.Add("FC_datasetSourceFile", gross)
+        Using d As New Dialoge()
+            bereich = Me.Bereich(ribbon)
+            Assert.Contains("Ladevorgang abgebrochen.", d.Gesehen.Single())
+        End Using
+        Assert.Equal(Color.Red, Teil(Of Label)(bereich, "lbl_quelldatei").ForeColor)
+        Assert.Empty(Teil(Of ListBox)(bereich, "FC_Datafields").Items)
+    End Sub
+
+    <Fact>
+    Public Sub Zuweisen_verlangt_genau_ein_Objekt_mit_Text()
+        Dim ribbon = Starten()
+        Dim formen = PPT.ActivePresentation.Slides(1).Shapes
+        Dim a = formen.AddShape(MsoAutoShapeType.msoShapeRectangle, 10, 10, 100, 40)
+        Dim b = formen.AddShape(MsoAutoShapeType.msoShapeRectangle, 200, 10, 100, 40)
+        Dim linie = formen.AddLine(10, 100, 200, 100)
+        Dim bereich = Verknuepft(ribbon)
+        Waehlen(bereich, "Nord", "Umsatz")
+        Dim zuweisen = Function(auswahl As Action)
+                           auswahl()
+                           Using d As New Dialoge()
+                               Klicken(bereich, "btn_zuweisen")
+                               Return d.Gesehen.Single()
+                           End Using
+                       End Function
+
+        Assert.Contains("Bitte ein Objekt", zuweisen(Sub() PPT.ActiveWindow.Selection.Unselect()))
+        Assert.Contains("Bitte nur 1  Objekt markieren.", zuweisen(Sub() formen.Range(New Object() {a.Name, b.Name}).Select()))
+        Assert.Contains("Bitte 1 Objekt markieren, das einen Text enthalten kann.", zuweisen(Sub() linie.Select()))
+        Assert.Equal({"", "", ""}, {a.Tags("FC_Datafield_Name"), b.Tags("FC_Datafield_Name"), linie.Tags("FC_Datafield_Name")})
+    End Sub
+
+    <Fact>
+    Public Sub Aktualisieren_meldet_Felder_ohne_oder_mit_unbekanntem_Datensatz()
+        Dim ribbon = Starten()
+        Dim formen = PPT.ActivePresentation.Slides(1).Shapes
+        Dim ohne = formen.AddShape(MsoAutoShapeType.msoShapeRectangle, 10, 10, 100, 40)
+        ohne.Tags.Add("FC_Datafield_Name", "Umsatz")
+        Dim fremd = formen.AddShape(MsoAutoShapeType.msoShapeRectangle, 200, 10, 100, 40)
+        Verlinken(fremd, "Umsatz", "West")
+        fremd.TextFrame.TextRange.Text = "alt"
+        Dim bereich = Verknuepft(ribbon)
+
+        Using d As New Dialoge()
+            Klicken(bereich, "btn_ppt_update")
+            Assert.Equal("ZalriNo-Toolbar|0 von 2 Feldern wurden aktualisiert." & vbCrLf & vbCrLf & "Nicht allen Datenfeldern war ein Datensatz zugewiesen." &
+                         vbCrLf & vbCrLf & "Nicht alle Datensets wurden in der Exceldatei gefunden.|OK", d.Gesehen.Single())
+        End Using
+        Assert.Equal("alt", fremd.TextFrame.TextRange.Text)
+    End Sub
+
+    <Fact>
+    Public Sub Serie_in_Dateien_verlangt_gespeicherte_Praesentation()
+        Dim ribbon = Starten()
+        Verlinken(PPT.ActivePresentation.Slides(1).Shapes.AddShape(MsoAutoShapeType.msoShapeRectangle, 10, 10, 100, 40), "Umsatz", "Nord")
+        Dim bereich = Verknuepft(ribbon)
+        Dim serie = Function(antwort As Action(Of Form))
+                        Using d As New Dialoge(Knopf_druecken("Einzelne Dateien"), antwort)
+                            Klicken(bereich, "btn_Serie")
+                            Return d.Gesehen
+                        End Using
+                    End Function
+
+        Assert.Contains(" ist nicht gespeichert.", serie(Nothing)(1))
+        PPT.ActivePresentation.SaveAs(IO.Path.Combine(Ordner, "Bericht.pptx"))
+        PPT.ActivePresentation.Slides(1).Shapes(1).Left = 50
+        Assert.Contains(" muss gespeichert werden, um fortzufahren.", serie(Knopf_druecken("No"))(1))
+        Assert.Equal({"Bericht.pptx", "Quelle.xlsx"}, IO.Directory.GetFiles(Ordner).Select(AddressOf IO.Path.GetFileName).OrderBy(Function(n) n, StringComparer.Ordinal))
     End Sub
 
 End Class
