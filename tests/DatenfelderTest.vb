@@ -22,7 +22,7 @@ Public Class DatenfelderTest
 
     ''' <summary>
     ''' A workbook with the sheet FC_Datafields: records Nord and Süd, fields Umsatz, Status and Bild
-    ''' (a picture path, Nord.png beside the workbook).
+    ''' (the path of Nord.png beside it; the test that needs the picture makes it).
     ''' </summary>
     Private Function Mappe(Optional umsatzNord As String = "100") As String
         Dim pfad = IO.Path.Combine(Ordner, "Quelle.xlsx")
