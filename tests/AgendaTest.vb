@@ -10,17 +10,10 @@ Public Class AgendaTest
     Private ReadOnly Uhren As New List(Of Timer)
 
     ''' <summary>
-    ''' The ribbon on a fresh presentation. TempOrdner (application setting, c:\temp\ by default)
-    ''' points at this machine's temp folder, as the host's config means to (Mono reads application
-    ''' settings from the entry assembly's config, and a test run has none). When the add-in sees the
-    ''' last presentation close it calls Application.Exit unless it may keep running
-    ''' (nocompleteshutdown); in a test run that would end the next dialog.
+    ''' The ribbon on a fresh presentation.
     ''' </summary>
     Private Function Bereit(Optional schluessel As String = GueltigerSchluessel) As BrasaVio.Ribbon
-        BrasaVio.globalSettings.Default("TempOrdner") = IO.Path.GetTempPath()
-        Dim ribbon = Starten(schluessel)
-        BrasaVio.localSettings.Default.nocompleteshutdown = True
-        Return ribbon
+        Return Starten(schluessel)
     End Function
 
     ''' <summary>

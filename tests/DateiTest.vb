@@ -6,12 +6,9 @@ Imports PowerPoint = Microsoft.Office.Interop.PowerPoint
 Public Class DateiTest
 
     ''' <summary>
-    ''' Under Mono the add-in's settings are read from the entry assembly's config, and xunit's test
-    ''' domain has none, so tests/app.config does not reach globalSettings: its folder is set here.
     ''' The decks live in a small folder of their own, which the file dialogs list quickly.
     ''' </summary>
     Public Sub New()
-        BrasaVio.globalSettings.Default("TempOrdner") = "/tmp/"
         IO.Directory.CreateDirectory("/tmp/i5")
     End Sub
 
@@ -45,18 +42,6 @@ Public Class DateiTest
     End Function
 
     ''' <summary>
-    ''' Starten with the task kept in the background, before and after: on PresentationCloseFinal with
-    ''' one presentation counted the add-in ends the whole program (Application.Exit), which closes the
-    ''' next dialog at once; Starten and the jobs close presentations.
-    ''' </summary>
-    Private Function ImHintergrund() As BrasaVio.Ribbon
-        BrasaVio.localSettings.Default.nocompleteshutdown = True
-        Dim ribbon = Starten()
-        BrasaVio.localSettings.Default.nocompleteshutdown = True
-        Return ribbon
-    End Function
-
-    ''' <summary>
     ''' Answers the next message box (other modal forms pass by: they close themselves) with the given
     ''' button, or closes it, and returns its text (Mono draws the text, no control holds it).
     ''' </summary>
@@ -76,7 +61,7 @@ Public Class DateiTest
 
     <Fact>
     Public Sub Auswahl_speichern_behaelt_nur_markierte_Folien()
-        Dim ribbon = ImHintergrund()
+        Dim ribbon = Starten()
         Dim p = Oeffnen("/tmp/i5/deck.pptx", "A", "B", "C")
         PPT.SelectSlides({1, 3})
         IO.File.Delete("/tmp/i5/auswahl.pptx")
@@ -96,7 +81,7 @@ Public Class DateiTest
 
     <Fact>
     Public Sub Auswahl_per_Mail_zeigt_Mail_mit_gekuerzter_Anlage()
-        Dim ribbon = ImHintergrund()
+        Dim ribbon = Starten()
         Dim p = Oeffnen("/tmp/i5/mail.pptx", "A", "B", "C")
         PPT.SelectSlides({2})
         Dim gesichert As New List(Of String)
@@ -129,7 +114,7 @@ Public Class DateiTest
 
     <Fact>
     Public Sub Vorlage_oeffnet_unbenannte_Kopie_und_holt_den_Tab()
-        Dim ribbon = ImHintergrund()
+        Dim ribbon = Starten()
         Oeffnen("/tmp/i5/vorlage_en.potx", "Titel EN").Close()
         BrasaVio.globalSettings.Default.template_en = "/tmp/i5/vorlage_en.potx"
 
@@ -143,7 +128,7 @@ Public Class DateiTest
 
     <Fact>
     Public Sub Bibliotheken_oeffnen_ihre_Datei_oder_melden_sie_fehlt()
-        Dim ribbon = ImHintergrund()
+        Dim ribbon = Starten()
         Oeffnen("/tmp/i5/diagramme.pptx", "D1", "D2").Close()
         BrasaVio.globalSettings.Default.library_diagram = "/tmp/i5/diagramme.pptx"
         BrasaVio.globalSettings.Default.library_flex = "/tmp/i5/fehlt.pptx"
@@ -160,7 +145,7 @@ Public Class DateiTest
 
     <Fact>
     Public Sub Neu_Oeffnen_und_Explorer()
-        Dim ribbon = ImHintergrund()
+        Dim ribbon = Starten()
         Oeffnen("/tmp/i5/offen.pptx", "O1").Close()
 
         ribbon.btn_neu_click(Knopf("btn_neu"))
@@ -180,7 +165,7 @@ Public Class DateiTest
 
     <Fact>
     Public Sub Reisemodus_deckt_alle_Layouts_ab_und_wieder_auf()
-        Dim ribbon = ImHintergrund()
+        Dim ribbon = Starten()
         Dim layouts = PPT.ActivePresentation.SlideMaster.CustomLayouts
 
         ribbon.btn_travel_click(Knopf("btn_travel"))
@@ -199,7 +184,7 @@ Public Class DateiTest
 
     <Fact>
     Public Sub Dateinamenstempel_kommt_auf_den_Master_und_geht_wieder()
-        Dim ribbon = ImHintergrund()
+        Dim ribbon = Starten()
         Dim p = Oeffnen("/tmp/i5/stempel.pptx", "A")
         Dim master = p.SlideMaster
 
@@ -215,7 +200,7 @@ Public Class DateiTest
 
     <Fact>
     Public Sub Seitenzahlen_mit_Gesamtzahl_auch_nach_neuer_Folie()
-        Dim ribbon = ImHintergrund()
+        Dim ribbon = Starten()
         Dim p = Oeffnen("/tmp/i5/nummern.pptx", "A", "B")
         Dim nummern = Function() p.Slides.Cast(Of PowerPoint.Slide).Select(Function(f) f.Shapes.Cast(Of PowerPoint.Shape).Single(Function(s) s.Name.StartsWith("Foliennummernplatzhalter")).TextFrame.TextRange.Text)
 
@@ -231,7 +216,7 @@ Public Class DateiTest
 
     <Fact>
     Public Sub Fusszeilen_folgen_dem_Master()
-        Dim ribbon = ImHintergrund()
+        Dim ribbon = Starten()
         Dim p = Oeffnen("/tmp/i5/fuss.pptx", "A", "B")
         With p.SlideMaster.HeadersFooters
             .Footer.Visible = Microsoft.Office.Core.MsoTriState.msoTrue
@@ -254,7 +239,7 @@ Public Class DateiTest
 
     <Fact>
     Public Sub Sprache_stellt_alle_Folien_und_auf_Wunsch_die_Vorgabe_um()
-        Dim ribbon = ImHintergrund()
+        Dim ribbon = Starten()
         Dim p = Oeffnen("/tmp/i5/sprache.pptx", "A", "B", "leer")
         p.Slides(3).Shapes(1).Delete()
         p.Slides(2).Select()
@@ -272,7 +257,7 @@ Public Class DateiTest
 
     <Fact>
     Public Sub Ohne_Folienauswahl_melden_Speichern_und_Mail()
-        Dim ribbon = ImHintergrund()
+        Dim ribbon = Starten()
         PPT.ActivePresentation.Slides(1).Shapes.AddShape(Microsoft.Office.Core.MsoAutoShapeType.msoShapeRectangle, 1, 1, 9, 9).Select()
 
         Dim gesehen = Meldung()
@@ -287,7 +272,7 @@ Public Class DateiTest
 
     <Fact>
     Public Sub Abbrechen_laesst_Praesentation_und_Temp_Ordner_wie_sie_waren()
-        Dim ribbon = ImHintergrund()
+        Dim ribbon = Starten()
         Dim p = Oeffnen("/tmp/i5/abbruch.pptx", "A", "B")
         PPT.SelectSlides({2})
         Dim hinweis As List(Of String) = Nothing
@@ -311,7 +296,7 @@ Public Class DateiTest
 
     <Fact>
     Public Sub Ausserhalb_der_Normalansicht_melden_Nummern_Stempel_und_Sprache()
-        Dim ribbon = ImHintergrund()
+        Dim ribbon = Starten()
         PPT.ActiveWindow.ViewType = PowerPoint.PpViewType.ppViewNotesPage
 
         Dim gesehen = Meldung()

@@ -7,12 +7,6 @@ Imports PowerPoint = Microsoft.Office.Interop.PowerPoint
 
 Public Class ObjekteEinfuegenTest
 
-    Public Sub New()
-        ' Under the test runner the settings provider reads the runner's config, not app.config:
-        ' the temp folder is pointed at this machine's, as the host's config does.
-        BrasaVio.globalSettings.Default("TempOrdner") = "/tmp/"
-    End Sub
-
     ''' <summary>Runs a job and closes every dialog it shows; returns their titles.</summary>
     Private Shared Function Meldungen(job As Action) As List(Of String)
         Dim gesehen As New List(Of String)
@@ -199,8 +193,6 @@ Public Class ObjekteEinfuegenTest
     <Fact>
     Public Sub Galerien_fuegen_jedes_Element_ein()
         Dim ribbon = Starten()
-        ' Closing the template deck must not end the test run's application.
-        BrasaVio.localSettings.Default.nocompleteshutdown = True
         Dim ids = {"gal_Schilder", "gal_Karten", "gal_Flaggen", "gal_Stuff"}
         Assert.Equal({15, 4, 40, 8}, ids.Select(Function(g) ribbon.GetItemCount(Knopf(g))))
         Assert.Empty(Meldungen(Sub()
