@@ -228,6 +228,8 @@ Friend Class PowerPointWindow
                     Controls.SetChildIndex(host, 1)
                 End If
                 pane.Control.Dock = DockStyle.Fill
+                ' Mono's font scaling can make the pane's content wider than the pane: it scrolls.
+                pane.Control.AutoScroll = True
                 host.Controls.Add(pane.Control)
                 pane.Control.BringToFront()
                 _paneHosts(pane) = host
