@@ -33,8 +33,7 @@ Public Class AgendaTest
                                  For Each f As Form In Application.OpenForms
                                      If f.Modal AndAlso f.Visible AndAlso Not offen.Contains(f) Then
                                          Dim aktion = If(gesehen.Count < aktionen.Length, aktionen(gesehen.Count), Nothing)
-                                         Dim meldung = f.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
-                                         gesehen.Add(f.Text & "|" & If(meldung IsNot Nothing, CStr(meldung.GetValue(f)), String.Join("|", Texte(f))))
+                                         gesehen.Add(f.Text & "|" & If(Meldungstext(f), String.Join("|", Texte(f))))
                                          offen.Add(f)
                                          Try
                                              If aktion Is Nothing Then f.Close() Else aktion(f)
@@ -53,15 +52,6 @@ Public Class AgendaTest
     Public Sub Dispose() Implements IDisposable.Dispose
         For Each u In Uhren : u.Stop() : Next
     End Sub
-
-    Private Function Texte(c As Control) As IEnumerable(Of String)
-        Dim liste As New List(Of String)
-        For Each k As Control In c.Controls
-            If k.Text <> "" Then liste.Add(k.Text)
-            liste.AddRange(Texte(k))
-        Next
-        Return liste
-    End Function
 
     ''' <summary>Presses the message box button with this text (Mono's message box: Yes/No).</summary>
     Private Shared Sub Knopf_mit(f As Form, text As String)

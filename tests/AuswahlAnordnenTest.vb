@@ -43,7 +43,7 @@ Public Class AuswahlAnordnenTest
     ''' <summary>Answers the next message box and returns its text (Mono's message box form keeps it in msgbox_text).</summary>
     Private Function Meldung() As List(Of String)
         Dim texte As New List(Of String)
-        Antworten(Sub(f) texte.Add(CStr(f.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(f))))
+        Antworten(Sub(f) texte.Add(Meldungstext(f)))
         Return texte
     End Function
 

@@ -52,7 +52,7 @@ Public Class DateiTest
                                  Dim f = Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(x) x.Modal AndAlso x.Visible AndAlso x.GetType().Name = "MessageBoxForm")
                                  If f Is Nothing Then Exit Sub
                                  uhr.Stop()
-                                 texte.Add(CStr(f.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(f)))
+                                 texte.Add(Meldungstext(f))
                                  If taste Is Nothing Then f.Close() Else f.Controls.OfType(Of Button)().First(Function(k) k.Text = taste).PerformClick()
                              End Sub
         uhr.Start()

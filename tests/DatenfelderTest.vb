@@ -60,7 +60,7 @@ Public Class DatenfelderTest
 
     ''' <summary>A click on a button or picture of the pane.</summary>
     Private Shared Sub Klicken(c As Control, name As String)
-        GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Teil(Of Control)(c, name), {EventArgs.Empty})
+        Testumgebung.Klicken(Teil(Of Control)(c, name))
     End Sub
 
     Private Shared Function Alle(c As Control) As IEnumerable(Of Control)
@@ -91,8 +91,7 @@ Public Class DatenfelderTest
             Laeuft = True
             For Each f In Application.OpenForms.Cast(Of Form).ToList()
                 If f.Modal AndAlso f.Visible AndAlso Erledigt.Add(f) Then
-                    Dim meldung = f.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)?.GetValue(f)
-                    Gesehen.Add(f.Text & "|" & meldung & "|" & String.Join("|", Alle(f).Select(Function(k) k.Text).Where(Function(t) t <> "")))
+                    Gesehen.Add(f.Text & "|" & Meldungstext(f) & "|" & String.Join("|", Alle(f).Select(Function(k) k.Text).Where(Function(t) t <> "")))
                     Dim aktion = If(Aktionen.Count > 0, Aktionen.Dequeue(), Nothing)
                     If aktion IsNot Nothing Then aktion(f)
                     If f.Visible AndAlso f.DialogResult = DialogResult.None Then f.Close()

@@ -1,6 +1,5 @@
 ' The colour pane (Farbfenster) and the theme-colour switch (FarbSwitch) as the user reaches them
 ' from the ribbon: swatches, profile tabs, theme colours, colour pickers, custom profiles.
-Imports System.Reflection
 Imports Xunit
 Imports Microsoft.Office.Core
 Imports PowerPoint = Microsoft.Office.Interop.PowerPoint
@@ -15,11 +14,6 @@ Public Class FarbfensterTest
         fenster.Show()
         Return bereich
     End Function
-
-    ''' <summary>A click on a swatch, picture or label as the user makes it.</summary>
-    Private Sub Klicken(c As Control)
-        GetType(Control).GetMethod("OnClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(c, {EventArgs.Empty})
-    End Sub
 
     Private Sub Druecken(f As Form, text As String)
         f.Controls.OfType(Of Button).First(Function(b) b.Text = text).PerformClick()

@@ -53,7 +53,7 @@ Public Class LizenzTest
                                             Klick(l, "OKButton")
                                         End Sub)
                                  ' The flag switches the language, as in the settings dialog.
-                                 GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Teil(f, "btn_translate"), {EventArgs.Empty})
+                                 Klicken(Teil(f, "btn_translate"))
                                  Assert.Equal("ZalriNo-Toolbar (test version)", f.Text)
                                  Klick(f, "Button1")
                              End Sub)
@@ -224,9 +224,8 @@ Public MustInherit Class Issue4Dialoge
     End Function
 
     Private Shared Function Inhalt(c As Control) As String
-        Dim feld = c.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
         Dim liste As New List(Of String)
-        If feld IsNot Nothing Then liste.Add(CStr(feld.GetValue(c)))
+        If Meldungstext(c) IsNot Nothing Then liste.Add(Meldungstext(c))
         For Each k As Control In c.Controls
             If k.Text <> "" Then liste.Add(k.Text)
             Dim tiefer = Inhalt(k)

@@ -29,11 +29,6 @@ Public Class ObjekteEinfuegenTest
         Return gesehen
     End Function
 
-    ''' <summary>A click on a control as the user makes it (picture boxes have no PerformClick).</summary>
-    Private Shared Sub Klicken(c As Control)
-        GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(c, {EventArgs.Empty})
-    End Sub
-
     Private Shared Function Formen(Optional typ As String = Nothing) As List(Of PowerPoint.Shape)
         Dim liste As New List(Of PowerPoint.Shape)
         For Each f As PowerPoint.Shape In PPT.ActivePresentation.Slides(1).Shapes

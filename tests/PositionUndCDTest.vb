@@ -1,5 +1,4 @@
 ' The position pane and the CD-check pane as the user opens them from the ribbon.
-Imports System.Reflection
 Imports Xunit
 Imports Microsoft.Office.Core
 Imports PowerPoint = Microsoft.Office.Interop.PowerPoint
@@ -12,16 +11,6 @@ Public Class PositionUndCDTest
         fenster.Controls.Add(bereich.Control)
         fenster.Show()
         Return DirectCast(bereich.Control, T)
-    End Function
-
-    ''' <summary>A click on a picture as the user makes it.</summary>
-    Private Sub Klicken(c As Control)
-        GetType(Control).GetMethod("OnClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(c, {EventArgs.Empty})
-    End Sub
-
-    ''' <summary>The text of a message box (Mono's MessageBox form keeps it in a field).</summary>
-    Private Function Meldung(f As Form) As String
-        Return CStr(f.GetType().GetField("msgbox_text", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(f))
     End Function
 
     Private Function Form(links As Single, oben As Single, breite As Single, hoehe As Single, Optional folie As Integer = 1) As PowerPoint.Shape
@@ -78,12 +67,12 @@ Public Class PositionUndCDTest
         Dim text = ""
         Dim vorher = AddIn.Aufgabenbereich_position_global
         PPT.ActiveWindow.ViewType = PowerPoint.PpViewType.ppViewSlideSorter
-        Antworten(Sub(f) text = Meldung(f))
+        Antworten(Sub(f) text = Meldungstext(f))
         ribbon.position_dialog_click(Knopf("position_dialog"))
         Assert.Equal("Bitte eine Folie in der Standardansicht auswählen.", text)
         Assert.Same(vorher, AddIn.Aufgabenbereich_position_global)
         PPT.ActivePresentation.Close()
-        Antworten(Sub(f) text = Meldung(f))
+        Antworten(Sub(f) text = Meldungstext(f))
         ribbon.position_dialog_click(Knopf("position_dialog"))
         Assert.Equal("Keine Presentation geöffnet!", text)
     End Sub
@@ -140,7 +129,7 @@ Public Class PositionUndCDTest
         cd.chk_Schriftart.Checked = False
         cd.chk_Fuellfarbe.Checked = False
         Dim text = ""
-        Antworten(Sub(f) text = Meldung(f))
+        Antworten(Sub(f) text = Meldungstext(f))
         cd.btn_CDCheck.PerformClick()
         Assert.Empty(cd.lbx_CDFehler.Items)
         Assert.StartsWith("Es wurden keine Objekte gefunden", text)
@@ -152,7 +141,7 @@ Public Class PositionUndCDTest
         Dim vorher = AddIn.Aufgabenbereich_CDChecker_global
         PPT.ActiveWindow.ViewType = PowerPoint.PpViewType.ppViewSlideSorter
         Dim text = ""
-        Antworten(Sub(f) text = Meldung(f))
+        Antworten(Sub(f) text = Meldungstext(f))
         ribbon.btn_cdcheck_click(Knopf("btn_cdcheck"))
         Assert.Equal("Bitte eine Folie in der Standardansicht auswählen.", text)
         Assert.Same(vorher, AddIn.Aufgabenbereich_CDChecker_global)

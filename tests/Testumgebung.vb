@@ -76,9 +76,8 @@ Public Module Testumgebung
                                  For Each f As Form In Application.OpenForms
                                      If f.Modal AndAlso f.Visible Then
                                          uhr.Stop()
-                                         ' Mono draws a message box's text itself and keeps it in msgbox_text.
-                                         Dim meldung = f.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
-                                         gesehen.Add(f.Text & "|" & If(meldung Is Nothing, "", meldung.GetValue(f) & "|") & String.Join("|", Texte(f)))
+                                         Dim meldung = Meldungstext(f)
+                                         gesehen.Add(f.Text & "|" & If(meldung Is Nothing, "", meldung & "|") & String.Join("|", Texte(f)))
                                          If aktion IsNot Nothing Then aktion(f)
                                          If f.Visible Then f.Close()
                                          Exit For
@@ -89,7 +88,22 @@ Public Module Testumgebung
         Return gesehen
     End Function
 
-    Private Function Texte(c As Control) As IEnumerable(Of String)
+    ''' <summary>
+    ''' The text of a message box, which Mono draws itself and keeps in msgbox_text; Nothing for
+    ''' any other form.
+    ''' </summary>
+    Public Function Meldungstext(f As Control) As String
+        Dim feld = f.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+        Return If(feld Is Nothing, Nothing, CStr(feld.GetValue(f)))
+    End Function
+
+    ''' <summary>A click on a control as the user makes it (picture boxes have no PerformClick).</summary>
+    Public Sub Klicken(c As Control)
+        GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(c, {EventArgs.Empty})
+    End Sub
+
+    ''' <summary>The texts of a form's controls, nested ones included.</summary>
+    Public Function Texte(c As Control) As IEnumerable(Of String)
         Dim liste As New List(Of String)
         For Each k As Control In c.Controls
             If k.Text <> "" Then liste.Add(k.Text)

@@ -60,7 +60,7 @@ Public Class TextwerkzeugeTest
         AddHandler Uhr.Tick, Sub()
                                  Dim box = Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(f) f.Visible AndAlso f.GetType().Name = "MessageBoxForm")
                                  If box Is Nothing Then Exit Sub
-                                 texte.Add(CStr(box.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(box)))
+                                 texte.Add(Meldungstext(box))
                                  box.Close()
                              End Sub
         Uhr.Start()
