@@ -44,7 +44,8 @@ Friend Class HostRibbonUI
     End Sub
 
     Public Sub Invalidate() Implements IRibbonUI.Invalidate
-        _view.AllInvalid = True
+        ' getLabel and its twins invalidate while the host queries them: that asks for no new query.
+        If Not _view.Refreshing Then _view.AllInvalid = True
     End Sub
 
     Public Sub InvalidateControl(ControlID As String) Implements IRibbonUI.InvalidateControl
@@ -90,6 +91,8 @@ Friend Class RibbonView
     Private ReadOnly _methods As New Dictionary(Of String, MethodInfo)(StringComparer.OrdinalIgnoreCase)
     Private ReadOnly _hidden As New HashSet(Of Control)
     Private _busy As Boolean
+    ''' <summary>True while the host queries the get-callbacks.</summary>
+    Friend Refreshing As Boolean
 
     Public Sub New(ribbon As Object)
         _ribbon = ribbon
@@ -141,12 +144,14 @@ Friend Class RibbonView
         AllInvalid = False
         InvalidIds.Clear()
         _busy = True
+        Refreshing = True
         Try
             For Each en In _entries.ToList()
                 If en.Ctl IsNot Nothing AndAlso (all OrElse ids.Contains(en.Rc.Id)) Then RefreshEntry(en)
             Next
         Finally
             _busy = False
+            Refreshing = False
         End Try
         HideEmptyGroups()
     End Sub
