@@ -84,6 +84,7 @@ Public Class TextwerkzeugeTest
         Assert.Equal({38.0F, 125.0F}, {s.Left, s.Top})
         Assert.Equal("Text", s.TextFrame.TextRange.Text)
         Assert.Equal(18.0F, s.TextFrame.TextRange.Font.Size)
+        Assert.Equal(BrasaVio.globalSettings.Default.font_standard.Name, s.TextFrame.TextRange.Font.Name)
         Assert.Equal(Drawing.ColorTranslator.ToOle(Drawing.Color.Red), s.TextFrame.TextRange.Font.Color.RGB)
         Assert.Equal(7.0F, s.TextFrame.MarginLeft)
         Assert.Equal(MsoVerticalAnchor.msoAnchorTop, s.TextFrame2.VerticalAnchor)
@@ -101,6 +102,7 @@ Public Class TextwerkzeugeTest
         Dim s = Textfeld("Hallo")
         s.TextFrame.TextRange.Font.Bold = MsoTriState.msoTrue
         s.TextFrame.TextRange.Font.Size = 30
+        s.TextFrame.TextRange.Font.Name = "Courier New"
         Waehlen(s, titel)
         Dim gesehen = Meldung()
 
@@ -108,6 +110,7 @@ Public Class TextwerkzeugeTest
 
         Assert.Equal(MsoTriState.msoFalse, s.TextFrame.TextRange.Font.Bold)
         Assert.Equal(18.0F, s.TextFrame.TextRange.Font.Size)
+        Assert.Equal(BrasaVio.globalSettings.Default.font_standard.Name, s.TextFrame.TextRange.Font.Name)
         Assert.Equal(Drawing.ColorTranslator.ToOle(Drawing.Color.Red), s.TextFrame.TextRange.Font.Color.RGB)
         Assert.Equal(MsoAutoSize.msoAutoSizeShapeToFitText, s.TextFrame2.AutoSize)
         ' The title is rebuilt in the layout's format and keeps its text.

@@ -576,7 +576,7 @@ Namespace Microsoft.Office.Interop.PowerPoint
                 Return Ziele()(0).NameAscii
             End Get
             Set(value As String)
-                For Each s In Ziele() : s.NameAscii = value : Next
+                For Each s In Ziele() : s.NameAscii = value : s.Name = value : Next
             End Set
         End Property
 
