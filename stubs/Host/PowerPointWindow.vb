@@ -90,12 +90,12 @@ Friend Class PowerPointWindow
         _ppt.SelectSlides(indices)
     End Sub
 
-    ''' <summary>Selects the named shapes of the slide (none: clears the selection); the model raises WindowSelectionChange.</summary>
-    Public Sub SelectShapes(slide As PowerPoint.Slide, names As String())
-        If names.Length = 0 Then
+    ''' <summary>Selects the slide's shapes of the given indices in their order (none: clears the selection); the model raises WindowSelectionChange.</summary>
+    Public Sub SelectShapes(slide As PowerPoint.Slide, indices As Integer())
+        If indices.Length = 0 Then
             _ppt.ActiveWindow.Selection.Unselect()
         Else
-            slide.Shapes.Range(names).Select()
+            slide.Shapes.Range(indices).Select()
         End If
     End Sub
 #End Region

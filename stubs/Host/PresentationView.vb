@@ -72,9 +72,9 @@ Friend Class PresentationView
             Fill(_slides, slideRows)
             Fill(_shapes, shapeRows)
             ' The model's shape selection (the add-in selects what it inserts) shows in the list.
-            Dim chosen = SelectedNames()
+            Dim chosen = SelectedIndices(cur)
             For Each it As ListViewItem In _shapes.Items
-                Dim sel = chosen.Contains(it.Text)
+                Dim sel = chosen.Contains(ShapeIndex(it))
                 If it.Selected <> sel Then it.Selected = sel
             Next
             Dim curId = If(cur Is Nothing, -1, cur.SlideID)
@@ -89,18 +89,26 @@ Friend Class PresentationView
         End Try
     End Sub
 
-    Private Function SelectedNames() As HashSet(Of String)
-        Dim names As New HashSet(Of String)
+    ''' <summary>The selected shapes as their indices on the slide, in the order of the selection.</summary>
+    Private Function SelectedIndices(cur As PowerPoint.Slide) As List(Of Integer)
+        Dim indices As New List(Of Integer)
         Try
             Dim sel = _ppt.ActiveWindow.Selection
             If sel.Type = PowerPoint.PpSelectionType.ppSelectionShapes OrElse sel.Type = PowerPoint.PpSelectionType.ppSelectionText Then
+                Dim all = cur.Shapes.Cast(Of PowerPoint.Shape)().ToList()
                 For Each sh As PowerPoint.Shape In sel.ShapeRange
-                    names.Add(sh.Name)
+                    If all.Contains(sh) Then indices.Add(all.IndexOf(sh) + 1)
                 Next
             End If
         Catch
         End Try
-        Return names
+        Return indices
+    End Function
+
+    ''' <summary>The index on the slide of the row's shape (rows follow the slide's shapes); 0 for the indented rows of group members.</summary>
+    Private Function ShapeIndex(it As ListViewItem) As Integer
+        If it.Text.StartsWith(" ") Then Return 0
+        Return _shapes.Items.Cast(Of ListViewItem)().Take(it.Index + 1).Count(Function(r) Not r.Text.StartsWith(" "))
     End Function
 
     Private Shared Sub AddShapeRows(rows As List(Of String()), sh As PowerPoint.Shape, indent As String)
@@ -156,13 +164,17 @@ Friend Class PresentationView
         RefreshLists()
     End Sub
 
-    ''' <summary>Clicking shapes selects them on the current slide; the indented rows of group members only show.</summary>
+    ''' <summary>
+    ''' Clicking shapes selects them on the current slide in the order they were clicked, as in
+    ''' PowerPoint (ShapeRange(1) is the first); the indented rows of group members only show.
+    ''' </summary>
     Private Sub ShapesSelected(sender As Object, e As EventArgs)
         If _filling Then Return
         Dim cur = CurrentSlide()
         If cur Is Nothing Then Return
-        Dim names = _shapes.SelectedItems.Cast(Of ListViewItem).Where(Function(it) Not it.Text.StartsWith(" ")).Select(Function(it) it.Text).ToArray()
-        Host.SelectShapes(cur, names)
+        Dim rows = _shapes.SelectedItems.Cast(Of ListViewItem)().Select(AddressOf ShapeIndex).Where(Function(i) i > 0).ToList()
+        Dim before = SelectedIndices(cur)
+        Host.SelectShapes(cur, before.Where(AddressOf rows.Contains).Concat(rows.Except(before)).ToArray())
     End Sub
 
 End Class
