@@ -1,4 +1,4 @@
-' Stand-in for PowerPoint's main window: the file menu (open/save/close/new/protected view), the
+' Stand-in for PowerPoint's main window: the file menu (open/save/close/new/protected view), copy, the
 ' ribbon that the add-in supplies, the add-in's custom task panes docked at the sides or floating,
 ' and the active presentation in lists. It raises the application events that PowerPoint raises for
 ' these actions. Part of the host program that stands in for PowerPoint's window and VSTO's loader.
@@ -41,7 +41,10 @@ Friend Class PowerPointWindow
         file.DropDownItems.Add(New ToolStripSeparator)
         file.DropDownItems.Add("Beenden", Nothing, Sub() Close())
         AddHandler _windowMenu.DropDownOpening, AddressOf FillWindowMenu
+        Dim edit As New ToolStripMenuItem("Bearbeiten")
+        edit.DropDownItems.Add(New ToolStripMenuItem("Kopieren", Nothing, AddressOf CopyShapes) With {.ShortcutKeyDisplayString = "Strg+C"})
         _menu.Items.Add(file)
+        _menu.Items.Add(edit)
         _menu.Items.Add(_windowMenu)
         Dim strip As New StatusStrip
         strip.Items.Add(_status)
@@ -97,6 +100,13 @@ Friend Class PowerPointWindow
         Else
             slide.Shapes.Range(indices).Select()
         End If
+    End Sub
+
+    ''' <summary>Copies the selected shapes to the model's clipboard (ShapeRange.Copy), as PowerPoint's Ctrl+C does.</summary>
+    Public Sub CopyShapes()
+        If _ppt.Presentations.Count = 0 Then Return
+        Dim sel = _ppt.ActiveWindow.Selection
+        If sel.Type = PowerPoint.PpSelectionType.ppSelectionShapes Then sel.ShapeRange.Copy()
     End Sub
 #End Region
 

@@ -33,6 +33,8 @@ Friend Class PresentationView
         Panel2.Controls.Add(_shapes)
         AddHandler _slides.SelectedIndexChanged, AddressOf SlidesSelected
         AddHandler _shapes.SelectedIndexChanged, AddressOf ShapesSelected
+        ' Ctrl+C on the shapes copies them, as on PowerPoint's slide; the host's text boxes keep their own Ctrl+C.
+        AddHandler _shapes.KeyDown, Sub(s, e) If e.KeyData = (Keys.Control Or Keys.C) Then Host.CopyShapes()
     End Sub
 
     Private Function Presentation() As PowerPoint.Presentation

@@ -1012,7 +1012,7 @@ Namespace Microsoft.Office.Interop.PowerPoint
             End Get
         End Property
 
-        Public Sub Copy() Implements Shape.Copy
+        Public Sub Copy() Implements ShapeRange.Copy, Shape.Copy
             Sitzung.Kopieren(Formen)
         End Sub
 

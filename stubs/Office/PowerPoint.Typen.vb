@@ -259,6 +259,7 @@ Namespace Microsoft.Office.Interop.PowerPoint
         ReadOnly Property Table As Table
         ReadOnly Property HasChart As MsoTriState
         ReadOnly Property Adjustments As Adjustments
+        Sub Copy()
         Sub Delete()
         Sub [Select](Optional Replace As MsoTriState = MsoTriState.msoTrue)
         Sub ZOrder(ZOrderCmd As MsoZOrderCmd)
