@@ -183,6 +183,8 @@ Friend Class PowerPointWindow
     Private Sub CloseProtected(sender As Object, e As EventArgs)
         If PowerPoint.Application.RaiseProtectedViewWindowBeforeClose() Then Return
         _ppt.CloseProtectedView()
+        ' The document window is active again: PowerPoint raises WindowActivate for it.
+        If _ppt.Presentations.Count > 0 Then _ppt.ActiveWindow.Activate()
         _closeProtected.Enabled = False
         RefreshAll()
     End Sub
