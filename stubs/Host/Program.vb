@@ -23,6 +23,9 @@ Friend Module Program
         Dim args = CType(AppDomain.CurrentDomain.GetData("args"), String())
         EinstellungenUebernehmen()
         System.Windows.Forms.Application.EnableVisualStyles()
+        ' As WinForms does on Windows, an exception in a form's handler (the add-in's too) is shown and the
+        ' program runs on; without a handler in this domain, where the forms run, Mono closes every window.
+        AddHandler System.Windows.Forms.Application.ThreadException, Sub(s, e) MessageBox.Show(e.Exception.ToString(), "Add-in-Fehler", MessageBoxButtons.OK, MessageBoxIcon.Warning)
         Dim ppt As New PowerPoint.Application
         Try
             If args.Length > 0 Then ppt.Presentations.Open(IO.Path.GetFullPath(args(0)))

@@ -156,9 +156,9 @@ Friend Class RibbonView
         HideEmptyGroups()
     End Sub
 
-    ''' <summary>A group none of whose controls is visible is not shown, as in Office.</summary>
+    ''' <summary>A group none of whose controls is visible is not shown, as in Office (one without its panel is left).</summary>
     Private Sub HideEmptyGroups()
-        For Each e In _entries.Where(Function(x) x.El.Name.LocalName = "group")
+        For Each e In _entries.Where(Function(x) x.El.Name.LocalName = "group" AndAlso x.Ctl.Controls.Count > 0)
             Dim flow = e.Ctl.Controls(0)
             Dim show = e.Shown AndAlso flow.Controls.Cast(Of Control).Any(Function(c) Not _hidden.Contains(c))
             e.Ctl.Visible = show
