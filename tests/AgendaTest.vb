@@ -347,7 +347,10 @@ Public Class AgendaTest
         BrasaVio.localSettings.Default.AgendaLinksOn = True
         BrasaVio.localSettings.Default.AgendaTextToFront = True
         Vier_Agendafolien(ribbon)
-        Dim dritte = PPT.ActivePresentation.Slides(4)
+        ' The links stay in the saved file.
+        Dim datei = IO.Path.Combine(IO.Path.GetTempPath(), "AgendaLinks.xml")
+        PPT.ActivePresentation.SaveAs(datei)
+        Dim dritte = PPT.Presentations.Open(datei).Slides(4)
         Dim absatz As Object = Agendatext(dritte).Paragraphs(2, -1)
         Assert.Equal("3", absatz.ActionSettings(PowerPoint.PpMouseActivation.ppMouseClick).Hyperlink.SubAddress)
         Assert.Equal("Titel 1", dritte.Shapes(1).Name)

@@ -702,7 +702,8 @@ Namespace Microsoft.Office.Interop.PowerPoint
 
         Private Function SchriftAttribute(s As Schrift, t As PptTheme) As Object()
             Return {New XAttribute("fontName", s.Name), New XAttribute("fontSize", Zahl(s.Groesse)), New XAttribute("bold", CInt(s.Fett)), New XAttribute("italic", CInt(s.Kursiv)),
-                    New XAttribute("underline", s.Unterstrich), FarbAttribute("color", s.Farbe, t), New XAttribute("language", CInt(s.Sprache)), New XAttribute("baseline", Zahl(s.Versatz))}
+                    New XAttribute("underline", s.Unterstrich), FarbAttribute("color", s.Farbe, t), New XAttribute("language", CInt(s.Sprache)), New XAttribute("baseline", Zahl(s.Versatz)),
+                    New XAttribute("action", s.Aktion(0)), New XAttribute("hyperlink", If(s.Unteradresse(0), ""))}
         End Function
 
         Private Function AbsatzAttribute(a As Absatz) As Object()
@@ -906,6 +907,7 @@ Namespace Microsoft.Office.Interop.PowerPoint
             If s.Unterstrich = -1 Then s.Unterstrich = 2
             FarbeLesen(s.Farbe, x, "color")
             s.Sprache = CType(Lies(x, "language", s.Sprache), MsoLanguageID) : s.Versatz = Lies(x, "baseline", s.Versatz)
+            s.Aktion(0) = CInt(Lies(x, "action", s.Aktion(0))) : s.Unteradresse(0) = LiesText(x, "hyperlink", s.Unteradresse(0))
         End Sub
 
         Private Sub AbsatzLesen(a As Absatz, x As XElement)
