@@ -157,7 +157,7 @@ Public Class DateiTest
         Assert.Single(gesehen)
         Assert.Equal("/tmp/i5/offen.pptx", PPT.ActivePresentation.FullName)
 
-        ' explorer.exe does not exist here: Process.Start fails into the job's own error message.
+        ' explorer.exe is not in the tests' folder (only in the host's): Process.Start fails into the job's own error message.
         gesehen = Meldung()
         ribbon.btn_explorer_click(Knopf("btn_explorer"))
         Assert.Equal({"Es ist keine Präsentation geöffnet."}, gesehen)
