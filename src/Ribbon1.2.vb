@@ -362,7 +362,7 @@ Fehler:
                         Dim designNr As Integer
                         For designNr = 1 To ppt.ActivePresentation.Designs.Count Step 1
                             Dim layoutNr As Integer
-                            For layoutNr = 1 To ppt.ActivePresentation.SlideMaster.CustomLayouts.Count
+                            For layoutNr = 1 To ppt.ActivePresentation.Designs(designNr).SlideMaster.CustomLayouts.Count
                                 On Error GoTo Weiter
 
                                 ppt.ActivePresentation.Designs(designNr).SlideMaster.CustomLayouts(layoutNr).Shapes("FC_Anonymizer").Delete()
@@ -383,7 +383,7 @@ Fehler:
                     Dim i As Integer
                     For i = 1 To ppt.ActivePresentation.Designs.Count Step 1
                         Dim b As Integer
-                        For b = 1 To ppt.ActivePresentation.SlideMaster.CustomLayouts.Count
+                        For b = 1 To ppt.ActivePresentation.Designs(i).SlideMaster.CustomLayouts.Count
                             neueform = ppt.ActivePresentation.Designs(i).SlideMaster.CustomLayouts(b).Shapes.AddShape(MsoAutoShapeType.msoShapeRectangle, 1, 1, ppt.ActivePresentation.SlideMaster.Width - 1, ppt.ActivePresentation.SlideMaster.Height - 1)
                             neueform.Fill.forecolor.RGB = VB.RGB(255, 255, 255)
                             neueform.line.visible = False

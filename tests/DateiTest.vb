@@ -21,6 +21,16 @@ Public Class DateiTest
         Return PPT.Presentations.Open(datei)
     End Function
 
+    ''' <summary>As Oeffnen, with a second master of only two layouts, which the last slide uses.</summary>
+    Private Function Zwei_Master(datei As String, ParamArray folien As String()) As PowerPoint.Presentation
+        Oeffnen(datei, folien).Close()
+        Dim x = XElement.Load(datei)
+        x.AddFirst(New XElement("Master"), New XElement("Master", New XAttribute("name", "Schmal"), New XElement("Layout", New XAttribute("name", "Titelfolie")), New XElement("Layout", New XAttribute("name", "Leer"))))
+        x.Elements("Slide").Last().SetAttributeValue("design", 2)
+        x.Save(datei)
+        Return PPT.Presentations.Open(datei)
+    End Function
+
     ''' <summary>Waits until Mono's file dialog has listed its folder (its listing thread must not outlive the dialog).</summary>
     Private Sub Gelistet(f As Form)
         Dim liste = f.Controls.OfType(Of ListView)().Single()
@@ -166,7 +176,8 @@ Public Class DateiTest
     <Fact>
     Public Sub Reisemodus_deckt_alle_Layouts_ab_und_wieder_auf()
         Dim ribbon = Starten()
-        Dim layouts = PPT.ActivePresentation.SlideMaster.CustomLayouts
+        Dim p = Zwei_Master("/tmp/i5/reise.pptx", "A", "B")
+        Dim layouts = Enumerable.Range(1, 2).SelectMany(Function(d) p.Designs(d).SlideMaster.CustomLayouts.Cast(Of PowerPoint.CustomLayout)).ToList()
 
         ribbon.btn_travel_click(Knopf("btn_travel"))
         Assert.Equal("an", PPT.ActivePresentation.Tags("FC_Anonymized"))
