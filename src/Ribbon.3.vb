@@ -105,7 +105,8 @@ Partial Public Class Ribbon
         For i = 1 To designcount
 
             On Error GoTo L1
-            ppt.ActivePresentation.SlideMaster.HeadersFooters.SlideNumber.Visible = Microsoft.Office.Core.MsoTriState.msoTrue
+            ppt.ActivePresentation.Designs(i).SlideMaster.HeadersFooters.SlideNumber.Visible = Microsoft.Office.Core.MsoTriState.msoTrue
+        Next i
 
             Dim slidecount As Integer = ppt.ActivePresentation.Slides.Count
             'für jede Folie eine Schleife durchlaufen
@@ -137,8 +138,6 @@ Partial Public Class Ribbon
                 Next ii2
 
             Next ii
-
-        Next i
 
         ' Setting the tag marks the presentation as done, so the next call takes the
         ' realign-and-exit branch above.

@@ -212,11 +212,12 @@ Public Class DateiTest
     <Fact>
     Public Sub Seitenzahlen_mit_Gesamtzahl_auch_nach_neuer_Folie()
         Dim ribbon = Starten()
-        Dim p = Oeffnen("/tmp/i5/nummern.pptx", "A", "B")
+        Dim p = Zwei_Master("/tmp/i5/nummern.pptx", "A", "B")
         Dim nummern = Function() p.Slides.Cast(Of PowerPoint.Slide).Select(Function(f) f.Shapes.Cast(Of PowerPoint.Shape).Single(Function(s) s.Name.StartsWith("Foliennummernplatzhalter")).TextFrame.TextRange.Text)
 
         ribbon.btn_Seitenzahlen_anzeigen(Knopf("btn_Seitenzahlen_anzeigen"))
         Assert.Equal({"1 / 2", "2 / 2"}, nummern())
+        Assert.All({1, 2}, Sub(d) Assert.Equal(Microsoft.Office.Core.MsoTriState.msoTrue, p.Designs(d).SlideMaster.HeadersFooters.SlideNumber.Visible))
         Assert.Equal("an", p.Tags("FC_totalnumber"))
 
         ' A new slide: selecting it raises SlideSelectionChanged, whose handler refreshes the totals.
