@@ -40,6 +40,18 @@ Public Class LizenzTest
     End Sub
 
     <Fact>
+    Public Sub Info_mit_gueltiger_Lizenz_im_Optionsmenue()
+        Dim ribbon = Starten()
+        Dim xml = XDocument.Parse(ribbon.GetCustomUI("Microsoft.PowerPoint.Presentation"))
+        Dim menue = xml.Descendants().Single(Function(e) CStr(e.Attribute("id")) = "mnu_Settings")
+        Dim info = menue.Elements().Single(Function(e) CStr(e.Attribute("onAction")) = "btn_info_click")
+
+        Assert.False(ribbon.getvisible(Knopf("grp_Ablauf")))
+        Assert.True(ribbon.getvisible(Knopf(CStr(menue.Parent.Attribute("id")))))
+        Assert.Equal("Info", ribbon.getlabel(Knopf(CStr(info.Attribute("id")))))
+    End Sub
+
+    <Fact>
     Public Sub Testversion_aktivieren_schreibt_check_sys_und_setzt_den_Schluessel()
         Dim ribbon = Starten("")
         Dim check = Environ("APPDATA") & "/check.sys"
