@@ -337,8 +337,8 @@ Public Class AgendaTest
 
         Assert.Equal({"", "1", "2", "", "3", ""}, Agendanummern())
         Assert.Equal({1, 2, 3, 3, 4, 4}, p.Slides.Cast(Of PowerPoint.Slide)().Select(Function(s) s.sectionIndex))
-        Assert.Equal(3, Agendatext(p.Slides(5)).Paragraphs(-1).Count)
-        Assert.Equal("Fazit", Agendatext(p.Slides(5)).Paragraphs(3, -1).Text)
+        ' Each agenda slide lists exactly the section names, no old item merged into one.
+        Assert.All({2, 3, 5}, Sub(n) Assert.Equal("Einführung" & vbCr & "Analyse" & vbCr & "Fazit", Agendatext(p.Slides(n)).Text))
     End Sub
 
     <Fact>
