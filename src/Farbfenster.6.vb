@@ -121,10 +121,10 @@ Partial Public Class Farbfenster
         Dim file As String
         If dialog.FileName <> "" Then
             file = dialog.FileName
-            ' The split is at the last backslash. For C:\a\b.fcs the length is 10 and InStrRev
-            ' gives 5.
-            Dim filename As String = Globals.ThisAddIn.myright(file, file.Length - InStrRev(file, "\"))
-            file = Globals.ThisAddIn.myleft(file, InStrRev(file, "\"))
+            ' The split is at the last backslash or slash. For C:\a\b.fcs the length is 10 and
+            ' InStrRev gives 5.
+            Dim filename As String = Globals.ThisAddIn.myright(file, file.Length - InStrRev(file.Replace("/", "\"), "\"))
+            file = Globals.ThisAddIn.myleft(file, InStrRev(file.Replace("/", "\"), "\"))
             ' The sync target is set before loading, so customsettings_laden runs with this path.
             localSettings.Default.Synczielpfad = Environ("APPDATA") & "\BrasaVio\"
             Globals.ThisAddIn.customsettings_laden(file & filename)

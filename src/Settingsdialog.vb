@@ -232,8 +232,8 @@ Public Class Settingsdialog
             ' Example: for C:\sync\cd.fcs, InStrRev returns 8, so myright gets 6 and myleft gets
             ' 8, which keeps the trailing backslash in the path part. Load joins Syncpfad and
             ' Syncfilename with no separator, so that backslash has to stay.
-            erg = Globals.ThisAddIn.myright(Dateiname, Dateiname.Length - InStrRev(Dateiname, "\"))
-            erg2 = Globals.ThisAddIn.myleft(Dateiname, InStrRev(Dateiname, "\"))
+            erg = Globals.ThisAddIn.myright(Dateiname, Dateiname.Length - InStrRev(Dateiname.Replace("/", "\"), "\"))
+            erg2 = Globals.ThisAddIn.myleft(Dateiname, InStrRev(Dateiname.Replace("/", "\"), "\"))
             localSettings.Default.Syncfilename = erg
             Me.tbx_Syncpfad.Text = Dateiname
             localSettings.Default.Syncpfad = erg2
@@ -282,8 +282,8 @@ Public Class Settingsdialog
             Dim erg As String
             Dim erg2 As String
             Dateiname = syncfile.FileName
-            erg = Globals.ThisAddIn.myright(Dateiname, Dateiname.Length - InStrRev(Dateiname, "\"))
-            erg2 = Globals.ThisAddIn.myleft(Dateiname, InStrRev(Dateiname, "\"))
+            erg = Globals.ThisAddIn.myright(Dateiname, Dateiname.Length - InStrRev(Dateiname.Replace("/", "\"), "\"))
+            erg2 = Globals.ThisAddIn.myleft(Dateiname, InStrRev(Dateiname.Replace("/", "\"), "\"))
             localSettings.Default.Syncfilename = erg
             Me.tbx_Syncpfad.Text = Dateiname
             localSettings.Default.Syncpfad = erg2

@@ -16,16 +16,16 @@ Partial Public Class ThisAddIn
         '-Ermitteln des Filenames 1. ohne Pfad (und Endung??)
         Dim Syn_file As String
         ' Example: for "C:\a\b.fcs" the last "\" is at position 5, so Syn_file is Right(file, 10 -
-        ' 5) = "b.fcs". Without any "\", InStrRev returns 0 and the whole string is taken as the
-        ' name.
-        Syn_file = Globals.ThisAddIn.myright(file, file.Length - InStrRev(file, "\"))
+        ' 5) = "b.fcs". A "/" counts as "\". Without either, InStrRev returns 0 and the whole
+        ' string is taken as the name.
+        Syn_file = Globals.ThisAddIn.myright(file, file.Length - InStrRev(file.Replace("/", "\"), "\"))
         globalSettings.Default.Syncfilename = Syn_file
 
 
         '-Ermitteln des Dateipfades 2. OV
         Dim Syn_pfad As String
-        ' Syn_pfad keeps the trailing "\", e.g. "C:\a\". It is empty when file has no "\".
-        Syn_pfad = Globals.ThisAddIn.myleft(file, InStrRev(file, "\"))
+        ' Syn_pfad keeps the trailing "\", e.g. "C:\a\". It is empty when file has no "\" or "/".
+        Syn_pfad = Globals.ThisAddIn.myleft(file, InStrRev(file.Replace("/", "\"), "\"))
         globalSettings.Default.Syncpfad = Syn_pfad
 
         '-direkt anlegen des Ordners
@@ -232,8 +232,8 @@ Partial Public Class ThisAddIn
             pfad_smartsync = globalSettings.Default.Item(Settings_pfade_List(i12)).ToString
             ' Example: "C:\img\a.png" gives filename_smartsync "a.png" and pfad_settings
             ' "C:\img\".
-            filename_smartsync = Microsoft.VisualBasic.Right(pfad_smartsync, pfad_smartsync.Length - InStrRev(pfad_smartsync, "\"))
-            pfad_settings = Microsoft.VisualBasic.Left(pfad_smartsync, InStrRev(pfad_smartsync, "\"))
+            filename_smartsync = Microsoft.VisualBasic.Right(pfad_smartsync, pfad_smartsync.Length - InStrRev(pfad_smartsync.Replace("/", "\"), "\"))
+            pfad_settings = Microsoft.VisualBasic.Left(pfad_smartsync, InStrRev(pfad_smartsync.Replace("/", "\"), "\"))
             ' Both branches build the same folder. With Syn_pfad "C:\a\" and Syn_file "b.fcs" it
             ' is "C:\a\bFiles\". Syn_file must contain a ".", otherwise Left gets a length of -1
             ' and throws.
@@ -357,13 +357,13 @@ Partial Public Class ThisAddIn
         End If
         '-Ermitteln des Filenames 1. ohne Pfad (und Endung??)
         Dim Syn_file As String
-        Syn_file = Globals.ThisAddIn.myright(file, file.Length - InStrRev(file, "\"))
+        Syn_file = Globals.ThisAddIn.myright(file, file.Length - InStrRev(file.Replace("/", "\"), "\"))
         customSettings.Default.Syncfilename = Syn_file
 
 
         '-Ermitteln des Dateipfades 2. OV
         Dim Syn_pfad As String
-        Syn_pfad = Globals.ThisAddIn.myleft(file, InStrRev(file, "\"))
+        Syn_pfad = Globals.ThisAddIn.myleft(file, InStrRev(file.Replace("/", "\"), "\"))
         '-direkt anlegen des Ordners
         If Not System.IO.Directory.Exists(Syn_pfad) Then
             System.IO.Directory.CreateDirectory(Syn_pfad)
@@ -557,8 +557,8 @@ Partial Public Class ThisAddIn
         Dim Ordnerstrukturname As String
         For i12 = 1 To 17
             pfad_smartsync = customSettings.Default.Item(Settings_pfade_List(i12)).ToString 'und customsettings auslesen
-            filename_smartsync = Microsoft.VisualBasic.Right(pfad_smartsync, pfad_smartsync.Length - InStrRev(pfad_smartsync, "\"))
-            pfad_settings = Microsoft.VisualBasic.Left(pfad_smartsync, InStrRev(pfad_smartsync, "\"))
+            filename_smartsync = Microsoft.VisualBasic.Right(pfad_smartsync, pfad_smartsync.Length - InStrRev(pfad_smartsync.Replace("/", "\"), "\"))
+            pfad_settings = Microsoft.VisualBasic.Left(pfad_smartsync, InStrRev(pfad_smartsync.Replace("/", "\"), "\"))
             ' Folder example as above: Syn_pfad "C:\a\" and Syn_file "b.fcs" give "C:\a\bFiles\".
             If Microsoft.VisualBasic.Right(Syn_pfad, 1) = "\" Then
                 Ordnerstrukturname = Syn_pfad & Microsoft.VisualBasic.Left(Syn_file, InStrRev(Syn_file, ".") - 1) & "Files\"
@@ -1010,8 +1010,8 @@ Partial Public Class ThisAddIn
             ' now holds the path read from the file.
             For i12 = 1 To 17
                 pfad_smartsync = globalSettings.Default.Item(Settings_pfade_List(i12)).ToString 'Filename und Pfad für Settings aus Smartsync auslesen
-                filename_smartsync = Microsoft.VisualBasic.Right(pfad_smartsync, pfad_smartsync.Length - InStrRev(pfad_smartsync, "\"))
-                pfad_settings = Microsoft.VisualBasic.Left(pfad_smartsync, InStrRev(pfad_smartsync, "\"))
+                filename_smartsync = Microsoft.VisualBasic.Right(pfad_smartsync, pfad_smartsync.Length - InStrRev(pfad_smartsync.Replace("/", "\"), "\"))
+                pfad_settings = Microsoft.VisualBasic.Left(pfad_smartsync, InStrRev(pfad_smartsync.Replace("/", "\"), "\"))
                 Ordnerstrukturname = Synczielfolder
                 ' "leer" and "" keep the value just loaded, and nothing is copied.
                 If (pfad_smartsync = "leer") Then
@@ -1072,13 +1072,13 @@ Partial Public Class ThisAddIn
         '-Ermitteln des Filenames 1. ohne Pfad (und Endung??)
         Dim Syn_file As String
         ' Example: "C:\a\b.fcs" gives Syn_file "b.fcs" and Syn_pfad "C:\a\".
-        Syn_file = Globals.ThisAddIn.myright(file, file.Length - InStrRev(file, "\"))
+        Syn_file = Globals.ThisAddIn.myright(file, file.Length - InStrRev(file.Replace("/", "\"), "\"))
         customSettings.Default.Syncfilename = Syn_file
 
 
         '-Ermitteln des Dateipfades 2. ohne Datei
         Dim Syn_pfad As String
-        Syn_pfad = Globals.ThisAddIn.myleft(file, InStrRev(file, "\"))
+        Syn_pfad = Globals.ThisAddIn.myleft(file, InStrRev(file.Replace("/", "\"), "\"))
         customSettings.Default.Syncpfad = Syn_pfad
 
         'Änderung Synczielpfad
@@ -1406,8 +1406,8 @@ Partial Public Class ThisAddIn
             ' globalsettings_laden.
             For i12 = 1 To 17
                 pfad_smartsync = customSettings.Default.Item(Settings_pfade_List(i12)).ToString
-                filename_smartsync = Microsoft.VisualBasic.Right(pfad_smartsync, pfad_smartsync.Length - InStrRev(pfad_smartsync, "\"))
-                pfad_settings = Microsoft.VisualBasic.Left(pfad_smartsync, InStrRev(pfad_smartsync, "\"))
+                filename_smartsync = Microsoft.VisualBasic.Right(pfad_smartsync, pfad_smartsync.Length - InStrRev(pfad_smartsync.Replace("/", "\"), "\"))
+                pfad_settings = Microsoft.VisualBasic.Left(pfad_smartsync, InStrRev(pfad_smartsync.Replace("/", "\"), "\"))
                 ' Every path setting is copied into the one Files folder of this settings file.
                 Ordnerstrukturname = Synczielfolder 'jedoch Ordnerstruktur von settings für alle einstellungen
                 If (pfad_smartsync = "leer") Then
@@ -1487,8 +1487,8 @@ Partial Public Class ThisAddIn
                 Dim Filename As String
                 Dim Zielpfad As String
                 Filename_Inclfilepath = Syncziel & eonsettingsname
-                Filename = Globals.ThisAddIn.myright(Filename_Inclfilepath, Filename_Inclfilepath.Length - InStrRev(Filename_Inclfilepath, "\"))
-                Zielpfad = Globals.ThisAddIn.myleft(Filename_Inclfilepath, InStrRev(Filename_Inclfilepath, "\"))
+                Filename = Globals.ThisAddIn.myright(Filename_Inclfilepath, Filename_Inclfilepath.Length - InStrRev(Filename_Inclfilepath.Replace("/", "\"), "\"))
+                Zielpfad = Globals.ThisAddIn.myleft(Filename_Inclfilepath, InStrRev(Filename_Inclfilepath.Replace("/", "\"), "\"))
 
                 ' Deleting first ensures no bytes of an older, longer file remain after the binary
                 ' write.
@@ -1550,8 +1550,8 @@ Partial Public Class ThisAddIn
                 ' TempOrdner must end with "\", because the file name is appended without a
                 ' separator.
                 Filename_Inclfilepath = globalSettings.Default.TempOrdner & essaisettingsname
-                Filename = Globals.ThisAddIn.myright(Filename_Inclfilepath, Filename_Inclfilepath.Length - InStrRev(Filename_Inclfilepath, "\"))
-                Zielpfad = Globals.ThisAddIn.myleft(Filename_Inclfilepath, InStrRev(Filename_Inclfilepath, "\"))
+                Filename = Globals.ThisAddIn.myright(Filename_Inclfilepath, Filename_Inclfilepath.Length - InStrRev(Filename_Inclfilepath.Replace("/", "\"), "\"))
+                Zielpfad = Globals.ThisAddIn.myleft(Filename_Inclfilepath, InStrRev(Filename_Inclfilepath.Replace("/", "\"), "\"))
 
                 If (IO.File.Exists(Filename_Inclfilepath)) Then
                     IO.File.Delete(Filename_Inclfilepath)

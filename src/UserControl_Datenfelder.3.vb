@@ -43,14 +43,14 @@ Partial Public Class UserControl_Datenfelder
         datei_path = FC_Exceldatei_mitPfad
 
         Dim var_path As String
-        ' Path and name are split at the last backslash. Example: "C:\Daten\Quelle.xlsx" gives
-        ' "C:\Daten\" and "Quelle.xlsx", so the owner file is "C:\Daten\~$Quelle.xlsx". Without a
-        ' backslash the folder is empty and the name is the whole string.
-        var_path = Microsoft.VisualBasic.Strings.Left(datei_path, InStrRev(datei_path, "\"))
+        ' Path and name are split at the last backslash or slash. Example: "C:\Daten\Quelle.xlsx"
+        ' gives "C:\Daten\" and "Quelle.xlsx", so the owner file is "C:\Daten\~$Quelle.xlsx".
+        ' Without either the folder is empty and the name is the whole string.
+        var_path = Microsoft.VisualBasic.Strings.Left(datei_path, InStrRev(datei_path.Replace("/", "\"), "\"))
 
         Dim datei_name As String
 
-        datei_name = Microsoft.VisualBasic.Strings.Right(datei_path, Len(datei_path) - InStrRev(datei_path, "\"))
+        datei_name = Microsoft.VisualBasic.Strings.Right(datei_path, Len(datei_path) - InStrRev(datei_path.Replace("/", "\"), "\"))
 
         Dim var_name As String
         var_name = var_path & "~$" & datei_name

@@ -100,7 +100,7 @@ Public Class EinstellungenTest
         ribbon.btn_Settings_click(Knopf("btn_Settings"))
 
         Dim ziel = Environ("APPDATA") & "\BrasaVio\"
-        Assert.Equal(Win(Environ("APPDATA") & "/sync/"), BrasaVio.localSettings.Default.Syncpfad)
+        Assert.Equal(Environ("APPDATA") & "/sync/", BrasaVio.localSettings.Default.Syncpfad)
         Assert.Equal("Probe.fcs", BrasaVio.localSettings.Default.Syncfilename)
         Assert.True(IO.File.Exists(ziel & "Probe.fcs"))
         Dim g = BrasaVio.globalSettings.Default
@@ -165,8 +165,8 @@ Public Class EinstellungenTest
         Assert.Contains("Einstellungen gespeichert!", meldungen(1))
         Dim export = XDocument.Load(ordner & "cd.fcs").Root
         Assert.Equal("Export", export.Element("Customer_ID").Value)
-        Assert.Equal(Win(ordner & "cdFiles\logo.png"), export.Element("Customer_logo").Value)
         Assert.True(IO.File.Exists(ordner & "cdFiles/logo.png"))
+        Assert.Equal("png", IO.File.ReadAllText(export.Element("Customer_logo").Value))
         Assert.Contains("Auslieferungsstandard", frage.Single())
         Assert.Equal("Firma", BrasaVio.globalSettings.Default.Customer_ID)
     End Sub
@@ -225,7 +225,7 @@ Public Class EinstellungenTest
                           New XElement("Customer_logo", Win(pfad & "logo.png")),
                           New XElement("color_CD_shape1", "Color [A=255, R=10, G=20, B=30]"),
                           New XElement("library_flex_exists", "True")).Save(pfad & name & ".fcs")
-        Return Win(pfad & name & ".fcs")
+        Return pfad & name & ".fcs"
     End Function
 
 End Class

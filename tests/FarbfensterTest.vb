@@ -151,7 +151,7 @@ Public Class FarbfensterTest
         IO.File.WriteAllText(datei, "<Einstellungen><color_CD_shape1>Color [A=255, R=10, G=20, B=30]</color_CD_shape1></Einstellungen>")
         pane.TabControl1.SelectedTab = pane.Custom
         Antworten(Sub(f)
-                      f.Controls.OfType(Of ComboBox).First(Function(c) c.Text = "").Text = datei.Replace("/", "\")
+                      f.Controls.OfType(Of ComboBox).First(Function(c) c.Text = "").Text = datei
                       Druecken(f, "Open")
                   End Sub)
 

@@ -254,11 +254,11 @@ Public MustInherit Class Issue4Dialoge
     End Sub
 
     ''' <summary>
-    ''' Types the path into a file dialog the way a Windows user would (backslashes, which
-    ''' MONO_IOMAP maps) and presses Open or Save.
+    ''' Picks the path in a file dialog as a user does here (Mono's dialogs give it with "/") and
+    ''' presses Open or Save.
     ''' </summary>
     Protected Shared Sub Datei(f As Form, pfad As String)
-        f.Controls.OfType(Of ComboBox)().First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = Win(pfad)
+        f.Controls.OfType(Of ComboBox)().First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = pfad
         f.Controls.OfType(Of Button)().First(Function(b) b.Text = "Open" OrElse b.Text = "Save").PerformClick()
     End Sub
 
