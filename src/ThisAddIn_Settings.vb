@@ -1464,7 +1464,8 @@ Partial Public Class ThisAddIn
         End If
         ' The flag is set True and saved before loading, so a failure later in the routine does
         ' not make the preset run again on the next call.
-        If localSettings.Default.CorporatePreSet_initally_loaded = False Then
+        ' Without a preset ("") the Autosync branch below runs.
+        If localSettings.Default.CorporatePreSet_initally_loaded = False And CorporatePreSet <> "" Then
             ' CorporatePreSet is compared as an exact string. Any other value does nothing here
             ' and leaves the flag False.
             If CorporatePreSet = "ALVAVEL" Then

@@ -114,8 +114,7 @@ Public Class EinstellungenTest
     <Fact>
     Public Sub Autosync_und_Custom_Settings_laden()
         Starten()
-        ' Autosync is reached once the first-run preset step is done (no preset in this build).
-        BrasaVio.localSettings.Default.CorporatePreSet_initally_loaded = True
+        ' No preset in this build: Autosync alone makes autosync load the sync file.
         BrasaVio.localSettings.Default.Autosync = True
         Dim gesehen = Dialog()
         AddIn.autosync()
