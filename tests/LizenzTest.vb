@@ -262,7 +262,7 @@ Public MustInherit Class Issue4Dialoge
         f.Controls.OfType(Of Button)().First(Function(b) b.Text = "Open" OrElse b.Text = "Save").PerformClick()
     End Sub
 
-    ''' <summary>The path with backslashes, as the add-in builds and splits its paths.</summary>
+    ''' <summary>The path with backslashes, as the add-in builds its paths.</summary>
     Protected Shared Function Win(pfad As String) As String
         Return pfad.Replace("/", "\")
     End Function
