@@ -314,10 +314,6 @@ Partial Public Class FarbSwitch
     ' Starten der Farbänderungen
     '***********************************************************************************
     Private Sub btn_OK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_OK.Click
-        ' laufindex is a field, so it must be reset on every OK click. Otherwise a second run
-        ' would start past the first shape.
-        laufindex = 1
-
         ' Umsetzung der Farbwahl in Variable auf der Startseiter für den dialog
         FarbwahlSortierung()
 
@@ -328,72 +324,7 @@ Partial Public Class FarbSwitch
 
         If nur_diese_Foie = True Then
 
-            ' The loop uses For Each only to run once per shape. The shape itself is reached
-            ' through laufindex, which starts at 1 because Shapes is 1-based, so laufindex must go
-            ' up by exactly one on every pass.
-            For Each oShape In (PPT.ActiveWindow.Selection.SlideRange.Shapes)
-
-                ' Select(True) replaces the selection with this one shape. The type tests below
-                ' read ShapeRange(1), and that is this shape only because of this call. Once the
-                ' loop ends, the last shape on the slide stays selected.
-                PPT.ActiveWindow.Selection.SlideRange.Shapes(laufindex).Select(True)
-                '+++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++
-                ' LINIEN UND CONNECTOR ++++ CONNECTOR ++++++++++++++++++++++++++++++++++++++++++++++++++++
-                If PPT.ActiveWindow.Selection.ShapeRange(1).Type = Microsoft.Office.Core.MsoShapeType.msoLine Or PPT.ActiveWindow.Selection.ShapeRange(1).Connector = MsoTriState.msoTrue Then
-                    ' Connectors are AutoShapes too, so they must be caught in this first branch.
-                    ' The next branch also rules out connectors, so a connector never gets shape
-                    ' colouring even if the branches are reordered.
-                    linienfarbe()
-                    '+++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++
-                    ' SHAPES , FREEFORM, LINIEN , TEXTFELDER ++++++++++++++++++++++++++++++++++++++++++++++++
-                ElseIf (PPT.ActiveWindow.Selection.SlideRange.Shapes(laufindex).Type = Microsoft.Office.Core.MsoShapeType.msoAutoShape _
-                    And Not PPT.ActiveWindow.Selection.SlideRange.Shapes(laufindex).Connector = MsoTriState.msoTrue) Or PPT.ActiveWindow.Selection.SlideRange.Shapes(laufindex).Type = Microsoft.Office.Core.MsoShapeType.msoFreeform _
-                    Or PPT.ActiveWindow.Selection.SlideRange.Shapes(laufindex).Type = Microsoft.Office.Core.MsoShapeType.msoTextBox Or PPT.ActiveWindow.Selection.SlideRange.Shapes(laufindex).Type = Microsoft.Office.Core.MsoShapeType.msoPlaceholder Then
-                    ' This test reads Shapes(laufindex) while the others read ShapeRange(1). Both
-                    ' are the same shape only because of the Select above. And binds tighter than
-                    ' Or, and neither short-circuits, so every Type and Connector property here is
-                    ' read on each pass.
-                    shapefarbe()
-
-                    '+++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++
-                    ' GRUPPEN +++++++++ GRUPPEN +++++++++++++++++++++++++++++++++++++++++++++++++++++++++++
-                ElseIf PPT.ActiveWindow.Selection.ShapeRange(1).Type = Microsoft.Office.Core.MsoShapeType.msoGroup Then
-                    ' Only the group shape itself is tested here. The shapes inside the group are
-                    ' not visited by this loop.
-                    gruppenfarbe()
-
-                    '+++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++
-                    ' TABELLEN ++++++++++ TABELLEN +++++++++++++++++++++++++++++++++++++++++++++++++++++++++
-                ElseIf PPT.ActiveWindow.Selection.ShapeRange(1).Type = Microsoft.Office.Core.MsoShapeType.msoTable Then
-
-                    'erste Zeile  muss "von Hand" formatiert werden, da diese in Powerpoint vom weiteren
-                    'Styl ausgenommen ist
-                    PPT.ActiveWindow.Selection.ShapeRange.Table.ApplyStyle("5C22544A-7EE6-4342-B048-85BDC9FD1C3A", False)
-
-                    For tabspalte As Integer = 1 To PPT.ActiveWindow.Selection.ShapeRange(1).Table.Columns.Count
-                        For tabzeile As Integer = 1 To PPT.ActiveWindow.Selection.ShapeRange(1).Table.Rows.Count
-                        Next tabzeile
-                    Next tabspalte
-                    '+++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++
-                    ' DIAGRAMME ++++++ DIAGRAMME ++++++++++++++++++++++++++++++++++++++++++++++++++++++++++
-                ElseIf PPT.ActiveWindow.Selection.ShapeRange(1).Type = Microsoft.Office.Core.MsoShapeType.msoChart Then
-
-                    ' Charts are matched by shape type msoChart alone.
-                    diagrammfarbe()
-
-                    '+++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++
-                    ' SMARTART-GRAFIKEN ++SMARTART-GRAFIKEN +++++++++++++++++++++++++++++++++++++++++++++++
-                ElseIf PPT.ActiveWindow.Selection.ShapeRange(1).Type = Microsoft.Office.Core.MsoShapeType.msoSmartArt Then
-                    ' SmartArt is matched by shape type msoSmartArt alone. Shape types that no
-                    ' branch matches are passed over without change.
-                    smartArtFarbe()
-
-                End If
-                ' This runs for every shape, including pictures and other types that no branch
-                ' handles. Skipping it for an unhandled shape would pair every later index with
-                ' the wrong shape.
-                laufindex = laufindex + 1
-            Next
+            Folie_umfaerben()
 
             ' Exit Sub after Close keeps the whole-presentation code below from running in
             ' single-slide mode.
@@ -405,14 +336,91 @@ Partial Public Class FarbSwitch
         'Bearbeitung auf allen Folien der Präsentation
         '------------------------------------------------------------------------------------------------------
         For Each oSlide As Object In (PPT.ActivePresentation.Slides)
+            oSlide.Select()
+            Folie_umfaerben()
         Next
-        MsgBox("geht noch nicht")
 
         ' ganzePraese
         PPT.ActivePresentation.Slides(aktuell).Select()
 
         Me.Close()
 
+    End Sub
+
+    '**********************************************************************************
+    ' Farbänderungen auf der ausgewählten Folie
+    '***********************************************************************************
+    Private Sub Folie_umfaerben()
+        ' laufindex is a field, so it must be reset for every slide. Otherwise a second slide
+        ' would start past the first shape.
+        laufindex = 1
+
+        ' The loop uses For Each only to run once per shape. The shape itself is reached
+        ' through laufindex, which starts at 1 because Shapes is 1-based, so laufindex must go
+        ' up by exactly one on every pass.
+        For Each oShape In (PPT.ActiveWindow.Selection.SlideRange.Shapes)
+
+            ' Select(True) replaces the selection with this one shape. The type tests below
+            ' read ShapeRange(1), and that is this shape only because of this call. Once the
+            ' loop ends, the last shape on the slide stays selected.
+            PPT.ActiveWindow.Selection.SlideRange.Shapes(laufindex).Select(True)
+            '+++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++
+            ' LINIEN UND CONNECTOR ++++ CONNECTOR ++++++++++++++++++++++++++++++++++++++++++++++++++++
+            If PPT.ActiveWindow.Selection.ShapeRange(1).Type = Microsoft.Office.Core.MsoShapeType.msoLine Or PPT.ActiveWindow.Selection.ShapeRange(1).Connector = MsoTriState.msoTrue Then
+                ' Connectors are AutoShapes too, so they must be caught in this first branch.
+                ' The next branch also rules out connectors, so a connector never gets shape
+                ' colouring even if the branches are reordered.
+                linienfarbe()
+                '+++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++
+                ' SHAPES , FREEFORM, LINIEN , TEXTFELDER ++++++++++++++++++++++++++++++++++++++++++++++++
+            ElseIf (PPT.ActiveWindow.Selection.SlideRange.Shapes(laufindex).Type = Microsoft.Office.Core.MsoShapeType.msoAutoShape _
+                And Not PPT.ActiveWindow.Selection.SlideRange.Shapes(laufindex).Connector = MsoTriState.msoTrue) Or PPT.ActiveWindow.Selection.SlideRange.Shapes(laufindex).Type = Microsoft.Office.Core.MsoShapeType.msoFreeform _
+                Or PPT.ActiveWindow.Selection.SlideRange.Shapes(laufindex).Type = Microsoft.Office.Core.MsoShapeType.msoTextBox Or PPT.ActiveWindow.Selection.SlideRange.Shapes(laufindex).Type = Microsoft.Office.Core.MsoShapeType.msoPlaceholder Then
+                ' This test reads Shapes(laufindex) while the others read ShapeRange(1). Both
+                ' are the same shape only because of the Select above. And binds tighter than
+                ' Or, and neither short-circuits, so every Type and Connector property here is
+                ' read on each pass.
+                shapefarbe()
+
+                '+++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++
+                ' GRUPPEN +++++++++ GRUPPEN +++++++++++++++++++++++++++++++++++++++++++++++++++++++++++
+            ElseIf PPT.ActiveWindow.Selection.ShapeRange(1).Type = Microsoft.Office.Core.MsoShapeType.msoGroup Then
+                ' Only the group shape itself is tested here. The shapes inside the group are
+                ' not visited by this loop.
+                gruppenfarbe()
+
+                '+++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++
+                ' TABELLEN ++++++++++ TABELLEN +++++++++++++++++++++++++++++++++++++++++++++++++++++++++
+            ElseIf PPT.ActiveWindow.Selection.ShapeRange(1).Type = Microsoft.Office.Core.MsoShapeType.msoTable Then
+
+                'erste Zeile  muss "von Hand" formatiert werden, da diese in Powerpoint vom weiteren
+                'Styl ausgenommen ist
+                PPT.ActiveWindow.Selection.ShapeRange.Table.ApplyStyle("5C22544A-7EE6-4342-B048-85BDC9FD1C3A", False)
+
+                For tabspalte As Integer = 1 To PPT.ActiveWindow.Selection.ShapeRange(1).Table.Columns.Count
+                    For tabzeile As Integer = 1 To PPT.ActiveWindow.Selection.ShapeRange(1).Table.Rows.Count
+                    Next tabzeile
+                Next tabspalte
+                '+++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++
+                ' DIAGRAMME ++++++ DIAGRAMME ++++++++++++++++++++++++++++++++++++++++++++++++++++++++++
+            ElseIf PPT.ActiveWindow.Selection.ShapeRange(1).Type = Microsoft.Office.Core.MsoShapeType.msoChart Then
+
+                ' Charts are matched by shape type msoChart alone.
+                diagrammfarbe()
+
+                '+++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++
+                ' SMARTART-GRAFIKEN ++SMARTART-GRAFIKEN +++++++++++++++++++++++++++++++++++++++++++++++
+            ElseIf PPT.ActiveWindow.Selection.ShapeRange(1).Type = Microsoft.Office.Core.MsoShapeType.msoSmartArt Then
+                ' SmartArt is matched by shape type msoSmartArt alone. Shape types that no
+                ' branch matches are passed over without change.
+                smartArtFarbe()
+
+            End If
+            ' This runs for every shape, including pictures and other types that no branch
+            ' handles. Skipping it for an unhandled shape would pair every later index with
+            ' the wrong shape.
+            laufindex = laufindex + 1
+        Next
     End Sub
 
 End Class

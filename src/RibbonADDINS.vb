@@ -184,8 +184,8 @@ agenda_aufbauen:
                             ' The loop bound can exceed the needed count. This guard limits
                             ' writing to the computed number of items.
                             If zaehler1 <= (zaehler4 - first_slide_index_of_existing_agendapoints_in_the_selected_bereich + 1) Then
-                                'von Punkt zaehler1 bis zum Textende ersetzen: ein einzelner Absatz verlöre seine Absatzmarke, der nächste alte Punkt hinge am Namen
-                                ppt.ActivePresentation.Slides(i).Shapes(zaehler2).TextFrame.TextRange.Paragraphs(zaehler1, zaehler_anzahl_agendapunkte_in_dieser_folie).Text = ppt.ActivePresentation.SectionProperties.Name(Math.Max(zaehler1 + first_slide_index_of_existing_agendapoints_in_the_selected_bereich - 1, 1))
+                                'nur den Text von Punkt zaehler1 ersetzen (Absatzmarke und Format bleiben); der letzte Name ersetzt zugleich die übrigen alten Punkte
+                                If zaehler1 < anzahl_alte_agendapunkte Then ppt.ActivePresentation.Slides(i).Shapes(zaehler2).TextFrame.TextRange.Paragraphs(zaehler1, -1).TrimText.Text = ppt.ActivePresentation.SectionProperties.Name(Math.Max(zaehler1 + first_slide_index_of_existing_agendapoints_in_the_selected_bereich - 1, 1)) Else ppt.ActivePresentation.Slides(i).Shapes(zaehler2).TextFrame.TextRange.Paragraphs(zaehler1, zaehler_anzahl_agendapunkte_in_dieser_folie).Text = ppt.ActivePresentation.SectionProperties.Name(Math.Max(zaehler1 + first_slide_index_of_existing_agendapoints_in_the_selected_bereich - 1, 1))
                             End If
                             ' A paragraph break is added after every item but the last, so the
                             ' text ends without a trailing empty paragraph.

@@ -324,6 +324,7 @@ Public Class AgendaTest
         Dim p = PPT.ActivePresentation
         Dialoge(Werksvorlage(0))
         ribbon.btn_agenda_click(Knopf("btn_agenda"))
+        Agendatext(p.Slides(2)).Paragraphs(1, -1).Font.Color.RGB = 255
         p.Slides(1).Copy()
         p.Slides.Paste(3)
         p.Slides.Paste(4)
@@ -337,8 +338,14 @@ Public Class AgendaTest
 
         Assert.Equal({"", "1", "2", "", "3", ""}, Agendanummern())
         Assert.Equal({1, 2, 3, 3, 4, 4}, p.Slides.Cast(Of PowerPoint.Slide)().Select(Function(s) s.sectionIndex))
-        ' Each agenda slide lists exactly the section names, no old item merged into one.
-        Assert.All({2, 3, 5}, Sub(n) Assert.Equal("Einführung" & vbCr & "Analyse" & vbCr & "Fazit", Agendatext(p.Slides(n)).Text))
+        ' Each agenda slide lists exactly the section names, no old item merged into one, and
+        ' highlights its own item only.
+        Dim folien = {2, 3, 5}
+        For n = 1 To 3
+            Dim t = Agendatext(p.Slides(folien(n - 1)))
+            Assert.Equal("Einführung" & vbCr & "Analyse" & vbCr & "Fazit", t.Text)
+            Assert.Equal(Enumerable.Range(1, 3).Select(Function(k) If(k = n, 255, 0)), Enumerable.Range(1, 3).Select(Function(k) t.Paragraphs(k, -1).Font.Color.RGB))
+        Next
     End Sub
 
     <Fact>

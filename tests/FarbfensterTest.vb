@@ -208,4 +208,29 @@ Public Class FarbfensterTest
         Assert.Equal(MsoThemeColorIndex.msoThemeColorAccent3, b.Fill.ForeColor.ObjectThemeColor)
     End Sub
 
+    <Fact>
+    Public Sub Farbwechsel_auf_der_ganzen_Praesentation_kehrt_zur_Folie_zurueck()
+        Dim ribbon = Starten()
+        Dim p = PPT.ActivePresentation
+        p.Slides(1).Duplicate()
+        p.Slides(1).Duplicate()
+        Dim a = Rechteck(1), b = Rechteck(3)
+        a.Fill.ForeColor.ObjectThemeColor = MsoThemeColorIndex.msoThemeColorAccent1
+        b.Fill.ForeColor.ObjectThemeColor = MsoThemeColorIndex.msoThemeColorAccent1
+        p.Slides(2).Select()
+        Dim gesehen = Antworten(Sub(f)
+                                    Dim wechsel = DirectCast(f, BrasaVio.FarbSwitch)
+                                    Klicken(wechsel.pres_Color5)
+                                    Klicken(wechsel.pres_Color17)
+                                    wechsel.btn_OK.PerformClick()
+                                End Sub)
+
+        ribbon.btn_FarbSwitch_click(Knopf("btn_FarbSwitch"))
+
+        Assert.StartsWith("FarbSwitch|", gesehen.Single())
+        Assert.Equal(MsoThemeColorIndex.msoThemeColorAccent3, a.Fill.ForeColor.ObjectThemeColor)
+        Assert.Equal(MsoThemeColorIndex.msoThemeColorAccent3, b.Fill.ForeColor.ObjectThemeColor)
+        Assert.Equal(2, PPT.ActiveWindow.Selection.SlideRange.SlideIndex)
+    End Sub
+
 End Class

@@ -443,6 +443,11 @@ Namespace Microsoft.Office.Interop.PowerPoint
             Return Unterbereich(Teile({ChrW(13), ChrW(11)}), Start, Length, "Z"c)
         End Function
 
+        ''' <summary>Der Bereich ohne folgende Leerzeichen und Absatzmarken.</summary>
+        Public Function TrimText() As TextRange Implements TextRange.TrimText
+            Return New PptTextRange(R, Start, K.Text.Substring(Start, Laenge).TrimEnd(" "c, ChrW(9), ChrW(13), ChrW(11)).Length)
+        End Function
+
         Public Function InsertAfter(Optional NewText As String = "") As TextRange Implements TextRange.InsertAfter
             Dim p = Start + Laenge
             Return New PptTextRange(R, p, K.Ersetzen(p, 0, NewText))

@@ -408,6 +408,7 @@ Namespace Microsoft.Office.Interop.PowerPoint
         Function Characters(Optional Start As Integer = -1, Optional Length As Integer = -1) As TextRange
         Function Paragraphs(Optional Start As Integer = -1, Optional Length As Integer = -1) As TextRange
         Function Lines(Optional Start As Integer = -1, Optional Length As Integer = -1) As TextRange
+        Function TrimText() As TextRange
         Function InsertAfter(Optional NewText As String = "") As TextRange
         Function InsertSymbol(FontName As String, CharNumber As Integer, Optional Unicode As MsoTriState = MsoTriState.msoFalse) As TextRange
         Function PasteSpecial(Optional DataType As PpPasteDataType = PpPasteDataType.ppPasteDefault) As TextRange
