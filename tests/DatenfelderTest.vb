@@ -21,8 +21,9 @@ Public Class DatenfelderTest
     End Sub
 
     ''' <summary>
-    ''' A workbook with the sheet FC_Datafields: records Nord and Süd, fields Umsatz, Status and Bild
-    ''' (the path of Nord.png beside it; the test that needs the picture makes it).
+    ''' A workbook with the sheet FC_Datafields: records Nord and Süd, fields Umsatz (its cells
+    ''' filled green and blue), Status and Bild (the path of Nord.png beside it; the test that needs
+    ''' the picture makes it).
     ''' </summary>
     Private Function Mappe(Optional umsatzNord As String = "100") As String
         Dim pfad = IO.Path.Combine(Ordner, "Quelle.xlsx")
@@ -38,6 +39,8 @@ Public Class DatenfelderTest
                 blatt.Cells(z + 1, s + 1).Value = werte(z)(s)
             Next
         Next
+        blatt.Cells(2, 3).Interior.Color = RGB(0, 128, 0)
+        blatt.Cells(3, 3).Interior.Color = RGB(0, 0, 255)
         wb.SaveAs(pfad)
         Return pfad
     End Function
@@ -205,7 +208,7 @@ Public Class DatenfelderTest
         End Using
 
         Assert.Equal("150", form.TextFrame.TextRange.Text)
-        Assert.Equal(16777215, form.Fill.ForeColor.RGB)
+        Assert.Equal(RGB(0, 128, 0), form.Fill.ForeColor.RGB)
         Assert.Equal(3, folie.Shapes.Count)
         Dim neu = folie.Shapes(2)
         Assert.Equal({"ampelr", "Status", "Süd"}, {neu.Name, neu.Tags("FC_Datafield_Name"), neu.Tags("FC_Dataset_Name")})
@@ -213,6 +216,16 @@ Public Class DatenfelderTest
         Assert.Equal({"Bild", "Nord"}, {neu.Tags("FC_Datafield_Name"), neu.Tags("FC_Dataset_Name")})
         Assert.NotEqual("Foto", neu.Name)
         Assert.Equal({400.0F, 100, 80, 60}, {neu.Left, neu.Top, neu.Width, neu.Height})
+
+        ' "Datensatz ändern" on the selected rectangle: the fill of each record's Umsatz cell.
+        form.Select()
+        For Each satz In {"Süd", "Nord"}
+            Teil(Of ComboBox)(bereich, "CoBo_pickedLine_Text").SelectedItem = satz
+            Using d As New Dialoge()
+                Klicken(bereich, "btn_ppt_change_dataset")
+            End Using
+            Assert.Equal(If(satz = "Nord", RGB(0, 128, 0), RGB(0, 0, 255)), form.Fill.ForeColor.RGB)
+        Next
     End Sub
 
     <Fact>

@@ -35,6 +35,8 @@ Friend Class PresentationView
         AddHandler _shapes.SelectedIndexChanged, AddressOf ShapesSelected
         ' Ctrl+C on the shapes copies them, as on PowerPoint's slide; the host's text boxes keep their own Ctrl+C.
         AddHandler _shapes.KeyDown, Sub(s, e) If e.KeyData = (Keys.Control Or Keys.C) Then Host.CopyShapes()
+        ' Under Mono a click on a row does not take the focus back from the ribbon by itself.
+        AddHandler _shapes.MouseDown, Sub(s, e) _shapes.Focus()
     End Sub
 
     Private Function Presentation() As PowerPoint.Presentation

@@ -1,8 +1,9 @@
 ' Stand-in for Excel's object model (Microsoft.Office.Interop.Excel), as the data-field pane reaches
 ' it: CreateObject("Excel.Application") or New Excel.Application, Workbooks.Open of a real .xlsx
 ' file (read and written through DocumentFormat.OpenXml), its sheets and cell values (strings and
-' numbers). Cell colours live in memory only; fonts, widths, merging and alignment are kept on the
-' Range object and nothing else. Only the members the add-in calls (plus Workbooks.Add and
+' numbers) and fill colours (a solid fill's RGB colour in the cell's style; theme and indexed colours
+' are not read). Column colours live in memory only; fonts, widths, merging and alignment are kept on
+' the Range object and nothing else. Only the members the add-in calls (plus Workbooks.Add and
 ' Workbook.SaveAs for making workbooks in tests). GetObject(, "Excel.Application") fails here, as
 ' with no Excel running.
 Imports System.Runtime.InteropServices
@@ -108,27 +109,43 @@ Namespace Microsoft.Office.Interop.Excel
             Anwendung.Workbooks.Liste.Remove(Me)
         End Sub
 
-        ''' <summary>Writes the sheets and their cell values as an .xlsx file.</summary>
+        ''' <summary>
+        ''' Writes the sheets, their cell values and cell colours as an .xlsx file: one solid fill and
+        ''' one cell style per colour.
+        ''' </summary>
         Public Sub SaveAs(Filename As String)
             Using doc = SpreadsheetDocument.Create(Filename, DocumentFormat.OpenXml.SpreadsheetDocumentType.Workbook)
                 Dim wbTeil = doc.AddWorkbookPart()
                 wbTeil.Workbook = New OX.Workbook(New OX.Sheets())
+                Dim fuellungen As New OX.Fills(New OX.Fill(New OX.PatternFill() With {.PatternType = OX.PatternValues.None}), New OX.Fill(New OX.PatternFill() With {.PatternType = OX.PatternValues.Gray125}))
+                Dim formate As New OX.CellFormats(New OX.CellFormat())
+                Dim stile As New Dictionary(Of String, UInteger)
                 Dim nr As UInteger = 1
                 For Each blatt In Worksheets.Liste
                     Dim teil = wbTeil.AddNewPart(Of WorksheetPart)()
                     Dim daten As New OX.SheetData()
-                    For Each zeile In blatt.Werte.GroupBy(Function(p) p.Key >> 16).OrderBy(Function(g) g.Key)
+                    For Each zeile In blatt.Werte.Keys.Union(blatt.Farben.Keys).GroupBy(Function(k) k >> 16).OrderBy(Function(g) g.Key)
                         Dim reihe As New OX.Row() With {.RowIndex = CUInt(zeile.Key)}
-                        For Each p In zeile.OrderBy(Function(q) q.Key)
-                            Dim zelle As New OX.Cell() With {.CellReference = SpaltenName(CInt(p.Key And &HFFFF)) & zeile.Key}
-                            If TypeOf p.Value Is String Then
+                        For Each k In zeile.OrderBy(Function(q) q)
+                            Dim zelle As New OX.Cell() With {.CellReference = SpaltenName(CInt(k And &HFFFF)) & zeile.Key}
+                            Dim wert = blatt.Wert(CInt(zeile.Key), CInt(k And &HFFFF))
+                            If TypeOf wert Is String Then
                                 zelle.DataType = OX.CellValues.InlineString
-                                zelle.InlineString = New OX.InlineString(New OX.Text(CStr(p.Value)) With {.Space = DocumentFormat.OpenXml.SpaceProcessingModeValues.Preserve})
-                            ElseIf TypeOf p.Value Is Boolean Then
+                                zelle.InlineString = New OX.InlineString(New OX.Text(CStr(wert)) With {.Space = DocumentFormat.OpenXml.SpaceProcessingModeValues.Preserve})
+                            ElseIf TypeOf wert Is Boolean Then
                                 zelle.DataType = OX.CellValues.Boolean
-                                zelle.CellValue = New OX.CellValue(If(CBool(p.Value), "1", "0"))
-                            Else
-                                zelle.CellValue = New OX.CellValue(Convert.ToDouble(p.Value).ToString("R", Globalization.CultureInfo.InvariantCulture))
+                                zelle.CellValue = New OX.CellValue(If(CBool(wert), "1", "0"))
+                            ElseIf wert IsNot Nothing Then
+                                zelle.CellValue = New OX.CellValue(Convert.ToDouble(wert).ToString("R", Globalization.CultureInfo.InvariantCulture))
+                            End If
+                            If blatt.Farben.ContainsKey(k) Then
+                                Dim argb = Drawing.ColorTranslator.FromOle(CInt(blatt.Farben(k))).ToArgb().ToString("X8")
+                                If Not stile.ContainsKey(argb) Then
+                                    fuellungen.Append(New OX.Fill(New OX.PatternFill(New OX.ForegroundColor() With {.Rgb = argb}) With {.PatternType = OX.PatternValues.Solid}))
+                                    formate.Append(New OX.CellFormat() With {.FillId = CUInt(fuellungen.ChildElements.Count - 1), .ApplyFill = True})
+                                    stile(argb) = CUInt(formate.ChildElements.Count - 1)
+                                End If
+                                zelle.StyleIndex = stile(argb)
                             End If
                             reihe.Append(zelle)
                         Next
@@ -138,15 +155,20 @@ Namespace Microsoft.Office.Interop.Excel
                     wbTeil.Workbook.Sheets.Append(New OX.Sheet() With {.Name = blatt.Name, .SheetId = nr, .Id = wbTeil.GetIdOfPart(teil)})
                     nr += 1UI
                 Next
+                wbTeil.AddNewPart(Of WorkbookStylesPart)().Stylesheet = New OX.Stylesheet(New OX.Fonts(New OX.Font()), fuellungen, New OX.Borders(New OX.Border()), formate)
             End Using
             _FullName = Filename
         End Sub
 
-        ''' <summary>Reads sheet names and cell values (numbers, shared and inline strings, booleans).</summary>
+        ''' <summary>
+        ''' Reads sheet names, cell values (numbers, shared and inline strings, booleans) and the
+        ''' cells' fill colours (style → fill → foreground colour of a solid pattern, as OLE colour).
+        ''' </summary>
         Friend Sub Laden()
             Using doc = SpreadsheetDocument.Open(FullName, False)
                 Dim wbTeil = doc.WorkbookPart
                 Dim texte = wbTeil.SharedStringTablePart?.SharedStringTable.Elements(Of OX.SharedStringItem)().ToList()
+                Dim stile = wbTeil.WorkbookStylesPart?.Stylesheet
                 For Each verweis In wbTeil.Workbook.Sheets.Elements(Of OX.Sheet)()
                     Dim blatt As New Worksheet(Me, verweis.Name)
                     Worksheets.Liste.Add(blatt)
@@ -164,6 +186,12 @@ Namespace Microsoft.Office.Interop.Excel
                         End If
                         Dim ort = Zelle(feld.CellReference.Value)
                         blatt.Setzen(ort.Item1, ort.Item2, wert)
+                        If feld.StyleIndex Is Nothing OrElse stile Is Nothing Then Continue For
+                        Dim format = stile.CellFormats.Elements(Of OX.CellFormat)().ElementAt(CInt(feld.StyleIndex.Value))
+                        Dim muster = stile.Fills.Elements(Of OX.Fill)().ElementAt(CInt(If(format.FillId?.Value, 0UI))).PatternFill
+                        If muster?.PatternType IsNot Nothing AndAlso muster.PatternType.Value = OX.PatternValues.Solid AndAlso muster.ForegroundColor?.Rgb IsNot Nothing Then
+                            blatt.Farben(CLng(ort.Item1) << 16 Or ort.Item2) = Drawing.ColorTranslator.ToOle(Drawing.Color.FromArgb(Convert.ToInt32(muster.ForegroundColor.Rgb.Value, 16)))
+                        End If
                     Next
                 Next
             End Using
