@@ -399,6 +399,7 @@ Partial Public Class FarbSwitch
 
                 For tabspalte As Integer = 1 To PPT.ActiveWindow.Selection.ShapeRange(1).Table.Columns.Count
                     For tabzeile As Integer = 1 To PPT.ActiveWindow.Selection.ShapeRange(1).Table.Rows.Count
+                        tabRahmenFarbe(tabspalte, tabzeile)
                     Next tabzeile
                 Next tabspalte
                 '+++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++

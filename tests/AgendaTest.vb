@@ -349,6 +349,24 @@ Public Class AgendaTest
     End Sub
 
     <Fact>
+    Public Sub Leerer_Agendatext_beendet_Abschnitte_fuehren_ohne_Aenderung()
+        Dim ribbon = Bereit()
+        Dim p = PPT.ActivePresentation
+        Dialoge(Werksvorlage(0))
+        ribbon.btn_agenda_click(Knopf("btn_agenda"))
+        Agendatext(p.Slides(2)).Text = ""
+        p.SectionProperties.AddBeforeSlide(2, "Einführung")
+        p.Slides(2).Select()
+
+        Dim gesehen = Dialoge(Abschnitte_fuehren)
+        ribbon.btn_agenda_click(Knopf("btn_agenda"))
+
+        Assert.Empty(gesehen)
+        Assert.Equal({"", "1"}, Agendanummern())
+        Assert.Equal("", Agendatext(p.Slides(2)).Text)
+    End Sub
+
+    <Fact>
     Public Sub Links_und_Text_vorn_wirken_beim_Aufbau()
         Dim ribbon = Bereit()
         BrasaVio.localSettings.Default.AgendaLinksOn = True

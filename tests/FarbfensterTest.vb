@@ -23,6 +23,17 @@ Public Class FarbfensterTest
         Return PPT.ActivePresentation.Slides(folie).Shapes.AddShape(MsoAutoShapeType.msoShapeRectangle, 10, 10, 100, 40)
     End Function
 
+    ''' <summary>Answers the colour switch: Akzent 1 becomes the swatch <paramref name="neu"/> picks, on this slide only or on all, OK.</summary>
+    Private Function Akzent1_wechseln(neu As Func(Of BrasaVio.FarbSwitch, Control), Optional nurFolie As Boolean = False) As List(Of String)
+        Return Antworten(Sub(f)
+                             Dim wechsel = DirectCast(f, BrasaVio.FarbSwitch)
+                             If nurFolie Then wechsel.radio_dieseFolie.Checked = True
+                             Klicken(wechsel.pres_Color5)
+                             Klicken(neu(wechsel))
+                             wechsel.btn_OK.PerformClick()
+                         End Sub)
+    End Function
+
     Private Function Themenfarbe(index As MsoThemeColorSchemeIndex) As Integer
         Return PPT.ActivePresentation.SlideMaster.Theme.ThemeColorScheme.Colors(index).RGB
     End Function
@@ -191,13 +202,7 @@ Public Class FarbfensterTest
         a.TextFrame.TextRange.Text = "Hallo"
         a.TextFrame.TextRange.Font.Color.ObjectThemeColor = MsoThemeColorIndex.msoThemeColorAccent1
         b.Fill.ForeColor.ObjectThemeColor = MsoThemeColorIndex.msoThemeColorAccent3
-        Dim gesehen = Antworten(Sub(f)
-                                    Dim wechsel = DirectCast(f, BrasaVio.FarbSwitch)
-                                    wechsel.radio_dieseFolie.Checked = True
-                                    Klicken(wechsel.pres_Color5)
-                                    Klicken(wechsel.pres_Color16)
-                                    wechsel.btn_OK.PerformClick()
-                                End Sub)
+        Dim gesehen = Akzent1_wechseln(Function(w) w.pres_Color16, nurFolie:=True)
 
         ribbon.btn_FarbSwitch_click(Knopf("btn_FarbSwitch"))
 
@@ -218,12 +223,7 @@ Public Class FarbfensterTest
         a.Fill.ForeColor.ObjectThemeColor = MsoThemeColorIndex.msoThemeColorAccent1
         b.Fill.ForeColor.ObjectThemeColor = MsoThemeColorIndex.msoThemeColorAccent1
         p.Slides(2).Select()
-        Dim gesehen = Antworten(Sub(f)
-                                    Dim wechsel = DirectCast(f, BrasaVio.FarbSwitch)
-                                    Klicken(wechsel.pres_Color5)
-                                    Klicken(wechsel.pres_Color17)
-                                    wechsel.btn_OK.PerformClick()
-                                End Sub)
+        Dim gesehen = Akzent1_wechseln(Function(w) w.pres_Color17)
 
         ribbon.btn_FarbSwitch_click(Knopf("btn_FarbSwitch"))
 
@@ -231,6 +231,26 @@ Public Class FarbfensterTest
         Assert.Equal(MsoThemeColorIndex.msoThemeColorAccent3, a.Fill.ForeColor.ObjectThemeColor)
         Assert.Equal(MsoThemeColorIndex.msoThemeColorAccent3, b.Fill.ForeColor.ObjectThemeColor)
         Assert.Equal(2, PPT.ActiveWindow.Selection.SlideRange.SlideIndex)
+    End Sub
+
+    <Fact>
+    Public Sub Farbwechsel_tauscht_Themenfarben_der_Tabellenrahmen()
+        Dim ribbon = Starten()
+        PPT.ActivePresentation.Close()
+        Dim datei = IO.Path.Combine(IO.Path.GetTempPath(), "farbwechsel_tabelle.xml")
+        IO.File.WriteAllText(datei, "<Presentation><Slide><Shape name=""Tabelle"" type=""19""><Table rows=""2"" cols=""2""/></Shape></Slide></Presentation>")
+        Dim tabelle = PPT.Presentations.Open(datei).Slides(1).Shapes(1).Table
+        Dim oben = PowerPoint.PpBorderType.ppBorderTop, unten = PowerPoint.PpBorderType.ppBorderBottom
+        tabelle.Cell(1, 1).Borders(oben).ForeColor.ObjectThemeColor = MsoThemeColorIndex.msoThemeColorAccent1
+        tabelle.Cell(2, 2).Borders(oben).ForeColor.ObjectThemeColor = MsoThemeColorIndex.msoThemeColorAccent1
+        tabelle.Cell(2, 2).Borders(unten).ForeColor.ObjectThemeColor = MsoThemeColorIndex.msoThemeColorAccent2
+        Akzent1_wechseln(Function(w) w.pres_Color17, nurFolie:=True)
+
+        ribbon.btn_FarbSwitch_click(Knopf("btn_FarbSwitch"))
+
+        Assert.Equal(MsoThemeColorIndex.msoThemeColorAccent3, tabelle.Cell(1, 1).Borders(oben).ForeColor.ObjectThemeColor)
+        Assert.Equal(MsoThemeColorIndex.msoThemeColorAccent3, tabelle.Cell(2, 2).Borders(oben).ForeColor.ObjectThemeColor)
+        Assert.Equal(MsoThemeColorIndex.msoThemeColorAccent2, tabelle.Cell(2, 2).Borders(unten).ForeColor.ObjectThemeColor)
     End Sub
 
 End Class

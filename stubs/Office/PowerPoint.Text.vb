@@ -381,6 +381,8 @@ Namespace Microsoft.Office.Interop.PowerPoint
 
         Public ReadOnly Property Count As Integer Implements TextRange.Count
             Get
+                ' Ein leerer Text hat wie in PowerPoint keinen Absatz und keine Zeile.
+                If K.Text = "" AndAlso (Einheit = "A"c OrElse Einheit = "Z"c) Then Return 0
                 Select Case Einheit
                     Case "A"c : Return Teile({ChrW(13)}).Count
                     Case "Z"c : Return Teile({ChrW(13), ChrW(11)}).Count
