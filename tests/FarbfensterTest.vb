@@ -34,6 +34,14 @@ Public Class FarbfensterTest
                          End Sub)
     End Function
 
+    ''' <summary>Opens, in place of the fresh presentation, one whose single slide holds a 2×2 table, and returns the table's shape.</summary>
+    Private Function Tabellenfolie() As PowerPoint.Shape
+        PPT.ActivePresentation.Close()
+        Dim datei = IO.Path.Combine(IO.Path.GetTempPath(), "farbfenster_tabelle.xml")
+        IO.File.WriteAllText(datei, "<Presentation><Slide><Shape name=""Tabelle"" type=""19""><Table rows=""2"" cols=""2""/></Shape></Slide></Presentation>")
+        Return PPT.Presentations.Open(datei).Slides(1).Shapes(1)
+    End Function
+
     Private Function Themenfarbe(index As MsoThemeColorSchemeIndex) As Integer
         Return PPT.ActivePresentation.SlideMaster.Theme.ThemeColorScheme.Colors(index).RGB
     End Function
@@ -87,10 +95,7 @@ Public Class FarbfensterTest
     <Fact>
     Public Sub Gruppenkind_und_gewaehlte_Tabellenzellen_allein_gefaerbt()
         Starten()
-        PPT.ActivePresentation.Close()
-        Dim datei = IO.Path.Combine(IO.Path.GetTempPath(), "farbfenster_tabelle.xml")
-        IO.File.WriteAllText(datei, "<Presentation><Slide><Shape name=""Tabelle"" type=""19""><Table rows=""2"" cols=""2""/></Shape></Slide></Presentation>")
-        Dim tabelle = PPT.Presentations.Open(datei).Slides(1).Shapes(1)
+        Dim tabelle = Tabellenfolie()
         Dim pane = Farbfenster()
         Dim cd7 = ColorTranslator.ToOle(BrasaVio.globalSettings.Default.color_CD_shape7)
 
@@ -236,10 +241,7 @@ Public Class FarbfensterTest
     <Fact>
     Public Sub Farbwechsel_tauscht_Themenfarben_der_Tabellenrahmen()
         Dim ribbon = Starten()
-        PPT.ActivePresentation.Close()
-        Dim datei = IO.Path.Combine(IO.Path.GetTempPath(), "farbwechsel_tabelle.xml")
-        IO.File.WriteAllText(datei, "<Presentation><Slide><Shape name=""Tabelle"" type=""19""><Table rows=""2"" cols=""2""/></Shape></Slide></Presentation>")
-        Dim tabelle = PPT.Presentations.Open(datei).Slides(1).Shapes(1).Table
+        Dim tabelle = Tabellenfolie().Table
         Dim oben = PowerPoint.PpBorderType.ppBorderTop, unten = PowerPoint.PpBorderType.ppBorderBottom
         tabelle.Cell(1, 1).Borders(oben).ForeColor.ObjectThemeColor = MsoThemeColorIndex.msoThemeColorAccent1
         tabelle.Cell(2, 2).Borders(oben).ForeColor.ObjectThemeColor = MsoThemeColorIndex.msoThemeColorAccent1
