@@ -84,7 +84,7 @@ Partial Public Class Adminmenu
     Private Sub btn_Change_Customer_Logo_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_Change_Customer_Logo.Click
         Dim FD5 As New OpenFileDialog
         FD5.Filter = "Bilder|*.png;*.jpg;*.gif"
-        FD5.ShowDialog()
+        If FD5.ShowDialog() <> Windows.Forms.DialogResult.OK Then Exit Sub
 
         globalSettings.Default.Customer_logo = FD5.FileName
         pic_cust_logo.ImageLocation = FD5.FileName
@@ -96,7 +96,7 @@ Partial Public Class Adminmenu
         Dim FD6 As New OpenFileDialog
         ' Only .pptx and .potx files can be chosen as the German template.
         FD6.Filter = "PPT Presentation|*.pptx;*.potx"
-        FD6.ShowDialog()
+        If FD6.ShowDialog() <> Windows.Forms.DialogResult.OK Then Exit Sub
         globalSettings.Default.template_de = FD6.FileName
         Vorlagenpfad_de.Text = globalSettings.Default.template_de
     End Sub
@@ -104,7 +104,7 @@ Partial Public Class Adminmenu
     Private Sub btn_change_template_path_en_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_change_template_path_en.Click
         Dim FD7 As New OpenFileDialog
         FD7.Filter = "PPT Presentation|*.pptx;*.potx"
-        FD7.ShowDialog()
+        If FD7.ShowDialog() <> Windows.Forms.DialogResult.OK Then Exit Sub
         globalSettings.Default.template_en = FD7.FileName
         Vorlagenpfad_en.Text = globalSettings.Default.template_en
     End Sub
@@ -138,7 +138,7 @@ Partial Public Class Adminmenu
     Private Sub btn_change_lib_chart_path_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_change_lib_chart_path.Click
         Dim FD10 As New OpenFileDialog
         FD10.Filter = "PPT Presentation|*.pptx;*.potx"
-        FD10.ShowDialog()
+        If FD10.ShowDialog() <> Windows.Forms.DialogResult.OK Then Exit Sub
         globalSettings.Default.library_chart = FD10.FileName
         bibo_chart_pfad.Text = globalSettings.Default.library_chart
     End Sub

@@ -57,11 +57,14 @@ Public Class EinstellungenTest
         Dim praesentation = PPT.ActivePresentation
         praesentation.Tags.Add("FC_raster", "an")
         Dim akzent1 = praesentation.SlideMaster.Theme.ThemeColorScheme.Colors(Microsoft.Office.Core.MsoThemeColorSchemeIndex.msoThemeAccent1).RGB
+        BrasaVio.globalSettings.Default.Customer_logo = "logo.png"
         Dim admin As List(Of String) = Nothing
         Dim kennwort As List(Of String) = Nothing
         Dialog(Sub(einstellungen)
                    kennwort = Dialog(Sub(pwd)
                                          admin = Dialog(Sub(a)
+                                                            Dialog(Sub(d) Klick(d, DialogResult.Cancel))
+                                                            Klick(a, "btn_Change_Customer_Logo")
                                                             DirectCast(Teil(a, "NumericUpDown1"), NumericUpDown).Value = 100
                                                             DirectCast(Teil(a, "Cmb_optionsmodus"), ComboBox).SelectedItem = "Custom settings"
                                                             Klick(a, "btn_getcolors")
@@ -81,6 +84,8 @@ Public Class EinstellungenTest
         BrasaVio.globalSettings.Default.Reload()
         BrasaVio.customSettings.Default.Reload()
         Assert.Equal(100, BrasaVio.globalSettings.Default.rasterabstand_oben)
+        ' The cancelled logo picker keeps the stored logo.
+        Assert.Equal("logo.png", BrasaVio.globalSettings.Default.Customer_logo)
         Assert.Equal(ColorTranslator.FromOle(akzent1), BrasaVio.customSettings.Default.color_CD_shape5)
         ' OK redraws an open grid with the new values: removed, then drawn again.
         Assert.Equal("an", praesentation.Tags("FC_raster"))
