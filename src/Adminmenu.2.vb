@@ -630,7 +630,7 @@ Partial Public Class Adminmenu
             Label10.Text = "Abstand linker Rand"
         End If
         If localSettings.Default.Sprache = "EN" Then
-            Label10.Text = "Distance top border"
+            Label10.Text = "Distance left border"
         End If
         If localSettings.Default.Sprache = "DE" Then
             Label11.Text = "Abstand unterer Rand"
