@@ -5,7 +5,7 @@ Partial Public Class Adminmenu
         Dim dialog As New OpenFileDialog()
         ' One filter entry covers both presentations and templates.
         dialog.Filter = "PPT Presentation|*.pptx;*.potx"
-        dialog.ShowDialog()
+        If dialog.ShowDialog() <> System.Windows.Forms.DialogResult.OK Then Exit Sub
 
         ' The diagram library path has no custom-settings counterpart here. It always goes to the
         ' corporate-design settings.
@@ -62,12 +62,16 @@ Partial Public Class Adminmenu
 
         Dim dialog As New OpenFileDialog()
         dialog.Filter = "PPT Presentation|*.pptx;*.potx"
-        dialog.ShowDialog()
+        If dialog.ShowDialog() <> System.Windows.Forms.DialogResult.OK Then Exit Sub
 
-        ' Stored in the corporate-design settings whatever mode is selected.
-        globalSettings.Default.library_flex = dialog.FileName
-
-        bibo_flex_pfad.Text = globalSettings.Default.library_flex
+        ' Stored in the settings of the selected mode.
+        If Cmb_optionsmodus.SelectedItem = "Custom settings" Then
+            customSettings.Default.library_flex = dialog.FileName
+            bibo_flex_pfad.Text = customSettings.Default.library_flex
+        Else
+            globalSettings.Default.library_flex = dialog.FileName
+            bibo_flex_pfad.Text = globalSettings.Default.library_flex
+        End If
     End Sub
 
     ''' <summary>
