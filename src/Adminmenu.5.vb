@@ -218,7 +218,7 @@ Partial Public Class Adminmenu
     End Sub
 
     ''' <summary>
-    ''' Needs an open presentation: ppt.ActivePresentation raises an error when none is open.
+    ''' The colour check needs an open presentation and is skipped when none is open.
     ''' This handler also runs whenever code sets Value.
     ''' </summary>
     Private Sub Dateiname_Abstand_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Dateiname_Abstand.ValueChanged
@@ -228,21 +228,21 @@ Partial Public Class Adminmenu
             globalSettings.Default.Dateiname_Pos_y = Convert.ToInt32(Dateiname_Abstand.Value)
             ' Red when Height - Pos_y - 58.75 < 0. For a 540-point-high master, 482 gives
             ' -0.75 (red) and 481 gives 0.25 (black).
-            If ppt.ActivePresentation.SlideMaster.Height - globalSettings.Default.Dateiname_Pos_y - 58.75 < 0 Then
+            If ppt.Presentations.Count > 0 AndAlso ppt.ActivePresentation.SlideMaster.Height - globalSettings.Default.Dateiname_Pos_y - 58.75 < 0 Then
                 Dateiname_Abstand.ForeColor = Color.Red
             End If
-            ' The two conditions are complementary, so exactly one colour is applied on each
-            ' change. A value brought back into range turns black again.
-            If ppt.ActivePresentation.SlideMaster.Height - globalSettings.Default.Dateiname_Pos_y - 58.75 >= 0 Then
+            ' With a presentation open, the two conditions are complementary, so exactly one
+            ' colour is applied on each change. A value brought back into range turns black again.
+            If ppt.Presentations.Count > 0 AndAlso ppt.ActivePresentation.SlideMaster.Height - globalSettings.Default.Dateiname_Pos_y - 58.75 >= 0 Then
                 Dateiname_Abstand.ForeColor = Color.Black
             End If
         ElseIf Cmb_optionsmodus.SelectedItem = "Custom settings" Then
             customSettings.Default.Dateiname_Pos_y = Convert.ToInt32(Dateiname_Abstand.Value)
             ' Same check against customSettings, using the same fixed 58.75.
-            If ppt.ActivePresentation.SlideMaster.Height - customSettings.Default.Dateiname_Pos_y - 58.75 < 0 Then
+            If ppt.Presentations.Count > 0 AndAlso ppt.ActivePresentation.SlideMaster.Height - customSettings.Default.Dateiname_Pos_y - 58.75 < 0 Then
                 Dateiname_Abstand.ForeColor = Color.Red
             End If
-            If ppt.ActivePresentation.SlideMaster.Height - customSettings.Default.Dateiname_Pos_y - 58.75 >= 0 Then
+            If ppt.Presentations.Count > 0 AndAlso ppt.ActivePresentation.SlideMaster.Height - customSettings.Default.Dateiname_Pos_y - 58.75 >= 0 Then
                 Dateiname_Abstand.ForeColor = Color.Black
             End If
         End If
