@@ -983,21 +983,21 @@ Partial Public Class Adminmenu
         End If
         ' This is the same kind of check for the note, with 60 subtracted from the slide master
         ' height. For example, a height of 540 and a PostIt_y of 500 give -20, so the label turns
-        ' red and reads "Bottom: -20". Unlike the file name check, these use < and >. A result of
-        ' exactly 0 matches neither, so the label keeps the colour it had before.
+        ' red and reads "Bottom: -20". As in the file name check, a result of exactly 0 still
+        ' fits and shows black.
         If ppt.ActivePresentation.SlideMaster.Height - globalSettings.Default.PostIt_y - 60 < 0 Then
             lbl_notiz_unten.ForeColor = Color.Red
         End If
-        If ppt.ActivePresentation.SlideMaster.Height - globalSettings.Default.PostIt_y - 60 > 0 Then
+        If ppt.ActivePresentation.SlideMaster.Height - globalSettings.Default.PostIt_y - 60 >= 0 Then
             lbl_notiz_unten.ForeColor = Color.Black
         End If
         ' This is the horizontal check: width minus PostIt_x minus 105. For example, a width of
         ' 960 and a PostIt_x of 800 give 55, so black. A PostIt_x of 900 gives -45, so red.
-        ' Exactly 0 again leaves the colour unchanged.
+        ' Exactly 0 again shows black.
         If ppt.ActivePresentation.SlideMaster.Width - globalSettings.Default.PostIt_x - 105 < 0 Then
             lbl_notiz_rechts.ForeColor = Color.Red
         End If
-        If ppt.ActivePresentation.SlideMaster.Width - globalSettings.Default.PostIt_x - 105 > 0 Then
+        If ppt.ActivePresentation.SlideMaster.Width - globalSettings.Default.PostIt_x - 105 >= 0 Then
             lbl_notiz_rechts.ForeColor = Color.Black
         End If
 

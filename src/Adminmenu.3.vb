@@ -257,12 +257,11 @@ Partial Public Class Adminmenu
         If localSettings.Default.Sprache = "EN" Then lbl_notiz_unten.Text = "Bottom: " & ppt.ActivePresentation.SlideMaster.Height - customSettings.Default.PostIt_y - 60.0!
         If localSettings.Default.Sprache = "DE" Then lbl_notiz_rechts.Text = "Rechts: " & ppt.ActivePresentation.SlideMaster.Width - customSettings.Default.PostIt_x - 105.0!
         If localSettings.Default.Sprache = "EN" Then lbl_notiz_rechts.Text = "Right: " & ppt.ActivePresentation.SlideMaster.Width - customSettings.Default.PostIt_x - 105.0!
-        ' The checks are strict < and >. At exactly 0 neither applies, and the colour stays as it
-        ' was.
+        ' At exactly 0 the note still fits, and the label shows black.
         If ppt.ActivePresentation.SlideMaster.Height - customSettings.Default.PostIt_y - 60.0! < 0 Then lbl_notiz_unten.ForeColor = Color.Red
-        If ppt.ActivePresentation.SlideMaster.Height - customSettings.Default.PostIt_y - 60.0! > 0 Then lbl_notiz_unten.ForeColor = Color.Black
+        If ppt.ActivePresentation.SlideMaster.Height - customSettings.Default.PostIt_y - 60.0! >= 0 Then lbl_notiz_unten.ForeColor = Color.Black
         If ppt.ActivePresentation.SlideMaster.Width - customSettings.Default.PostIt_x - 105.0! < 0 Then lbl_notiz_rechts.ForeColor = Color.Red
-        If ppt.ActivePresentation.SlideMaster.Width - customSettings.Default.PostIt_x - 105.0! > 0 Then lbl_notiz_rechts.ForeColor = Color.Black
+        If ppt.ActivePresentation.SlideMaster.Width - customSettings.Default.PostIt_x - 105.0! >= 0 Then lbl_notiz_rechts.ForeColor = Color.Black
 
         stempel_color_cstm.BackColor = customSettings.Default.stempel_color
         stempel_color_font.BackColor = customSettings.Default.stempel_font_color

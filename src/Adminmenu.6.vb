@@ -231,7 +231,7 @@ Partial Public Class Adminmenu
         If Cmb_optionsmodus.SelectedItem = "Corporate Design (CD)" Then
             ' The filter is made of label and pattern pairs: three entries, one extension each.
             OpenFileDialog1.Filter = "PNG|*.png|JPG|*.jpg|GIF|*.gif"
-            OpenFileDialog1.ShowDialog()
+            If OpenFileDialog1.ShowDialog() <> System.Windows.Forms.DialogResult.OK Then Exit Sub
             ' The chosen path itself is stored, not the image data. The image must stay at that
             ' location to be found again.
             globalSettings.Default.ampelimagegr = OpenFileDialog1.FileName
@@ -240,7 +240,7 @@ Partial Public Class Adminmenu
             pic_gr.ImageLocation = OpenFileDialog1.FileName
         ElseIf Cmb_optionsmodus.SelectedItem = "Custom settings" Then
             OpenFileDialog1.Filter = "PNG|*.png|JPG|*.jpg|GIF|*.gif"
-            OpenFileDialog1.ShowDialog()
+            If OpenFileDialog1.ShowDialog() <> System.Windows.Forms.DialogResult.OK Then Exit Sub
             customSettings.Default.ampelimagegr = OpenFileDialog1.FileName
             ampelPfad_gr.Text = customSettings.Default.ampelimagegr
             pic_gr.ImageLocation = OpenFileDialog1.FileName
@@ -254,13 +254,13 @@ Partial Public Class Adminmenu
         Dim OpenFileDialog1 As New OpenFileDialog
         If Cmb_optionsmodus.SelectedItem = "Corporate Design (CD)" Then
             OpenFileDialog1.Filter = "PNG|*.png|JPG|*.jpg|GIF|*.gif"
-            OpenFileDialog1.ShowDialog()
+            If OpenFileDialog1.ShowDialog() <> System.Windows.Forms.DialogResult.OK Then Exit Sub
             globalSettings.Default.ampelimagegr_ve = OpenFileDialog1.FileName
             ampelPfad_gr_ve.Text = globalSettings.Default.ampelimagegr_ve
             pic_gr_ve.ImageLocation = OpenFileDialog1.FileName
         ElseIf Cmb_optionsmodus.SelectedItem = "Custom settings" Then
             OpenFileDialog1.Filter = "PNG|*.png|JPG|*.jpg|GIF|*.gif"
-            OpenFileDialog1.ShowDialog()
+            If OpenFileDialog1.ShowDialog() <> System.Windows.Forms.DialogResult.OK Then Exit Sub
             customSettings.Default.ampelimagegr_ve = OpenFileDialog1.FileName
             ampelPfad_gr_ve.Text = customSettings.Default.ampelimagegr_ve
             pic_gr_ve.ImageLocation = OpenFileDialog1.FileName
@@ -271,13 +271,13 @@ Partial Public Class Adminmenu
         Dim OpenFileDialog1 As New OpenFileDialog
         If Cmb_optionsmodus.SelectedItem = "Corporate Design (CD)" Then
             OpenFileDialog1.Filter = "PNG|*.png|JPG|*.jpg|GIF|*.gif"
-            OpenFileDialog1.ShowDialog()
+            If OpenFileDialog1.ShowDialog() <> System.Windows.Forms.DialogResult.OK Then Exit Sub
             globalSettings.Default.ampelimagegr_kl = OpenFileDialog1.FileName
             ampelPfad_gr_kl.Text = globalSettings.Default.ampelimagegr_kl
             pic_gr_kl.ImageLocation = OpenFileDialog1.FileName
         ElseIf Cmb_optionsmodus.SelectedItem = "Custom settings" Then
             OpenFileDialog1.Filter = "PNG|*.png|JPG|*.jpg|GIF|*.gif"
-            OpenFileDialog1.ShowDialog()
+            If OpenFileDialog1.ShowDialog() <> System.Windows.Forms.DialogResult.OK Then Exit Sub
             customSettings.Default.ampelimagegr_kl = OpenFileDialog1.FileName
             ampelPfad_gr_kl.Text = customSettings.Default.ampelimagegr_kl
             pic_gr_kl.ImageLocation = OpenFileDialog1.FileName
@@ -288,13 +288,13 @@ Partial Public Class Adminmenu
         Dim OpenFileDialog1 As New OpenFileDialog
         If Cmb_optionsmodus.SelectedItem = "Corporate Design (CD)" Then
             OpenFileDialog1.Filter = "PNG|*.png|JPG|*.jpg|GIF|*.gif"
-            OpenFileDialog1.ShowDialog()
+            If OpenFileDialog1.ShowDialog() <> System.Windows.Forms.DialogResult.OK Then Exit Sub
             globalSettings.Default.ampelimagege = OpenFileDialog1.FileName
             ampelPfad_ge.Text = globalSettings.Default.ampelimagege
             pic_ge.ImageLocation = OpenFileDialog1.FileName
         ElseIf Cmb_optionsmodus.SelectedItem = "Custom settings" Then
             OpenFileDialog1.Filter = "PNG|*.png|JPG|*.jpg|GIF|*.gif"
-            OpenFileDialog1.ShowDialog()
+            If OpenFileDialog1.ShowDialog() <> System.Windows.Forms.DialogResult.OK Then Exit Sub
             customSettings.Default.ampelimagege = OpenFileDialog1.FileName
             ampelPfad_ge.Text = customSettings.Default.ampelimagege
             pic_ge.ImageLocation = OpenFileDialog1.FileName
@@ -305,13 +305,13 @@ Partial Public Class Adminmenu
         Dim OpenFileDialog1 As New OpenFileDialog
         If Cmb_optionsmodus.SelectedItem = "Corporate Design (CD)" Then
             OpenFileDialog1.Filter = "PNG|*.png|JPG|*.jpg|GIF|*.gif"
-            OpenFileDialog1.ShowDialog()
+            If OpenFileDialog1.ShowDialog() <> System.Windows.Forms.DialogResult.OK Then Exit Sub
             globalSettings.Default.ampelimagege_ve = OpenFileDialog1.FileName
             ampelPfad_ge_ve.Text = globalSettings.Default.ampelimagege_ve
             pic_ge_ve.ImageLocation = OpenFileDialog1.FileName
         ElseIf Cmb_optionsmodus.SelectedItem = "Custom settings" Then
             OpenFileDialog1.Filter = "PNG|*.png|JPG|*.jpg|GIF|*.gif"
-            OpenFileDialog1.ShowDialog()
+            If OpenFileDialog1.ShowDialog() <> System.Windows.Forms.DialogResult.OK Then Exit Sub
             customSettings.Default.ampelimagege_ve = OpenFileDialog1.FileName
             ampelPfad_ge_ve.Text = customSettings.Default.ampelimagege_ve
             pic_ge_ve.ImageLocation = OpenFileDialog1.FileName
@@ -322,13 +322,13 @@ Partial Public Class Adminmenu
         Dim OpenFileDialog1 As New OpenFileDialog
         If Cmb_optionsmodus.SelectedItem = "Corporate Design (CD)" Then
             OpenFileDialog1.Filter = "PNG|*.png|JPG|*.jpg|GIF|*.gif"
-            OpenFileDialog1.ShowDialog()
+            If OpenFileDialog1.ShowDialog() <> System.Windows.Forms.DialogResult.OK Then Exit Sub
             globalSettings.Default.ampelimagege_kl = OpenFileDialog1.FileName
             ampelPfad_ge_kl.Text = globalSettings.Default.ampelimagege_kl
             pic_ge_kl.ImageLocation = OpenFileDialog1.FileName
         ElseIf Cmb_optionsmodus.SelectedItem = "Custom settings" Then
             OpenFileDialog1.Filter = "PNG|*.png|JPG|*.jpg|GIF|*.gif"
-            OpenFileDialog1.ShowDialog()
+            If OpenFileDialog1.ShowDialog() <> System.Windows.Forms.DialogResult.OK Then Exit Sub
             customSettings.Default.ampelimagege_kl = OpenFileDialog1.FileName
             ampelPfad_ge_kl.Text = customSettings.Default.ampelimagege_kl
             pic_ge_kl.ImageLocation = OpenFileDialog1.FileName
@@ -339,13 +339,13 @@ Partial Public Class Adminmenu
         Dim OpenFileDialog1 As New OpenFileDialog
         If Cmb_optionsmodus.SelectedItem = "Corporate Design (CD)" Then
             OpenFileDialog1.Filter = "PNG|*.png|JPG|*.jpg|GIF|*.gif"
-            OpenFileDialog1.ShowDialog()
+            If OpenFileDialog1.ShowDialog() <> System.Windows.Forms.DialogResult.OK Then Exit Sub
             globalSettings.Default.ampelimager = OpenFileDialog1.FileName
             ampelPfad_r.Text = globalSettings.Default.ampelimager
             pic_r.ImageLocation = OpenFileDialog1.FileName
         ElseIf Cmb_optionsmodus.SelectedItem = "Custom settings" Then
             OpenFileDialog1.Filter = "PNG|*.png|JPG|*.jpg|GIF|*.gif"
-            OpenFileDialog1.ShowDialog()
+            If OpenFileDialog1.ShowDialog() <> System.Windows.Forms.DialogResult.OK Then Exit Sub
             customSettings.Default.ampelimager = OpenFileDialog1.FileName
             ampelPfad_r.Text = customSettings.Default.ampelimager
             pic_r.ImageLocation = OpenFileDialog1.FileName
@@ -356,13 +356,13 @@ Partial Public Class Adminmenu
         Dim OpenFileDialog1 As New OpenFileDialog
         If Cmb_optionsmodus.SelectedItem = "Corporate Design (CD)" Then
             OpenFileDialog1.Filter = "PNG|*.png|JPG|*.jpg|GIF|*.gif"
-            OpenFileDialog1.ShowDialog()
+            If OpenFileDialog1.ShowDialog() <> System.Windows.Forms.DialogResult.OK Then Exit Sub
             globalSettings.Default.ampelimager_ve = OpenFileDialog1.FileName
             ampelPfad_r_ve.Text = globalSettings.Default.ampelimager_ve
             pic_r_ve.ImageLocation = OpenFileDialog1.FileName
         ElseIf Cmb_optionsmodus.SelectedItem = "Custom settings" Then
             OpenFileDialog1.Filter = "PNG|*.png|JPG|*.jpg|GIF|*.gif"
-            OpenFileDialog1.ShowDialog()
+            If OpenFileDialog1.ShowDialog() <> System.Windows.Forms.DialogResult.OK Then Exit Sub
             customSettings.Default.ampelimager_ve = OpenFileDialog1.FileName
             ampelPfad_r_ve.Text = customSettings.Default.ampelimager_ve
             pic_r_ve.ImageLocation = OpenFileDialog1.FileName
@@ -374,13 +374,13 @@ Partial Public Class Adminmenu
         Dim OpenFileDialog1 As New OpenFileDialog
         If Cmb_optionsmodus.SelectedItem = "Corporate Design (CD)" Then
             OpenFileDialog1.Filter = "PNG|*.png|JPG|*.jpg|GIF|*.gif"
-            OpenFileDialog1.ShowDialog()
+            If OpenFileDialog1.ShowDialog() <> System.Windows.Forms.DialogResult.OK Then Exit Sub
             globalSettings.Default.ampelimager_kl = OpenFileDialog1.FileName
             ampelPfad_r_kl.Text = globalSettings.Default.ampelimager_kl
             pic_r_kl.ImageLocation = OpenFileDialog1.FileName
         ElseIf Cmb_optionsmodus.SelectedItem = "Custom settings" Then
             OpenFileDialog1.Filter = "PNG|*.png|JPG|*.jpg|GIF|*.gif"
-            OpenFileDialog1.ShowDialog()
+            If OpenFileDialog1.ShowDialog() <> System.Windows.Forms.DialogResult.OK Then Exit Sub
             customSettings.Default.ampelimager_kl = OpenFileDialog1.FileName
             ampelPfad_r_kl.Text = customSettings.Default.ampelimager_kl
             pic_r_kl.ImageLocation = OpenFileDialog1.FileName
@@ -412,8 +412,8 @@ Partial Public Class Adminmenu
             If ppt.ActivePresentation.SlideMaster.Width() - globalSettings.Default.PostIt_x - 105 < 0 Then
                 lbl_notiz_rechts.ForeColor = Drawing.Color.Red
             End If
-            ' A result of exactly 0 matches neither test, so the label keeps its previous color.
-            If ppt.ActivePresentation.SlideMaster.Width() - globalSettings.Default.PostIt_x - 105 > 0 Then
+            ' A result of exactly 0 means the note still fits, so the label turns black.
+            If ppt.ActivePresentation.SlideMaster.Width() - globalSettings.Default.PostIt_x - 105 >= 0 Then
                 lbl_notiz_rechts.ForeColor = Drawing.Color.Black
             End If
         ElseIf Cmb_optionsmodus.SelectedItem = "Custom settings" Then
@@ -427,7 +427,7 @@ Partial Public Class Adminmenu
             If ppt.ActivePresentation.SlideMaster.Width() - customSettings.Default.PostIt_x - 105 < 0 Then
                 lbl_notiz_rechts.ForeColor = Drawing.Color.Red
             End If
-            If ppt.ActivePresentation.SlideMaster.Width() - customSettings.Default.PostIt_x - 105 > 0 Then
+            If ppt.ActivePresentation.SlideMaster.Width() - customSettings.Default.PostIt_x - 105 >= 0 Then
                 lbl_notiz_rechts.ForeColor = Drawing.Color.Black
             End If
         End If
@@ -456,8 +456,8 @@ Partial Public Class Adminmenu
             If ppt.ActivePresentation.SlideMaster.Height() - globalSettings.Default.PostIt_y - 60 < 0 Then
                 lbl_notiz_unten.ForeColor = Drawing.Color.Red
             End If
-            ' A result of exactly 0 matches neither test, so the label keeps its previous color.
-            If ppt.ActivePresentation.SlideMaster.Height() - globalSettings.Default.PostIt_y - 60 > 0 Then
+            ' A result of exactly 0 means the note still fits, so the label turns black.
+            If ppt.ActivePresentation.SlideMaster.Height() - globalSettings.Default.PostIt_y - 60 >= 0 Then
                 lbl_notiz_unten.ForeColor = Drawing.Color.Black
             End If
         ElseIf Cmb_optionsmodus.SelectedItem = "Custom settings" Then
@@ -471,7 +471,7 @@ Partial Public Class Adminmenu
             If ppt.ActivePresentation.SlideMaster.Height() - customSettings.Default.PostIt_y - 60 < 0 Then
                 lbl_notiz_unten.ForeColor = Drawing.Color.Red
             End If
-            If ppt.ActivePresentation.SlideMaster.Height() - customSettings.Default.PostIt_y - 60 > 0 Then
+            If ppt.ActivePresentation.SlideMaster.Height() - customSettings.Default.PostIt_y - 60 >= 0 Then
                 lbl_notiz_unten.ForeColor = Drawing.Color.Black
             End If
 

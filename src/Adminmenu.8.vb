@@ -253,10 +253,10 @@ Partial Public Class Adminmenu
             ' Only PNG, JPG and GIF files are offered as bullet images.
             open_file.Filter = "PNG|*.png|JPG|*.jpg|GIF|*.gif"
 
-            open_file.ShowDialog()
+            ' A cancel keeps the stored image. With no image yet, it stores the empty path, which
+            ' the check at the end of this method picks up.
+            If open_file.ShowDialog() <> System.Windows.Forms.DialogResult.OK And Aufz1_image_path.Text <> "" Then Exit Sub
 
-            ' The file name is stored without looking at the dialog result, so a cancel stores an
-            ' empty path; the check at the end of this method relies on that.
             globalSettings.Default.Aufz_haupt_image = open_file.FileName
 
             ' ImageLocation loads the chosen file into the preview box.
@@ -270,7 +270,7 @@ Partial Public Class Adminmenu
 
             open_file.Filter = "PNG|*.png|JPG|*.jpg|GIF|*.gif"
 
-            open_file.ShowDialog()
+            If open_file.ShowDialog() <> System.Windows.Forms.DialogResult.OK And Aufz1_image_path.Text <> "" Then Exit Sub
 
             customSettings.Default.Aufz_haupt_image = open_file.FileName
 
@@ -280,9 +280,9 @@ Partial Public Class Adminmenu
 
         End If
 
-        ' A cancelled open dialog leaves FileName empty, so an empty path turns the image option
-        ' off. Unchecking raises Aufz1_image_check_CheckedChanged, which stores the switch as
-        ' False and shows the symbol controls again.
+        ' A dialog cancelled with no image yet leaves FileName empty, so an empty path turns the
+        ' image option off. Unchecking raises Aufz1_image_check_CheckedChanged, which stores the
+        ' switch as False and shows the symbol controls again.
         If Aufz1_image_path.Text = "" Then
             Aufz1_image_check.Checked = False
         End If
@@ -412,10 +412,10 @@ Partial Public Class Adminmenu
 
             open_file.Filter = "PNG|*.png|JPG|*.jpg|GIF|*.gif"
 
-            open_file.ShowDialog()
+            ' As for level 1, a cancel keeps the stored image, and with no image yet stores the
+            ' empty path, which the check at the end of this method picks up.
+            If open_file.ShowDialog() <> System.Windows.Forms.DialogResult.OK And Aufz2_image_path.Text <> "" Then Exit Sub
 
-            ' As for level 1, a cancel stores an empty path here, which the check at the end of
-            ' this method picks up.
             globalSettings.Default.Aufz_sub_image = open_file.FileName
 
             Aufz2_image_show.ImageLocation = open_file.FileName
@@ -428,7 +428,7 @@ Partial Public Class Adminmenu
 
             open_file.Filter = "PNG|*.png|JPG|*.jpg|GIF|*.gif"
 
-            open_file.ShowDialog()
+            If open_file.ShowDialog() <> System.Windows.Forms.DialogResult.OK And Aufz2_image_path.Text <> "" Then Exit Sub
 
             customSettings.Default.Aufz_sub_image = open_file.FileName
 
