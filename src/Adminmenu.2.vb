@@ -1026,17 +1026,17 @@ Partial Public Class Adminmenu
         ' For the stamp, the saved height and width of the stamp itself are subtracted instead of
         ' a fixed amount. So enlarging Stempel_hoch or Stempel_breit can turn a fitting position
         ' red. For example, a height of 540, a Stempel_y of 480 and a Stempel_hoch of 50 give 10,
-        ' which is black. Exactly 0 matches neither check and leaves the colour as it was.
+        ' which is black. Exactly 0 means the stamp still fits and shows black.
         If ppt.ActivePresentation.SlideMaster.Height - globalSettings.Default.Stempel_y - globalSettings.Default.Stempel_hoch < 0 Then
             lbl_unten.ForeColor = Color.Red
         End If
-        If ppt.ActivePresentation.SlideMaster.Height - globalSettings.Default.Stempel_y - globalSettings.Default.Stempel_hoch > 0 Then
+        If ppt.ActivePresentation.SlideMaster.Height - globalSettings.Default.Stempel_y - globalSettings.Default.Stempel_hoch >= 0 Then
             lbl_unten.ForeColor = Color.Black
         End If
         If ppt.ActivePresentation.SlideMaster.Width - globalSettings.Default.Stempel_x - globalSettings.Default.Stempel_breit < 0 Then
             lbl_rechts.ForeColor = Color.Red
         End If
-        If ppt.ActivePresentation.SlideMaster.Width - globalSettings.Default.Stempel_x - globalSettings.Default.Stempel_breit > 0 Then
+        If ppt.ActivePresentation.SlideMaster.Width - globalSettings.Default.Stempel_x - globalSettings.Default.Stempel_breit >= 0 Then
             lbl_rechts.ForeColor = Color.Black
         End If
         ' These stamp values are loaded after the fit labels above, which read the settings

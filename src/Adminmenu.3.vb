@@ -274,11 +274,11 @@ Partial Public Class Adminmenu
         If localSettings.Default.Sprache = "DE" Then lbl_rechts.Text = "Rechts: " & ppt.ActivePresentation.SlideMaster.Width - customSettings.Default.Stempel_x - customSettings.Default.Stempel_breit
         If localSettings.Default.Sprache = "EN" Then lbl_rechts.Text = "Right: " & ppt.ActivePresentation.SlideMaster.Width - customSettings.Default.Stempel_x - customSettings.Default.Stempel_breit
 
-        ' Strict comparisons again: a distance of exactly 0 leaves the colour unchanged.
+        ' A distance of exactly 0 still fits and shows black.
         If ppt.ActivePresentation.SlideMaster.Height - customSettings.Default.Stempel_y - customSettings.Default.Stempel_hoch < 0 Then lbl_unten.ForeColor = Color.Red
-        If ppt.ActivePresentation.SlideMaster.Height - customSettings.Default.Stempel_y - customSettings.Default.Stempel_hoch > 0 Then lbl_unten.ForeColor = Color.Black
+        If ppt.ActivePresentation.SlideMaster.Height - customSettings.Default.Stempel_y - customSettings.Default.Stempel_hoch >= 0 Then lbl_unten.ForeColor = Color.Black
         If ppt.ActivePresentation.SlideMaster.Width - customSettings.Default.Stempel_x - customSettings.Default.Stempel_breit < 0 Then lbl_rechts.ForeColor = Color.Red
-        If ppt.ActivePresentation.SlideMaster.Width - customSettings.Default.Stempel_x - customSettings.Default.Stempel_breit > 0 Then lbl_rechts.ForeColor = Color.Black
+        If ppt.ActivePresentation.SlideMaster.Width - customSettings.Default.Stempel_x - customSettings.Default.Stempel_breit >= 0 Then lbl_rechts.ForeColor = Color.Black
         ' The stamp controls are filled after the labels, which are computed from the stored
         ' settings, not from these controls.
         Stempel_x.Value = customSettings.Default.Stempel_x

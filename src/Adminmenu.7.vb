@@ -28,13 +28,13 @@ Partial Public Class Adminmenu
             ' width 960, x 900, stamp width 40 gives 20, shown in black.
             If localSettings.Default.Sprache = "DE" Then lbl_rechts.Text = "Rechts: " & ppt.ActivePresentation.SlideMaster.Width - globalSettings.Default.Stempel_x - globalSettings.Default.Stempel_breit
             If localSettings.Default.Sprache = "EN" Then lbl_rechts.Text = "Right: " & ppt.ActivePresentation.SlideMaster.Width - globalSettings.Default.Stempel_x - globalSettings.Default.Stempel_breit
-            ' A remaining space of exactly zero matches neither test, so the label keeps its
-            ' previous colour. Example: height 540, y 500, stamp height 60 gives -20 and turns
-            ' red. With y 480 it gives 0 and the colour stays as it was.
+            ' A remaining space of exactly zero means the stamp fits, so the label is shown in
+            ' black. Example: height 540, y 500, stamp height 60 gives -20 and turns
+            ' red. With y 480 it gives 0 and turns black.
             If ppt.ActivePresentation.SlideMaster.Height - globalSettings.Default.Stempel_y - globalSettings.Default.Stempel_hoch < 0 Then lbl_unten.ForeColor = Drawing.Color.Red
-            If ppt.ActivePresentation.SlideMaster.Height - globalSettings.Default.Stempel_y - globalSettings.Default.Stempel_hoch > 0 Then lbl_unten.ForeColor = Drawing.Color.Black
+            If ppt.ActivePresentation.SlideMaster.Height - globalSettings.Default.Stempel_y - globalSettings.Default.Stempel_hoch >= 0 Then lbl_unten.ForeColor = Drawing.Color.Black
             If ppt.ActivePresentation.SlideMaster.Width - globalSettings.Default.Stempel_x - globalSettings.Default.Stempel_breit < 0 Then lbl_rechts.ForeColor = Drawing.Color.Red
-            If ppt.ActivePresentation.SlideMaster.Width - globalSettings.Default.Stempel_x - globalSettings.Default.Stempel_breit > 0 Then lbl_rechts.ForeColor = Drawing.Color.Black
+            If ppt.ActivePresentation.SlideMaster.Width - globalSettings.Default.Stempel_x - globalSettings.Default.Stempel_breit >= 0 Then lbl_rechts.ForeColor = Drawing.Color.Black
         ElseIf Cmb_optionsmodus.SelectedItem = "Custom settings" Then
             ' The custom branch mirrors the corporate-design branch. The labels are computed from
             ' customSettings, so they only show values stored in the custom profile.
@@ -44,9 +44,9 @@ Partial Public Class Adminmenu
             If localSettings.Default.Sprache = "DE" Then lbl_rechts.Text = "Rechts: " & ppt.ActivePresentation.SlideMaster.Width - customSettings.Default.Stempel_x - customSettings.Default.Stempel_breit
             If localSettings.Default.Sprache = "EN" Then lbl_rechts.Text = "Right: " & ppt.ActivePresentation.SlideMaster.Width - customSettings.Default.Stempel_x - customSettings.Default.Stempel_breit
             If ppt.ActivePresentation.SlideMaster.Height - customSettings.Default.Stempel_y - customSettings.Default.Stempel_hoch < 0 Then lbl_unten.ForeColor = Drawing.Color.Red
-            If ppt.ActivePresentation.SlideMaster.Height - customSettings.Default.Stempel_y - customSettings.Default.Stempel_hoch > 0 Then lbl_unten.ForeColor = Drawing.Color.Black
+            If ppt.ActivePresentation.SlideMaster.Height - customSettings.Default.Stempel_y - customSettings.Default.Stempel_hoch >= 0 Then lbl_unten.ForeColor = Drawing.Color.Black
             If ppt.ActivePresentation.SlideMaster.Width - customSettings.Default.Stempel_x - customSettings.Default.Stempel_breit < 0 Then lbl_rechts.ForeColor = Drawing.Color.Red
-            If ppt.ActivePresentation.SlideMaster.Width - customSettings.Default.Stempel_x - customSettings.Default.Stempel_breit > 0 Then lbl_rechts.ForeColor = Drawing.Color.Black
+            If ppt.ActivePresentation.SlideMaster.Width - customSettings.Default.Stempel_x - customSettings.Default.Stempel_breit >= 0 Then lbl_rechts.ForeColor = Drawing.Color.Black
         End If
     End Sub
     Private Sub Stempel_y_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Stempel_y.ValueChanged
@@ -59,9 +59,9 @@ Partial Public Class Adminmenu
             If localSettings.Default.Sprache = "DE" Then lbl_rechts.Text = "Rechts: " & ppt.ActivePresentation.SlideMaster.Width - globalSettings.Default.Stempel_x - globalSettings.Default.Stempel_breit
             If localSettings.Default.Sprache = "EN" Then lbl_rechts.Text = "Right: " & ppt.ActivePresentation.SlideMaster.Width - globalSettings.Default.Stempel_x - globalSettings.Default.Stempel_breit
             If ppt.ActivePresentation.SlideMaster.Height - globalSettings.Default.Stempel_y - globalSettings.Default.Stempel_hoch < 0 Then lbl_unten.ForeColor = Drawing.Color.Red
-            If ppt.ActivePresentation.SlideMaster.Height - globalSettings.Default.Stempel_y - globalSettings.Default.Stempel_hoch > 0 Then lbl_unten.ForeColor = Drawing.Color.Black
+            If ppt.ActivePresentation.SlideMaster.Height - globalSettings.Default.Stempel_y - globalSettings.Default.Stempel_hoch >= 0 Then lbl_unten.ForeColor = Drawing.Color.Black
             If ppt.ActivePresentation.SlideMaster.Width - globalSettings.Default.Stempel_x - globalSettings.Default.Stempel_breit < 0 Then lbl_rechts.ForeColor = Drawing.Color.Red
-            If ppt.ActivePresentation.SlideMaster.Width - globalSettings.Default.Stempel_x - globalSettings.Default.Stempel_breit > 0 Then lbl_rechts.ForeColor = Drawing.Color.Black
+            If ppt.ActivePresentation.SlideMaster.Width - globalSettings.Default.Stempel_x - globalSettings.Default.Stempel_breit >= 0 Then lbl_rechts.ForeColor = Drawing.Color.Black
         ElseIf Cmb_optionsmodus.SelectedItem = "Custom settings" Then
             customSettings.Default.Stempel_y = Convert.ToInt32(Stempel_y.Value)
             If localSettings.Default.Sprache = "DE" Then lbl_unten.Text = "Unten: " & ppt.ActivePresentation.SlideMaster.Height - customSettings.Default.Stempel_y - customSettings.Default.Stempel_hoch
@@ -69,9 +69,9 @@ Partial Public Class Adminmenu
             If localSettings.Default.Sprache = "DE" Then lbl_rechts.Text = "Rechts: " & ppt.ActivePresentation.SlideMaster.Width - customSettings.Default.Stempel_x - customSettings.Default.Stempel_breit
             If localSettings.Default.Sprache = "EN" Then lbl_rechts.Text = "Right: " & ppt.ActivePresentation.SlideMaster.Width - customSettings.Default.Stempel_x - customSettings.Default.Stempel_breit
             If ppt.ActivePresentation.SlideMaster.Height - customSettings.Default.Stempel_y - customSettings.Default.Stempel_hoch < 0 Then lbl_unten.ForeColor = Drawing.Color.Red
-            If ppt.ActivePresentation.SlideMaster.Height - customSettings.Default.Stempel_y - customSettings.Default.Stempel_hoch > 0 Then lbl_unten.ForeColor = Drawing.Color.Black
+            If ppt.ActivePresentation.SlideMaster.Height - customSettings.Default.Stempel_y - customSettings.Default.Stempel_hoch >= 0 Then lbl_unten.ForeColor = Drawing.Color.Black
             If ppt.ActivePresentation.SlideMaster.Width - customSettings.Default.Stempel_x - customSettings.Default.Stempel_breit < 0 Then lbl_rechts.ForeColor = Drawing.Color.Red
-            If ppt.ActivePresentation.SlideMaster.Width - customSettings.Default.Stempel_x - customSettings.Default.Stempel_breit > 0 Then lbl_rechts.ForeColor = Drawing.Color.Black
+            If ppt.ActivePresentation.SlideMaster.Width - customSettings.Default.Stempel_x - customSettings.Default.Stempel_breit >= 0 Then lbl_rechts.ForeColor = Drawing.Color.Black
         End If
     End Sub
     Private Sub Stempel_breit_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Stempel_breit.ValueChanged
@@ -84,9 +84,9 @@ Partial Public Class Adminmenu
             If localSettings.Default.Sprache = "DE" Then lbl_rechts.Text = "Rechts: " & ppt.ActivePresentation.SlideMaster.Width - globalSettings.Default.Stempel_x - globalSettings.Default.Stempel_breit
             If localSettings.Default.Sprache = "EN" Then lbl_rechts.Text = "Right: " & ppt.ActivePresentation.SlideMaster.Width - globalSettings.Default.Stempel_x - globalSettings.Default.Stempel_breit
             If ppt.ActivePresentation.SlideMaster.Height - globalSettings.Default.Stempel_y - globalSettings.Default.Stempel_hoch < 0 Then lbl_unten.ForeColor = Drawing.Color.Red
-            If ppt.ActivePresentation.SlideMaster.Height - globalSettings.Default.Stempel_y - globalSettings.Default.Stempel_hoch > 0 Then lbl_unten.ForeColor = Drawing.Color.Black
+            If ppt.ActivePresentation.SlideMaster.Height - globalSettings.Default.Stempel_y - globalSettings.Default.Stempel_hoch >= 0 Then lbl_unten.ForeColor = Drawing.Color.Black
             If ppt.ActivePresentation.SlideMaster.Width - globalSettings.Default.Stempel_x - globalSettings.Default.Stempel_breit < 0 Then lbl_rechts.ForeColor = Drawing.Color.Red
-            If ppt.ActivePresentation.SlideMaster.Width - globalSettings.Default.Stempel_x - globalSettings.Default.Stempel_breit > 0 Then lbl_rechts.ForeColor = Drawing.Color.Black
+            If ppt.ActivePresentation.SlideMaster.Width - globalSettings.Default.Stempel_x - globalSettings.Default.Stempel_breit >= 0 Then lbl_rechts.ForeColor = Drawing.Color.Black
         ElseIf Cmb_optionsmodus.SelectedItem = "Custom settings" Then
             customSettings.Default.Stempel_breit = Convert.ToInt32(Stempel_breit.Value)
             If localSettings.Default.Sprache = "DE" Then lbl_unten.Text = "Unten: " & ppt.ActivePresentation.SlideMaster.Height - customSettings.Default.Stempel_y - customSettings.Default.Stempel_hoch
@@ -94,9 +94,9 @@ Partial Public Class Adminmenu
             If localSettings.Default.Sprache = "DE" Then lbl_rechts.Text = "Rechts: " & ppt.ActivePresentation.SlideMaster.Width - customSettings.Default.Stempel_x - customSettings.Default.Stempel_breit
             If localSettings.Default.Sprache = "EN" Then lbl_rechts.Text = "Right: " & ppt.ActivePresentation.SlideMaster.Width - customSettings.Default.Stempel_x - customSettings.Default.Stempel_breit
             If ppt.ActivePresentation.SlideMaster.Height - customSettings.Default.Stempel_y - customSettings.Default.Stempel_hoch < 0 Then lbl_unten.ForeColor = Drawing.Color.Red
-            If ppt.ActivePresentation.SlideMaster.Height - customSettings.Default.Stempel_y - customSettings.Default.Stempel_hoch > 0 Then lbl_unten.ForeColor = Drawing.Color.Black
+            If ppt.ActivePresentation.SlideMaster.Height - customSettings.Default.Stempel_y - customSettings.Default.Stempel_hoch >= 0 Then lbl_unten.ForeColor = Drawing.Color.Black
             If ppt.ActivePresentation.SlideMaster.Width - customSettings.Default.Stempel_x - customSettings.Default.Stempel_breit < 0 Then lbl_rechts.ForeColor = Drawing.Color.Red
-            If ppt.ActivePresentation.SlideMaster.Width - customSettings.Default.Stempel_x - customSettings.Default.Stempel_breit > 0 Then lbl_rechts.ForeColor = Drawing.Color.Black
+            If ppt.ActivePresentation.SlideMaster.Width - customSettings.Default.Stempel_x - customSettings.Default.Stempel_breit >= 0 Then lbl_rechts.ForeColor = Drawing.Color.Black
         End If
     End Sub
     Private Sub Stempel_hoch_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Stempel_hoch.ValueChanged
@@ -109,9 +109,9 @@ Partial Public Class Adminmenu
             If localSettings.Default.Sprache = "DE" Then lbl_rechts.Text = "Rechts: " & ppt.ActivePresentation.SlideMaster.Width - globalSettings.Default.Stempel_x - globalSettings.Default.Stempel_breit
             If localSettings.Default.Sprache = "EN" Then lbl_rechts.Text = "Right: " & ppt.ActivePresentation.SlideMaster.Width - globalSettings.Default.Stempel_x - globalSettings.Default.Stempel_breit
             If ppt.ActivePresentation.SlideMaster.Height - globalSettings.Default.Stempel_y - globalSettings.Default.Stempel_hoch < 0 Then lbl_unten.ForeColor = Drawing.Color.Red
-            If ppt.ActivePresentation.SlideMaster.Height - globalSettings.Default.Stempel_y - globalSettings.Default.Stempel_hoch > 0 Then lbl_unten.ForeColor = Drawing.Color.Black
+            If ppt.ActivePresentation.SlideMaster.Height - globalSettings.Default.Stempel_y - globalSettings.Default.Stempel_hoch >= 0 Then lbl_unten.ForeColor = Drawing.Color.Black
             If ppt.ActivePresentation.SlideMaster.Width - globalSettings.Default.Stempel_x - globalSettings.Default.Stempel_breit < 0 Then lbl_rechts.ForeColor = Drawing.Color.Red
-            If ppt.ActivePresentation.SlideMaster.Width - globalSettings.Default.Stempel_x - globalSettings.Default.Stempel_breit > 0 Then lbl_rechts.ForeColor = Drawing.Color.Black
+            If ppt.ActivePresentation.SlideMaster.Width - globalSettings.Default.Stempel_x - globalSettings.Default.Stempel_breit >= 0 Then lbl_rechts.ForeColor = Drawing.Color.Black
         ElseIf Cmb_optionsmodus.SelectedItem = "Custom settings" Then
             customSettings.Default.Stempel_hoch = Convert.ToInt32(Stempel_hoch.Value)
             If localSettings.Default.Sprache = "DE" Then lbl_unten.Text = "Unten: " & ppt.ActivePresentation.SlideMaster.Height - customSettings.Default.Stempel_y - customSettings.Default.Stempel_hoch
@@ -119,9 +119,9 @@ Partial Public Class Adminmenu
             If localSettings.Default.Sprache = "DE" Then lbl_rechts.Text = "Rechts: " & ppt.ActivePresentation.SlideMaster.Width - customSettings.Default.Stempel_x - customSettings.Default.Stempel_breit
             If localSettings.Default.Sprache = "EN" Then lbl_rechts.Text = "Right: " & ppt.ActivePresentation.SlideMaster.Width - customSettings.Default.Stempel_x - customSettings.Default.Stempel_breit
             If ppt.ActivePresentation.SlideMaster.Height - customSettings.Default.Stempel_y - customSettings.Default.Stempel_hoch < 0 Then lbl_unten.ForeColor = Drawing.Color.Red
-            If ppt.ActivePresentation.SlideMaster.Height - customSettings.Default.Stempel_y - customSettings.Default.Stempel_hoch > 0 Then lbl_unten.ForeColor = Drawing.Color.Black
+            If ppt.ActivePresentation.SlideMaster.Height - customSettings.Default.Stempel_y - customSettings.Default.Stempel_hoch >= 0 Then lbl_unten.ForeColor = Drawing.Color.Black
             If ppt.ActivePresentation.SlideMaster.Width - customSettings.Default.Stempel_x - customSettings.Default.Stempel_breit < 0 Then lbl_rechts.ForeColor = Drawing.Color.Red
-            If ppt.ActivePresentation.SlideMaster.Width - customSettings.Default.Stempel_x - customSettings.Default.Stempel_breit > 0 Then lbl_rechts.ForeColor = Drawing.Color.Black
+            If ppt.ActivePresentation.SlideMaster.Width - customSettings.Default.Stempel_x - customSettings.Default.Stempel_breit >= 0 Then lbl_rechts.ForeColor = Drawing.Color.Black
         End If
     End Sub
     ''' <summary>
