@@ -29,7 +29,7 @@ Public Class Change_PWD
                 Exit Sub
             End If
 
-        If PasswordTextBox.Text = "inhouse1" Or PasswordTextBox.Text = localSettings.Default.AdminPWD2 Then
+        If PasswordTextBox.Text = localSettings.Default.AdminPWD2 Then
 
             Dim Adminmenu As New Adminmenu
             Me.Close()

@@ -70,7 +70,7 @@ Public Class EinstellungenTest
                                                             Klick(a, "btn_getcolors")
                                                             Klick(a, "OK_Button")
                                                         End Sub)
-                                         Teil(pwd, "PasswordTextBox").Text = "inhouse1"
+                                         Teil(pwd, "PasswordTextBox").Text = "Test"
                                          Klick(pwd, "OK")
                                      End Sub)
                    Klick(einstellungen, "btn_Adminoptions")
@@ -194,11 +194,12 @@ Public Class EinstellungenTest
         BrasaVio.localSettings.Default.Reload()
         Assert.Equal("geheim", BrasaVio.localSettings.Default.AdminPWD)
 
-        For Each kennwort In {"geheim", "inhouse1", "Test"}
+        For Each kennwort In {"geheim", "Test"}
             Dim admin = Eingeben(kennwort)
             Assert.StartsWith("Admin - Corporate Design (CD)", admin.Single())
         Next
         Assert.Contains("Falsches Passwort.", Eingeben("#Test#").Single())
+        Assert.Contains("Falsches Passwort.", Eingeben("inhouse1").Single())
         Assert.Contains("Debugging gestartet", Eingeben("debug1").Single())
         Assert.True(BrasaVio.localSettings.Default.debugmeldungen)
         BrasaVio.localSettings.Default.debugmeldungen = False
