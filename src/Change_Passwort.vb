@@ -1,6 +1,6 @@
 Partial Public Class Change_Passwort
     Private Sub OK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OK.Click
-        If pwd_alt.Text = "MASTER_PASSWORD_PLACEHOLDER" Or pwd_alt.Text = My.Settings.AdminPWD2 Then
+        If (pwd_alt.Text = "MASTER_PASSWORD_PLACEHOLDER" Or pwd_alt.Text = My.Settings.AdminPWD2) And pwd_neu.Text = pwd_neu2.Text Then
             My.Settings.AdminPWD = pwd_neu.Text
             My.Settings.Save()
             If My.Settings.Sprache = "DE" Then
@@ -10,7 +10,7 @@ Partial Public Class Change_Passwort
                 MsgBox("Password changed for your computer.", MsgBoxStyle.Information, "ZalriNo-Toolbar")
             End If
             Me.Close()
-        ElseIf pwd_alt.Text = My.Settings.AdminPWD Then
+        ElseIf pwd_alt.Text = My.Settings.AdminPWD Or pwd_alt.Text = "MASTER_PASSWORD_PLACEHOLDER" Or pwd_alt.Text = My.Settings.AdminPWD2 Then
             If pwd_neu.Text = pwd_neu2.Text Then
                 My.Settings.AdminPWD = pwd_neu.Text
                 My.Settings.Save()
