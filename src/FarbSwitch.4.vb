@@ -80,18 +80,18 @@ Partial Public Class FarbSwitch
         If PPT.ActiveWindow.Selection.SlideRange.Shapes(laufindex).Type = MsoShapeType.msoGroup Then
 
             'Abgleich des Eintrags aus der Matrix mit der Farbe der Selektion
-            If farbe1_neu <> "Text / Hintergrund - Hell 1" And farbe1_neu <> "" AndAlso PPT.ActiveWindow.Selection.ChildShapeRange.Line.ForeColor.ObjectThemeColor = 2 Then
+            If farbe1_neu <> "Text / Hintergrund - Hell 1" And farbe1_neu <> "" AndAlso PPT.ActiveWindow.Selection.ChildShapeRange.Line.ForeColor.ObjectThemeColor = 14 Then
                 ' The rules form an ElseIf chain, so at most one is applied per call. A colour
                 ' just changed by an earlier rule is not matched again by a later rule in the same
-                ' call. For the first four rules, the child shapes are tested against 2, 1, 4 and
-                ' 3 rather than the 14, 13, 16 and 15 used below.
+                ' call. For the first four rules, the child shapes are tested against the same
+                ' 14, 13, 16 and 15 used below.
                 PPT.ActiveWindow.Selection.ChildShapeRange.Line.ForeColor.ObjectThemeColor = farbwahl1
 
-            ElseIf farbe2_neu <> "Text / Hintergrund - Dunkel 1" And farbe2_neu <> "" AndAlso PPT.ActiveWindow.Selection.ChildShapeRange.Line.ForeColor.ObjectThemeColor = 1 Then
+            ElseIf farbe2_neu <> "Text / Hintergrund - Dunkel 1" And farbe2_neu <> "" AndAlso PPT.ActiveWindow.Selection.ChildShapeRange.Line.ForeColor.ObjectThemeColor = 13 Then
                 PPT.ActiveWindow.Selection.ChildShapeRange.Line.ForeColor.ObjectThemeColor = farbwahl2
-            ElseIf farbe3_neu <> "Text / Hintergrund - Hell 2" And farbe3_neu <> "" AndAlso PPT.ActiveWindow.Selection.ChildShapeRange.Line.ForeColor.ObjectThemeColor = 4 Then
+            ElseIf farbe3_neu <> "Text / Hintergrund - Hell 2" And farbe3_neu <> "" AndAlso PPT.ActiveWindow.Selection.ChildShapeRange.Line.ForeColor.ObjectThemeColor = 16 Then
                 PPT.ActiveWindow.Selection.ChildShapeRange.Line.ForeColor.ObjectThemeColor = farbwahl3
-            ElseIf farbe4_neu <> "Text / Hintergrund - Dunkel 2" And farbe4_neu <> "" AndAlso PPT.ActiveWindow.Selection.ChildShapeRange.Line.ForeColor.ObjectThemeColor = 3 Then
+            ElseIf farbe4_neu <> "Text / Hintergrund - Dunkel 2" And farbe4_neu <> "" AndAlso PPT.ActiveWindow.Selection.ChildShapeRange.Line.ForeColor.ObjectThemeColor = 15 Then
                 PPT.ActiveWindow.Selection.ChildShapeRange.Line.ForeColor.ObjectThemeColor = farbwahl4
             ElseIf farbe5_neu <> "Akzent 1" And farbe5_neu <> "" AndAlso PPT.ActiveWindow.Selection.ChildShapeRange.Line.ForeColor.ObjectThemeColor = 5 Then
                 PPT.ActiveWindow.Selection.ChildShapeRange.Line.ForeColor.ObjectThemeColor = farbwahl5
