@@ -255,4 +255,19 @@ Public Class FarbfensterTest
         Assert.Equal(MsoThemeColorIndex.msoThemeColorAccent2, tabelle.Cell(2, 2).Borders(unten).ForeColor.ObjectThemeColor)
     End Sub
 
+    <Fact>
+    Public Sub Farbwechsel_faerbt_Diagrammpunkte_in_Themenfarbe_ohne_Zusatzlinie()
+        Dim ribbon = Starten()
+        PPT.ActivePresentation.Close()
+        Dim datei = IO.Path.Combine(IO.Path.GetTempPath(), "farbfenster_diagramm.xml")
+        IO.File.WriteAllText(datei, "<Presentation><Slide><Shape name=""Diagramm"" type=""3""><Chart><Series><Point/><Point/></Series></Chart></Shape></Slide></Presentation>")
+        Dim diagramm = PPT.Presentations.Open(datei).Slides(1).Shapes(1).Chart
+        Akzent1_wechseln(Function(w) w.pres_Color17, nurFolie:=True)
+
+        ribbon.btn_FarbSwitch_click(Knopf("btn_FarbSwitch"))
+
+        Assert.Equal(MsoThemeColorIndex.msoThemeColorAccent3, diagramm.SeriesCollection(1).Points(2).Format.Fill.ForeColor.ObjectThemeColor)
+        Assert.Equal(0, diagramm.Shapes.Count)
+    End Sub
+
 End Class

@@ -882,7 +882,7 @@ Namespace Microsoft.Office.Interop.PowerPoint
             End If
             If x.Element("Chart") IsNot Nothing Then
                 f.Diagramm = New PptChart(f)
-                f.Diagramm.Reihen.AddRange(x.Element("Chart").Elements("Series").Select(Function(r) New ChartSeries With {.Punkte = r.Elements("Point").Select(Function(pu) New ChartPoint With {.Interior = New ChartInterior With {.Color = CInt(Lies(pu, "color", 0))}}).ToList()}))
+                f.Diagramm.Reihen.AddRange(x.Element("Chart").Elements("Series").Select(Function(r) New ChartSeries With {.Punkte = r.Elements("Point").Select(Function(pu) Punkt(CInt(Lies(pu, "color", 0)))).ToList()}))
             End If
             TagsLesen(f.TagL, x)
             For Each k In x.Elements("Shape")
@@ -892,6 +892,12 @@ Namespace Microsoft.Office.Interop.PowerPoint
             Next
             alle(f) = x
             Return f
+        End Function
+
+        Private Function Punkt(farbe As Integer) As ChartPoint
+            Dim p As New ChartPoint
+            p.Interior.Color = farbe
+            Return p
         End Function
 
         Private Sub FarbeLesen(f As Farbe, x As XElement, name As String)

@@ -1491,11 +1491,31 @@ Namespace Microsoft.Office.Interop.PowerPoint
     End Class
 
     Public Class ChartPoint
-        Public Property Interior As New ChartInterior
+        ''' <summary>Füllung und Linie des Punkts (eine Form ohne Folie trägt sie); Interior ist dieselbe Füllung.</summary>
+        Public ReadOnly Property Format As New PptShape
+
+        Public ReadOnly Property Interior As ChartInterior
+            Get
+                Return New ChartInterior(Format)
+            End Get
+        End Property
     End Class
 
     Public Class ChartInterior
+        Private ReadOnly Punkt As PptShape
+
+        Friend Sub New(punkt As PptShape)
+            Me.Punkt = punkt
+        End Sub
+
         Public Property Color As Integer
+            Get
+                Return Punkt.Fill.ForeColor.RGB
+            End Get
+            Set(value As Integer)
+                Punkt.Fill.ForeColor.RGB = value
+            End Set
+        End Property
     End Class
 
 End Namespace
