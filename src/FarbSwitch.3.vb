@@ -341,7 +341,7 @@ Partial Public Class FarbSwitch
         Next
 
         ' ganzePraese
-        PPT.ActivePresentation.Slides(aktuell).Select()
+        If aktuell IsNot Nothing Then PPT.ActivePresentation.Slides(aktuell).Select()
 
         Me.Close()
 

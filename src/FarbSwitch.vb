@@ -50,10 +50,18 @@ Partial Public Class FarbSwitch
     ''' <summary>
     ''' Field initializers run in declaration order, so PPT must stay declared above this line. This
     ''' reads the slide index once, during construction and before InitializeComponent, so it does
-    ''' not follow later slide changes. It needs an active window whose selection contains slides,
-    ''' or construction fails.
+    ''' not follow later slide changes. Without an active window whose selection contains slides,
+    ''' it stays Nothing.
     ''' </summary>
-    Dim aktuell As Object = PPT.ActiveWindow.Selection.SlideRange.SlideIndex
+    Dim aktuell As Object = AktuellerFolienIndex()
+
+    Private Function AktuellerFolienIndex() As Object
+        Try
+            Return PPT.ActiveWindow.Selection.SlideRange.SlideIndex
+        Catch ex As System.Runtime.InteropServices.COMException
+            Return Nothing
+        End Try
+    End Function
     ''' <summary>
     ''' Declared as Integer, so these start at 0 until assigned.
     ''' </summary>
