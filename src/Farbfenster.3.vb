@@ -159,7 +159,7 @@ Partial Public Class Farbfenster
             Form_layout_xyz.Fill.ForeColor.ObjectThemeColor = MsoThemeColorSchemeIndex.msoThemeDark1
             Dim farbfill_orgin As Integer = Form_layout.Fill.ForeColor.RGB
             Dim farbfill_xyz As Integer = Form_layout_xyz.Fill.ForeColor.RGB
-            If Form_layout.Fill.ForeColor.RGB = Form_layout_xyz.Fill.ForeColor.RGB Then
+            If Form_layout IsNot Nothing AndAlso Form_layout_xyz IsNot Nothing AndAlso Form_layout.Fill.ForeColor.RGB = Form_layout_xyz.Fill.ForeColor.RGB Then
                 invertiert = True
             Else
                 invertiert = False
@@ -218,42 +218,52 @@ Partial Public Class Farbfenster
         pres_shape9.BackColor = pres_rand9.BackColor
         pres_shape10.BackColor = pres_rand10.BackColor
         pres_text1.ForeColor = pres_rand1.BackColor
+        pres_text1.BackColor = WHITE
         If pres_text1.ForeColor = WHITE Then
             pres_text1.BackColor = LightGray
         End If
         pres_text2.ForeColor = pres_rand2.BackColor
+        pres_text2.BackColor = WHITE
         If pres_text2.ForeColor = WHITE Then
             pres_text2.BackColor = LightGray
         End If
         pres_text3.ForeColor = pres_rand3.BackColor
+        pres_text3.BackColor = WHITE
         If pres_text3.ForeColor = WHITE Then
             pres_text3.BackColor = LightGray
         End If
         pres_text4.ForeColor = pres_rand4.BackColor
+        pres_text4.BackColor = WHITE
         If pres_text4.ForeColor = WHITE Then
             pres_text4.BackColor = LightGray
         End If
         pres_text5.ForeColor = pres_rand5.BackColor
+        pres_text5.BackColor = WHITE
         If pres_text5.ForeColor = WHITE Then
             pres_text5.BackColor = LightGray
         End If
         pres_text6.ForeColor = pres_rand6.BackColor
+        pres_text6.BackColor = WHITE
         If pres_text6.ForeColor = WHITE Then
             pres_text6.BackColor = LightGray
         End If
         pres_text7.ForeColor = pres_rand7.BackColor
+        pres_text7.BackColor = WHITE
         If pres_text7.ForeColor = WHITE Then
             pres_text7.BackColor = LightGray
         End If
         pres_text8.ForeColor = pres_rand8.BackColor
+        pres_text8.BackColor = WHITE
         If pres_text8.ForeColor = WHITE Then
             pres_text8.BackColor = LightGray
         End If
         pres_text9.ForeColor = pres_rand9.BackColor
+        pres_text9.BackColor = WHITE
         If pres_text9.ForeColor = WHITE Then
             pres_text9.BackColor = LightGray
         End If
         pres_text10.ForeColor = pres_rand10.BackColor
+        pres_text10.BackColor = WHITE
         If pres_text10.ForeColor = WHITE Then
             pres_text10.BackColor = LightGray
         End If
@@ -429,42 +439,52 @@ Partial Public Class Farbfenster
         CSTM_rand9.BackColor = CSTM_shape9.BackColor
         CSTM_rand10.BackColor = CSTM_shape10.BackColor
         CSTM_text1.ForeColor = CSTM_shape1.BackColor
+        CSTM_text1.BackColor = WHITE
         If CSTM_text1.ForeColor = WHITE Then
             CSTM_text1.BackColor = LightGray
         End If
         CSTM_text2.ForeColor = CSTM_shape2.BackColor
+        CSTM_text2.BackColor = WHITE
         If CSTM_text2.ForeColor = WHITE Then
             CSTM_text2.BackColor = LightGray
         End If
         CSTM_text3.ForeColor = CSTM_shape3.BackColor
+        CSTM_text3.BackColor = WHITE
         If CSTM_text3.ForeColor = WHITE Then
             CSTM_text3.BackColor = LightGray
         End If
         CSTM_text4.ForeColor = CSTM_shape4.BackColor
+        CSTM_text4.BackColor = WHITE
         If CSTM_text4.ForeColor = WHITE Then
             CSTM_text4.BackColor = LightGray
         End If
         CSTM_text5.ForeColor = CSTM_shape5.BackColor
+        CSTM_text5.BackColor = WHITE
         If CSTM_text5.ForeColor = WHITE Then
             CSTM_text5.BackColor = LightGray
         End If
         CSTM_text6.ForeColor = CSTM_shape6.BackColor
+        CSTM_text6.BackColor = WHITE
         If CSTM_text6.ForeColor = WHITE Then
             CSTM_text6.BackColor = LightGray
         End If
         CSTM_text7.ForeColor = CSTM_shape7.BackColor
+        CSTM_text7.BackColor = WHITE
         If CSTM_text7.ForeColor = WHITE Then
             CSTM_text7.BackColor = LightGray
         End If
         CSTM_text8.ForeColor = CSTM_shape8.BackColor
+        CSTM_text8.BackColor = WHITE
         If CSTM_text8.ForeColor = WHITE Then
             CSTM_text8.BackColor = LightGray
         End If
         CSTM_text9.ForeColor = CSTM_shape9.BackColor
+        CSTM_text9.BackColor = WHITE
         If CSTM_text9.ForeColor = WHITE Then
             CSTM_text9.BackColor = LightGray
         End If
         CSTM_text10.ForeColor = CSTM_shape10.BackColor
+        CSTM_text10.BackColor = WHITE
         If CSTM_text10.ForeColor = WHITE Then
             CSTM_text10.BackColor = LightGray
         End If
