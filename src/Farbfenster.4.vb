@@ -346,81 +346,84 @@ Partial Public Class Farbfenster
         ' Answering No returns before anything is changed. Every later step assumes the user
         ' confirmed.
         If MsgBox("Sind Sie sicher, dass Sie das gewählte Farbschema " & TabControl1.SelectedTab.Name & " der Präsentation zuweisen wollen? Das aktuelle Farbschema geht dabei verloren.", MsgBoxStyle.YesNo, "ZalriNo-Toolbar") = MsgBoxResult.No Then Exit Sub
-        ' Alerts stay off until the end of the method, so an error before then leaves them off.
-        PPT.DisplayAlerts = False
-        ribboninstanz.dialog_Farbe_switch()
-        ' The setting is held False while the theme is rewritten and is put back at the end. Any
-        ' exit between here and the restore would leave it False.
         Dim tmp_farbfenster_update = localSettings.Default.farbfenster_update
-        localSettings.Default.farbfenster_update = False
-        ' Tab names must match "CD" and "Custom" exactly. Any other tab changes no colors, but
-        ' still switches to "present" and runs the steps below.
-        If TabControl1.SelectedTab.Name = "CD" Then
-            ' Swatch order is fixed: 1 to Light1, 2 to Dark1, 3 to Light2, 4 to Dark2, 5 to 10 to
-            ' Accent1 to Accent6. Reordering the swatches on the tab changes which theme slot each
-            ' color lands in.
-            PPT.ActivePresentation.SlideMaster.Theme.ThemeColorScheme.Colors(Microsoft.Office.Core.MsoThemeColorSchemeIndex.msoThemeLight1).RGB = ColorTranslator.ToOle(CD_shape1.BackColor)
-            PPT.ActivePresentation.SlideMaster.Theme.ThemeColorScheme.Colors(Microsoft.Office.Core.MsoThemeColorSchemeIndex.msoThemeDark1).RGB = ColorTranslator.ToOle(CD_shape2.BackColor)
-            PPT.ActivePresentation.SlideMaster.Theme.ThemeColorScheme.Colors(Microsoft.Office.Core.MsoThemeColorSchemeIndex.msoThemeLight2).RGB = ColorTranslator.ToOle(CD_shape3.BackColor)
-            PPT.ActivePresentation.SlideMaster.Theme.ThemeColorScheme.Colors(Microsoft.Office.Core.MsoThemeColorSchemeIndex.msoThemeDark2).RGB = ColorTranslator.ToOle(CD_shape4.BackColor)
-            PPT.ActivePresentation.SlideMaster.Theme.ThemeColorScheme.Colors(Microsoft.Office.Core.MsoThemeColorSchemeIndex.msoThemeAccent1).RGB = ColorTranslator.ToOle(CD_shape5.BackColor)
-            PPT.ActivePresentation.SlideMaster.Theme.ThemeColorScheme.Colors(Microsoft.Office.Core.MsoThemeColorSchemeIndex.msoThemeAccent2).RGB = ColorTranslator.ToOle(CD_shape6.BackColor)
-            PPT.ActivePresentation.SlideMaster.Theme.ThemeColorScheme.Colors(Microsoft.Office.Core.MsoThemeColorSchemeIndex.msoThemeAccent3).RGB = ColorTranslator.ToOle(CD_shape7.BackColor)
-            PPT.ActivePresentation.SlideMaster.Theme.ThemeColorScheme.Colors(Microsoft.Office.Core.MsoThemeColorSchemeIndex.msoThemeAccent4).RGB = ColorTranslator.ToOle(CD_shape8.BackColor)
-            PPT.ActivePresentation.SlideMaster.Theme.ThemeColorScheme.Colors(Microsoft.Office.Core.MsoThemeColorSchemeIndex.msoThemeAccent5).RGB = ColorTranslator.ToOle(CD_shape9.BackColor)
-            PPT.ActivePresentation.SlideMaster.Theme.ThemeColorScheme.Colors(Microsoft.Office.Core.MsoThemeColorSchemeIndex.msoThemeAccent6).RGB = ColorTranslator.ToOle(CD_shape10.BackColor)
+        ' Alerts stay off until the end of the method; the Finally block turns them back on.
+        PPT.DisplayAlerts = False
+        Try
+            ribboninstanz.dialog_Farbe_switch()
+            ' The setting is held False while the theme is rewritten and is put back in the Finally
+            ' block, also when an error occurs.
+            localSettings.Default.farbfenster_update = False
+            ' Tab names must match "CD" and "Custom" exactly. Any other tab changes no colors, but
+            ' still switches to "present" and runs the steps below.
+            If TabControl1.SelectedTab.Name = "CD" Then
+                ' Swatch order is fixed: 1 to Light1, 2 to Dark1, 3 to Light2, 4 to Dark2, 5 to 10 to
+                ' Accent1 to Accent6. Reordering the swatches on the tab changes which theme slot each
+                ' color lands in.
+                PPT.ActivePresentation.SlideMaster.Theme.ThemeColorScheme.Colors(Microsoft.Office.Core.MsoThemeColorSchemeIndex.msoThemeLight1).RGB = ColorTranslator.ToOle(CD_shape1.BackColor)
+                PPT.ActivePresentation.SlideMaster.Theme.ThemeColorScheme.Colors(Microsoft.Office.Core.MsoThemeColorSchemeIndex.msoThemeDark1).RGB = ColorTranslator.ToOle(CD_shape2.BackColor)
+                PPT.ActivePresentation.SlideMaster.Theme.ThemeColorScheme.Colors(Microsoft.Office.Core.MsoThemeColorSchemeIndex.msoThemeLight2).RGB = ColorTranslator.ToOle(CD_shape3.BackColor)
+                PPT.ActivePresentation.SlideMaster.Theme.ThemeColorScheme.Colors(Microsoft.Office.Core.MsoThemeColorSchemeIndex.msoThemeDark2).RGB = ColorTranslator.ToOle(CD_shape4.BackColor)
+                PPT.ActivePresentation.SlideMaster.Theme.ThemeColorScheme.Colors(Microsoft.Office.Core.MsoThemeColorSchemeIndex.msoThemeAccent1).RGB = ColorTranslator.ToOle(CD_shape5.BackColor)
+                PPT.ActivePresentation.SlideMaster.Theme.ThemeColorScheme.Colors(Microsoft.Office.Core.MsoThemeColorSchemeIndex.msoThemeAccent2).RGB = ColorTranslator.ToOle(CD_shape6.BackColor)
+                PPT.ActivePresentation.SlideMaster.Theme.ThemeColorScheme.Colors(Microsoft.Office.Core.MsoThemeColorSchemeIndex.msoThemeAccent3).RGB = ColorTranslator.ToOle(CD_shape7.BackColor)
+                PPT.ActivePresentation.SlideMaster.Theme.ThemeColorScheme.Colors(Microsoft.Office.Core.MsoThemeColorSchemeIndex.msoThemeAccent4).RGB = ColorTranslator.ToOle(CD_shape8.BackColor)
+                PPT.ActivePresentation.SlideMaster.Theme.ThemeColorScheme.Colors(Microsoft.Office.Core.MsoThemeColorSchemeIndex.msoThemeAccent5).RGB = ColorTranslator.ToOle(CD_shape9.BackColor)
+                PPT.ActivePresentation.SlideMaster.Theme.ThemeColorScheme.Colors(Microsoft.Office.Core.MsoThemeColorSchemeIndex.msoThemeAccent6).RGB = ColorTranslator.ToOle(CD_shape10.BackColor)
 
-            ' The default shape for the CD tab is taken from globalSettings, while the Custom tab
-            ' uses customSettings.
-            PPT.ActivePresentation.DefaultShape.Fill.ForeColor.RGB = ColorTranslator.ToOle(globalSettings.Default.stdForm_farbe)
-            PPT.ActivePresentation.DefaultShape.Line.ForeColor.RGB = ColorTranslator.ToOle(globalSettings.Default.stdform_randfarbe)
-            PPT.ActivePresentation.DefaultShape.Line.Weight = globalSettings.Default.stdform_randdicke
-
-
-        ElseIf TabControl1.SelectedTab.Name = "Custom" Then
-            ' Same slot mapping as the CD tab, taken from the CSTM swatches.
-            PPT.ActivePresentation.SlideMaster.Theme.ThemeColorScheme.Colors(Microsoft.Office.Core.MsoThemeColorSchemeIndex.msoThemeLight1).RGB = ColorTranslator.ToOle(CSTM_shape1.BackColor)
-            PPT.ActivePresentation.SlideMaster.Theme.ThemeColorScheme.Colors(Microsoft.Office.Core.MsoThemeColorSchemeIndex.msoThemeDark1).RGB = ColorTranslator.ToOle(CSTM_shape2.BackColor)
-            PPT.ActivePresentation.SlideMaster.Theme.ThemeColorScheme.Colors(Microsoft.Office.Core.MsoThemeColorSchemeIndex.msoThemeLight2).RGB = ColorTranslator.ToOle(CSTM_shape3.BackColor)
-            PPT.ActivePresentation.SlideMaster.Theme.ThemeColorScheme.Colors(Microsoft.Office.Core.MsoThemeColorSchemeIndex.msoThemeDark2).RGB = ColorTranslator.ToOle(CSTM_shape4.BackColor)
-            PPT.ActivePresentation.SlideMaster.Theme.ThemeColorScheme.Colors(Microsoft.Office.Core.MsoThemeColorSchemeIndex.msoThemeAccent1).RGB = ColorTranslator.ToOle(CSTM_shape5.BackColor)
-            PPT.ActivePresentation.SlideMaster.Theme.ThemeColorScheme.Colors(Microsoft.Office.Core.MsoThemeColorSchemeIndex.msoThemeAccent2).RGB = ColorTranslator.ToOle(CSTM_shape6.BackColor)
-            PPT.ActivePresentation.SlideMaster.Theme.ThemeColorScheme.Colors(Microsoft.Office.Core.MsoThemeColorSchemeIndex.msoThemeAccent3).RGB = ColorTranslator.ToOle(CSTM_shape7.BackColor)
-            PPT.ActivePresentation.SlideMaster.Theme.ThemeColorScheme.Colors(Microsoft.Office.Core.MsoThemeColorSchemeIndex.msoThemeAccent4).RGB = ColorTranslator.ToOle(CSTM_shape8.BackColor)
-            PPT.ActivePresentation.SlideMaster.Theme.ThemeColorScheme.Colors(Microsoft.Office.Core.MsoThemeColorSchemeIndex.msoThemeAccent5).RGB = ColorTranslator.ToOle(CSTM_shape9.BackColor)
-            PPT.ActivePresentation.SlideMaster.Theme.ThemeColorScheme.Colors(Microsoft.Office.Core.MsoThemeColorSchemeIndex.msoThemeAccent6).RGB = ColorTranslator.ToOle(CSTM_shape10.BackColor)
-
-            ' The default shape's fill, outline color and outline weight for the Custom tab come
-            ' from customSettings.
-            PPT.ActivePresentation.DefaultShape.Fill.ForeColor.RGB = ColorTranslator.ToOle(customSettings.Default.stdForm_farbe)
-            PPT.ActivePresentation.DefaultShape.Line.ForeColor.RGB = ColorTranslator.ToOle(customSettings.Default.stdform_randfarbe)
-            PPT.ActivePresentation.DefaultShape.Line.Weight = customSettings.Default.stdform_randdicke
-        End If
-        ' "present" must be the control name of the tab in TabControl1.Controls.
-        TabControl1.SelectedTab = TabControl1.Controls("present") 'presentTab
-        ' These radio buttons are set after the theme write, while farbfenster_update is still
-        ' False.
-        rad_masterdesign.Checked = True
-        pres_rad_flex_colors.Checked = True
+                ' The default shape for the CD tab is taken from globalSettings, while the Custom tab
+                ' uses customSettings.
+                PPT.ActivePresentation.DefaultShape.Fill.ForeColor.RGB = ColorTranslator.ToOle(globalSettings.Default.stdForm_farbe)
+                PPT.ActivePresentation.DefaultShape.Line.ForeColor.RGB = ColorTranslator.ToOle(globalSettings.Default.stdform_randfarbe)
+                PPT.ActivePresentation.DefaultShape.Line.Weight = globalSettings.Default.stdform_randdicke
 
 
-        'Sammlung verschiedener Workarounds, um die Änderung der Theme basierenden Formatierungen erkennen zu können
-        PPT.ActiveWindow.ViewType = PowerPoint.PpViewType.ppViewSlide
-        PPT.ActiveWindow.ViewType = PowerPoint.PpViewType.ppViewNormal
-        ' Save and Load share one file name, so the color scheme must be loaded back before the
-        ' font scheme save overwrites the file. TempOrdner is joined without a separator, so it
-        ' has to end with one.
-        PPT.ActivePresentation.SlideMaster.Theme.ThemeColorScheme.Save(globalSettings.Default.TempOrdner & "tmpcolorscheme")
-        PPT.ActivePresentation.SlideMaster.Theme.ThemeColorScheme.Load(globalSettings.Default.TempOrdner & "tmpcolorscheme")
-        ' The font scheme goes through the same save and reload round trip.
-        PPT.ActivePresentation.SlideMaster.Theme.ThemeFontScheme.Save(globalSettings.Default.TempOrdner & "tmpcolorscheme")
-        PPT.ActivePresentation.SlideMaster.Theme.ThemeFontScheme.Load(globalSettings.Default.TempOrdner & "tmpcolorscheme")
-        'Ende Sammlung Workarounds
+            ElseIf TabControl1.SelectedTab.Name = "Custom" Then
+                ' Same slot mapping as the CD tab, taken from the CSTM swatches.
+                PPT.ActivePresentation.SlideMaster.Theme.ThemeColorScheme.Colors(Microsoft.Office.Core.MsoThemeColorSchemeIndex.msoThemeLight1).RGB = ColorTranslator.ToOle(CSTM_shape1.BackColor)
+                PPT.ActivePresentation.SlideMaster.Theme.ThemeColorScheme.Colors(Microsoft.Office.Core.MsoThemeColorSchemeIndex.msoThemeDark1).RGB = ColorTranslator.ToOle(CSTM_shape2.BackColor)
+                PPT.ActivePresentation.SlideMaster.Theme.ThemeColorScheme.Colors(Microsoft.Office.Core.MsoThemeColorSchemeIndex.msoThemeLight2).RGB = ColorTranslator.ToOle(CSTM_shape3.BackColor)
+                PPT.ActivePresentation.SlideMaster.Theme.ThemeColorScheme.Colors(Microsoft.Office.Core.MsoThemeColorSchemeIndex.msoThemeDark2).RGB = ColorTranslator.ToOle(CSTM_shape4.BackColor)
+                PPT.ActivePresentation.SlideMaster.Theme.ThemeColorScheme.Colors(Microsoft.Office.Core.MsoThemeColorSchemeIndex.msoThemeAccent1).RGB = ColorTranslator.ToOle(CSTM_shape5.BackColor)
+                PPT.ActivePresentation.SlideMaster.Theme.ThemeColorScheme.Colors(Microsoft.Office.Core.MsoThemeColorSchemeIndex.msoThemeAccent2).RGB = ColorTranslator.ToOle(CSTM_shape6.BackColor)
+                PPT.ActivePresentation.SlideMaster.Theme.ThemeColorScheme.Colors(Microsoft.Office.Core.MsoThemeColorSchemeIndex.msoThemeAccent3).RGB = ColorTranslator.ToOle(CSTM_shape7.BackColor)
+                PPT.ActivePresentation.SlideMaster.Theme.ThemeColorScheme.Colors(Microsoft.Office.Core.MsoThemeColorSchemeIndex.msoThemeAccent4).RGB = ColorTranslator.ToOle(CSTM_shape8.BackColor)
+                PPT.ActivePresentation.SlideMaster.Theme.ThemeColorScheme.Colors(Microsoft.Office.Core.MsoThemeColorSchemeIndex.msoThemeAccent5).RGB = ColorTranslator.ToOle(CSTM_shape9.BackColor)
+                PPT.ActivePresentation.SlideMaster.Theme.ThemeColorScheme.Colors(Microsoft.Office.Core.MsoThemeColorSchemeIndex.msoThemeAccent6).RGB = ColorTranslator.ToOle(CSTM_shape10.BackColor)
 
-        localSettings.Default.farbfenster_update = tmp_farbfenster_update
-        ' Runs after farbfenster_update is restored, unlike the toggle at the start.
-        ribboninstanz.dialog_Farbe_switch() 'Aktualisiert Symbole im Ribbon und Themefarben und verlängert Wiedervorlagezeit
-        PPT.DisplayAlerts = True
+                ' The default shape's fill, outline color and outline weight for the Custom tab come
+                ' from customSettings.
+                PPT.ActivePresentation.DefaultShape.Fill.ForeColor.RGB = ColorTranslator.ToOle(customSettings.Default.stdForm_farbe)
+                PPT.ActivePresentation.DefaultShape.Line.ForeColor.RGB = ColorTranslator.ToOle(customSettings.Default.stdform_randfarbe)
+                PPT.ActivePresentation.DefaultShape.Line.Weight = customSettings.Default.stdform_randdicke
+            End If
+            ' "present" must be the control name of the tab in TabControl1.Controls.
+            TabControl1.SelectedTab = TabControl1.Controls("present") 'presentTab
+            ' These radio buttons are set after the theme write, while farbfenster_update is still
+            ' False.
+            rad_masterdesign.Checked = True
+            pres_rad_flex_colors.Checked = True
+
+
+            'Sammlung verschiedener Workarounds, um die Änderung der Theme basierenden Formatierungen erkennen zu können
+            PPT.ActiveWindow.ViewType = PowerPoint.PpViewType.ppViewSlide
+            PPT.ActiveWindow.ViewType = PowerPoint.PpViewType.ppViewNormal
+            ' Save and Load share one file name, so the color scheme must be loaded back before the
+            ' font scheme save overwrites the file. TempOrdner is joined without a separator, so it
+            ' has to end with one.
+            PPT.ActivePresentation.SlideMaster.Theme.ThemeColorScheme.Save(globalSettings.Default.TempOrdner & "tmpcolorscheme")
+            PPT.ActivePresentation.SlideMaster.Theme.ThemeColorScheme.Load(globalSettings.Default.TempOrdner & "tmpcolorscheme")
+            ' The font scheme goes through the same save and reload round trip.
+            PPT.ActivePresentation.SlideMaster.Theme.ThemeFontScheme.Save(globalSettings.Default.TempOrdner & "tmpcolorscheme")
+            PPT.ActivePresentation.SlideMaster.Theme.ThemeFontScheme.Load(globalSettings.Default.TempOrdner & "tmpcolorscheme")
+            'Ende Sammlung Workarounds
+
+        Finally
+            localSettings.Default.farbfenster_update = tmp_farbfenster_update
+            ' Runs after farbfenster_update is restored, unlike the toggle at the start.
+            ribboninstanz.dialog_Farbe_switch() 'Aktualisiert Symbole im Ribbon und Themefarben und verlängert Wiedervorlagezeit
+            PPT.DisplayAlerts = True
+        End Try
 
     End Sub
 
