@@ -82,7 +82,7 @@ Partial Public Class Ribbon
             On Error Resume Next
 
             If IsError(ActiveSlide.Shapes.Count) Then GoTo dort
-            On Error GoTo 0
+            On Error GoTo fehler_handler
 
         End If
 
@@ -163,7 +163,7 @@ Partial Public Class Ribbon
 
                 If .ShapeRange.Count = 1 Or AmpelStatus_aus_excel <> "" Then
 
-                    On Error GoTo 0
+                    On Error GoTo fehler_handler
 
                     If AmpelStatus_aus_excel = "" Then
                         ampel_insert_own = ppt.ActiveWindow.Selection.ShapeRange.Item(1)
@@ -300,6 +300,7 @@ Partial Public Class Ribbon
                 Objektname = ampelinstanz.Text
             End If
         End With
+        On Error GoTo fehler_handler
 
         ' A status from the caller overrides the cycle but keeps the old variant. For example,
         ' "ampelr" on an old "ampelgr_kl" becomes "ampelr_kl".
@@ -520,9 +521,9 @@ dort:
                 If .ShapeRange.Count = 1 Then
                     statuspfeil = ppt.ActiveWindow.Selection.ShapeRange.Item(1)
                     ' Truncates the shape's name to 11 characters in place, so a copy named
-                    ' "status_done2" is still recognised. This rename is kept even when the shape
-                    ' turns out not to be a status arrow.
-                    statuspfeil.Name = Left(statuspfeil.Name, 11)
+                    ' "status_done2" is still recognised. Other shapes keep their name.
+                    Dim kurzname As String = Left(statuspfeil.Name, 11)
+                    If kurzname = "status_neut" Or kurzname = "status_done" Or kurzname = "status_open" Then statuspfeil.Name = kurzname
 
 
                     If statuspfeil.Name = "status_neut" Then
