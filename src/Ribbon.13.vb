@@ -61,6 +61,7 @@ Partial Public Class Ribbon
             Else
 
                 Dim neuerName As String
+                Dim alteAlerts As PowerPoint.PpAlertLevel = ppt.DisplayAlerts
 
 
                 If ppt.ActiveWindow.ViewType = Microsoft.Office.Interop.PowerPoint.PpViewType.ppViewNormal Then
@@ -362,6 +363,7 @@ Partial Public Class Ribbon
                                                                                                         Else
                                                                                                             ' An unrecognised object name leaves here without
                                                                                                             ' opening a deck or pasting anything.
+                                                                                                            ppt.DisplayAlerts = alteAlerts
                                                                                                             Exit Sub
                                                                                                         End If
 
@@ -411,6 +413,7 @@ Partial Public Class Ribbon
                     System.IO.File.Delete(globalSettings.Default.TempOrdner + neuerName)
                     ' The normal path ends here so it does not fall through into the message
                     ' labels below.
+                    ppt.DisplayAlerts = alteAlerts
                     Exit Sub
 
                 End If
@@ -425,6 +428,7 @@ fehler:
                 If localSettings.Default.Sprache = "EN" Then
                     MsgBox("Please select a slide in standard view.", MsgBoxStyle.Exclamation, TOOLBARNAME)
                 End If
+                ppt.DisplayAlerts = alteAlerts
                 Exit Sub
 fehler2:
                 If localSettings.Default.Sprache = "DE" Then
@@ -438,6 +442,7 @@ fehler2:
                 On Error Resume Next
                 ppt.Presentations(globalSettings.Default.TempOrdner + neuerName).Close()
                 System.IO.File.Delete(globalSettings.Default.TempOrdner + neuerName)
+                ppt.DisplayAlerts = alteAlerts
 
             End If
         End If
@@ -453,11 +458,6 @@ fehler2:
         'Suchfunktion durch Liste
 
         getlabel = languagetext(working_button, "Label")
-        ' Errors from Invalidate are ignored, for example while ribbon has not been assigned yet.
-        On Error Resume Next
-
-        ' Invalidate makes Office query the callbacks of all controls again.
-        ribbon.Invalidate()
 
     End Function
     ''' <summary>
@@ -470,9 +470,6 @@ fehler2:
         'Suchfunktion durch Liste
 
         languageScreen = languagetext(working_button, "Screen")
-        On Error Resume Next
-
-        ribbon.Invalidate()
 
     End Function
     ''' <summary>
@@ -485,9 +482,6 @@ fehler2:
         'Suchfunktion durch Liste
 
         languageSuper = languagetext(working_button, "Super")
-        On Error Resume Next
-
-        ribbon.Invalidate()
 
     End Function
 End Class

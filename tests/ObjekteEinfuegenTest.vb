@@ -287,6 +287,15 @@ Public Class ObjekteEinfuegenTest
     End Sub
 
     <Fact>
+    Public Sub Einfuegen_aus_Vorlage_laesst_Warnungen_an()
+        Dim ribbon = Starten()
+        PPT.DisplayAlerts = PowerPoint.PpAlertLevel.ppAlertsAll
+        Assert.Empty(Meldungen(Sub() ribbon.Insertfromppt("Karten", "Welt")))
+        Assert.Single(Formen())
+        Assert.Equal(PowerPoint.PpAlertLevel.ppAlertsAll, PPT.DisplayAlerts)
+    End Sub
+
+    <Fact>
     Public Sub Logo_fehlt_meldet()
         Dim ribbon = Starten()
         BrasaVio.globalSettings.Default.Customer_logo = "/tmp/kein_logo.png"
