@@ -70,7 +70,7 @@ errvar:
     End Sub
 
     ''' <summary>
-    ''' Creates its own Excel instance and looks the name up in that instance's Workbooks. Any
+    ''' Attaches to the running Excel instance and looks the name up in that instance's Workbooks. Any
     ''' lookup error is swallowed, so the result is True only when Item returns an object and
     ''' otherwise stays at the Boolean default, False.
     ''' </summary>
@@ -78,8 +78,8 @@ errvar:
         Dim objApp As Excel.Application
         Dim objWkb As Object
 
-        objApp = New Excel.Application
         On Error Resume Next
+        objApp = CType(GetObject(, "Excel.Application"), Excel.Application)
         objWkb = objApp.Workbooks.Item(sFile)
         If Not objWkb Is Nothing Then WkbExists = True
         On Error GoTo 0
