@@ -47,7 +47,7 @@ fehler:
         Dim oben As String = CType(ppt.ActiveWindow.Selection.ShapeRange.Top, String)
         Dim breite As String = CType(ppt.ActiveWindow.Selection.ShapeRange.Width, String)
         Dim höhe As String = CType(ppt.ActiveWindow.Selection.ShapeRange.Height, String)
-        MsgBox("Objekt: " + name + " - " + links + " - " + oben + " - " + links + " - " + oben + höhe)
+        MsgBox("Objekt: " + name + " - " + links + " - " + oben + " - " + breite + " - " + höhe)
         Dim linie As PowerPoint.LineFormat
         ' Draws a dashed guide line on the slide master from the shape's top-left corner to its
         ' bottom-right corner.
