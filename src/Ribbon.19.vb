@@ -8,18 +8,18 @@ Partial Public Class Ribbon
 #Region "alt Ansicht_changeViewType_toslide "
 
     ''' <summary>
-    ''' With Folie 0 the current slide is used, or slide 1 if its number cannot be read. Returns
+    ''' With Folie 0 the current slide is used, or slide 1 if its index cannot be read. Returns
     ''' "IO" on success, otherwise a message in the configured language.
     ''' </summary>
     Public Shared Function Ansicht_changeViewType_toslide(Optional ByVal Folie As Integer = 0) As String
         On Error Resume Next
 
         If Folie = 0 Then
-            Select Case ThisAddIn.ribboninstanz.ppt.ActiveWindow.View.Slide.slidenumber
+            Select Case ThisAddIn.ribboninstanz.ppt.ActiveWindow.View.Slide.SlideIndex
                 Case 0
                     Folie = 1
                 Case Is >= 1
-                    Folie = ThisAddIn.ribboninstanz.ppt.ActiveWindow.View.Slide.slidenumber
+                    Folie = ThisAddIn.ribboninstanz.ppt.ActiveWindow.View.Slide.SlideIndex
                 Case Else
                     Folie = 1
             End Select

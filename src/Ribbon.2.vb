@@ -124,7 +124,7 @@ Partial Public Class Ribbon
             MsgBox("Saveordner: " & globalSettings.Default.TempOrdner)
         End If
         If localSettings.Default.debugmeldungen = True Then
-            MsgBox("Filetype: " & PpSaveAsFileType.ppSaveAsDefault)
+            MsgBox("Filetype: " & sendeinstanz.Lbl_typ.Text)
         End If
 
         ' The first copy's extension depends on the save format used. For ppSaveAsDefault it can
@@ -243,6 +243,10 @@ On Error GoTo 0
             System.IO.File.Delete(globalSettings.Default.TempOrdner & Mailtext & ".pdf")
 
         End If
+        If System.IO.File.Exists(globalSettings.Default.TempOrdner & Mailtext & ".pptm") = True Then
+            System.IO.File.Delete(globalSettings.Default.TempOrdner & Mailtext & ".pptm")
+
+        End If
         Exit Sub
 
 
@@ -321,7 +325,7 @@ error1:
     ''' 1-based index into Slides.
     ''' </summary>
     Private Sub insertSections(ByVal Foliennummer As Integer, ByVal AbschnittName As String)
-        ppt.ActivePresentation.SectionProperties.AddBeforeSlide(ppt.ActivePresentation.Slides(Foliennummer).SlideNumber, AbschnittName)
+        ppt.ActivePresentation.SectionProperties.AddBeforeSlide(ppt.ActivePresentation.Slides(Foliennummer).SlideIndex, AbschnittName)
     End Sub
 
 End Class

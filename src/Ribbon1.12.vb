@@ -598,7 +598,7 @@ Partial Public Class Ribbon
     End Function
 
     ''' <summary>
-    ''' Indexes the active presentation by the slide number of the active window's view. Any error
+    ''' Indexes the active presentation by the slide index of the active window's view. Any error
     ''' here, such as no open presentation or a view without a current slide, returns Nothing, so
     ''' callers must check for it. The error handler is set after the Application object is created,
     ''' so a failure on that line is not caught.
@@ -607,7 +607,7 @@ Partial Public Class Ribbon
         Dim powerpointapp As Microsoft.Office.Interop.PowerPoint.Application
         powerpointapp = New Microsoft.Office.Interop.PowerPoint.Application
         On Error GoTo errorhandler
-        Return powerpointapp.ActivePresentation.Slides(powerpointapp.ActiveWindow.View.Slide.slidenumber)
+        Return powerpointapp.ActivePresentation.Slides(powerpointapp.ActiveWindow.View.Slide.SlideIndex)
 errorhandler:
         Return Nothing
 

@@ -1215,18 +1215,18 @@ fehlerbehandlung:
 
         Select Case Folie
             Case Nothing
-                Select Case PPT.ActiveWindow.View.Slide.slidenumber
+                Select Case PPT.ActiveWindow.View.Slide.SlideIndex
                     Case 0
                         Folie = 1
                     Case Is >= 1
-                        Folie = PPT.ActiveWindow.View.Slide.slidenumber
+                        Folie = PPT.ActiveWindow.View.Slide.SlideIndex
                     Case Else
 
                         Folie = 1
                 End Select
         End Select
 
-        ' Slide numbers start at 1, so 1 is the lowest slide GotoSlide can take.
+        ' Slide indexes start at 1, so 1 is the lowest slide GotoSlide can take.
         If Folie = 0 Then Folie = 1
 
         On Error GoTo fehlerbehandlung
