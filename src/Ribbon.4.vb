@@ -280,8 +280,9 @@ Partial Public Class Ribbon
                     ' 0 is msoFalse. Connectors are handled in the next loop, after their targets
                     ' have moved.
                     If App.ActiveWindow.Selection.ShapeRange(i).Connector = 0 Then 'Connectoren ausnehmen
+                        Dim alteBreite As Double = App.ActiveWindow.Selection.ShapeRange(i).Width
                         App.ActiveWindow.Selection.ShapeRange(i).Height = Prozentuale_Groessenaenderung * App.ActiveWindow.Selection.ShapeRange(i).Height
-                        App.ActiveWindow.Selection.ShapeRange(i).Width = Prozentuale_Groessenaenderung * App.ActiveWindow.Selection.ShapeRange(i).Width
+                        App.ActiveWindow.Selection.ShapeRange(i).Width = Prozentuale_Groessenaenderung * alteBreite
                         'Position links-oben, um Offset verändern
                         If Not App.ActiveWindow.Selection.ShapeRange(i).Left = Offsetx Then
                             App.ActiveWindow.Selection.ShapeRange(i).Left = Prozentuale_Groessenaenderung * (App.ActiveWindow.Selection.ShapeRange(i).Left - Offsetx) + Offsetx
@@ -356,8 +357,9 @@ nextitem2:
 
                 With App.ActiveWindow.Selection.ShapeRange
 
+                    Dim alteBreite As Double = .Width
                     .Height = Prozentuale_Groessenaenderung * .Height
-                    .Width = Prozentuale_Groessenaenderung * .Width
+                    .Width = Prozentuale_Groessenaenderung * alteBreite
 
                 End With
             End If
