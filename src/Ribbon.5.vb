@@ -243,6 +243,7 @@ Partial Public Class Ribbon
         End If
 
         If l > 0 Then
+            ReDim Preserve namen(l - 1)
             PowApp.ActiveWindow.Selection.SlideRange.Shapes.Range(namen).Select()
         ElseIf l = 0 Then
             If My.Settings.Sprache = "DE" Then

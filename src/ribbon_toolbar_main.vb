@@ -178,8 +178,9 @@ Partial Public Class Ribbon
 
             'If z2 then wird nur ausgeführt, wenn überhaupt Elemente im Array "gleich_zeichenliste" gefüllt sind 
             If z2 > 0 Then
-                ' Only the z2 collected names were filled. Passing msoTrue replaces the current
-                ' selection instead of adding to it.
+                ' Only the z2 collected names were filled, so the empty slots are cut off. Passing
+                ' msoTrue replaces the current selection instead of adding to it.
+                ReDim Preserve gleiche_zeichenliste(z2 - 1)
                 PPApp.ActiveWindow.Selection.SlideRange.Shapes.Range(gleiche_zeichenliste).Select(MsoTriState.msoTrue)
             ElseIf z2 = 0 Then
                 If localSettings.Default.Sprache = "DE" Then : MsgBox("Keinen Text gefunden.", MsgBoxStyle.Exclamation, TOOLBARNAME) : End If
