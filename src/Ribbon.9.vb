@@ -238,7 +238,9 @@ Partial Public Class Ribbon
                 End If
             Next
             'gesamte selektion wieder herstellen
-            ppt.ActiveWindow.Selection.SlideRange.Shapes.Range(shapename).Select(MsoTriState.msoTrue)
+            Dim auswahl(scount - 1) As String
+            Array.Copy(shapename, 1, auswahl, 0, scount)
+            ppt.ActiveWindow.Selection.SlideRange.Shapes.Range(auswahl).Select(MsoTriState.msoTrue)
             Exit Sub
 FormError:
             If localSettings.Default.Sprache = "DE" Then
