@@ -60,10 +60,10 @@ Partial Public Class Ribbon
                 End If
 
                 On Error Resume Next
-                ' Builds name + suffix + yyyymmdd + original extension. The date parts assume a
-                ' dd.mm.yyyy string, e.g. 05.03.2024 gives 20240305. If the name has no dot, Left
+                ' Builds name + suffix + yyyymmdd + original extension. The date part is today's
+                ' date, e.g. 5 March 2024 gives 20240305. If the name has no dot, Left
                 ' gets -1 and fails, so the name stays empty for the fallback below.
-                AktuellerDateiname = Left(ppt.ActivePresentation.Name, InStrRev(ppt.ActivePresentation.Name, ".", , vbTextCompare) - 1) & MySelection & Right(Date.Today, 4) & Mid(Date.Today, 4, 2) & Left(Date.Today, 2) & Right(ppt.ActivePresentation.Name, Len(ppt.ActivePresentation.Name) - InStrRev(ppt.ActivePresentation.Name, ".", , vbTextCompare) + 1)
+                AktuellerDateiname = Left(ppt.ActivePresentation.Name, InStrRev(ppt.ActivePresentation.Name, ".", , vbTextCompare) - 1) & MySelection & Date.Today.ToString("yyyyMMdd") & Right(ppt.ActivePresentation.Name, Len(ppt.ActivePresentation.Name) - InStrRev(ppt.ActivePresentation.Name, ".", , vbTextCompare) + 1)
 
                 On Error GoTo 0
                 AktuellerPfad = ppt.ActivePresentation.Path
@@ -71,7 +71,7 @@ Partial Public Class Ribbon
                 If (AktuellerDateiname = "") Then
                     ' An unsaved presentation has no extension, e.g. "Presentation1" gives
                     ' "Presentation1_selection_20240305.pptx".
-                    AktuellerDateiname = ppt.ActivePresentation.Name & MySelection & Right(Date.Today, 4) & Mid(Date.Today, 4, 2) & Left(Date.Today, 2) & ".pptx"
+                    AktuellerDateiname = ppt.ActivePresentation.Name & MySelection & Date.Today.ToString("yyyyMMdd") & ".pptx"
                 End If
 
                 If AktuellerPfad = "" Then
@@ -163,35 +163,35 @@ Partial Public Class Ribbon
                 ' These types get a .pptx name that always carries "_Auswahl_", whatever the
                 ' language setting.
                 If PPTNAME = ".pptm" Then
-                    AktuellerDateiname = Left(ppt.ActivePresentation.Name, InStrRev(ppt.ActivePresentation.Name, ".", , vbTextCompare) - 1) & "_Auswahl_" & Right(Date.Today, 4) & Mid(Date.Today, 4, 2) & Left(Date.Today, 2) & ".pptx"
+                    AktuellerDateiname = Left(ppt.ActivePresentation.Name, InStrRev(ppt.ActivePresentation.Name, ".", , vbTextCompare) - 1) & "_Auswahl_" & Date.Today.ToString("yyyyMMdd") & ".pptx"
                 End If
 
                 If PPTNAME = ".potm" Then
-                    AktuellerDateiname = Left(ppt.ActivePresentation.Name, InStrRev(ppt.ActivePresentation.Name, ".", , vbTextCompare) - 1) & "_Auswahl_" & Right(Date.Today, 4) & Mid(Date.Today, 4, 2) & Left(Date.Today, 2) & ".pptx"
+                    AktuellerDateiname = Left(ppt.ActivePresentation.Name, InStrRev(ppt.ActivePresentation.Name, ".", , vbTextCompare) - 1) & "_Auswahl_" & Date.Today.ToString("yyyyMMdd") & ".pptx"
                 End If
 
 
                 If PPTNAME = ".ppsm" Then
-                    AktuellerDateiname = Left(ppt.ActivePresentation.Name, InStrRev(ppt.ActivePresentation.Name, ".", , vbTextCompare) - 1) & "_Auswahl_" & Right(Date.Today, 4) & Mid(Date.Today, 4, 2) & Left(Date.Today, 2) & ".pptx"
+                    AktuellerDateiname = Left(ppt.ActivePresentation.Name, InStrRev(ppt.ActivePresentation.Name, ".", , vbTextCompare) - 1) & "_Auswahl_" & Date.Today.ToString("yyyyMMdd") & ".pptx"
                 End If
 
 
                 If PPTNAME = ".pptm" Then
-                    AktuellerDateiname = Left(ppt.ActivePresentation.Name, InStrRev(ppt.ActivePresentation.Name, ".", , vbTextCompare) - 1) & "_Auswahl_" & Right(Date.Today, 4) & Mid(Date.Today, 4, 2) & Left(Date.Today, 2) & ".pptx"
+                    AktuellerDateiname = Left(ppt.ActivePresentation.Name, InStrRev(ppt.ActivePresentation.Name, ".", , vbTextCompare) - 1) & "_Auswahl_" & Date.Today.ToString("yyyyMMdd") & ".pptx"
                 End If
 
 
                 If PPTNAME = ".ppam" Then
-                    AktuellerDateiname = Left(ppt.ActivePresentation.Name, InStrRev(ppt.ActivePresentation.Name, ".", , vbTextCompare) - 1) & "_Auswahl_" & Right(Date.Today, 4) & Mid(Date.Today, 4, 2) & Left(Date.Today, 2) & ".pptx"
+                    AktuellerDateiname = Left(ppt.ActivePresentation.Name, InStrRev(ppt.ActivePresentation.Name, ".", , vbTextCompare) - 1) & "_Auswahl_" & Date.Today.ToString("yyyyMMdd") & ".pptx"
                 End If
 
                 If PPTNAME = ".ppa" Then
-                    AktuellerDateiname = Left(ppt.ActivePresentation.Name, InStrRev(ppt.ActivePresentation.Name, ".", , vbTextCompare) - 1) & "_Auswahl_" & Right(Date.Today, 4) & Mid(Date.Today, 4, 2) & Left(Date.Today, 2) & ".pptx"
+                    AktuellerDateiname = Left(ppt.ActivePresentation.Name, InStrRev(ppt.ActivePresentation.Name, ".", , vbTextCompare) - 1) & "_Auswahl_" & Date.Today.ToString("yyyyMMdd") & ".pptx"
                 End If
 
 
                 If PPTNAME = ".ppt" Then
-                    AktuellerDateiname = Left(ppt.ActivePresentation.Name, InStrRev(ppt.ActivePresentation.Name, ".", , vbTextCompare) - 1) & "_Auswahl_" & Right(Date.Today, 4) & Mid(Date.Today, 4, 2) & Left(Date.Today, 2) & ".pptx"
+                    AktuellerDateiname = Left(ppt.ActivePresentation.Name, InStrRev(ppt.ActivePresentation.Name, ".", , vbTextCompare) - 1) & "_Auswahl_" & Date.Today.ToString("yyyyMMdd") & ".pptx"
                 End If
 
                 ' TempOrdner is joined without a separator, so it must end with one. The copy
@@ -245,6 +245,7 @@ Partial Public Class Ribbon
 
                         ' FilterIndex is 1-based and follows the order of the Filter entries: 1
                         ' pptx, 2 ppt 97-2003, 3 pdf.
+                        On Error Resume Next
                         If .FilterIndex = 1 Then
 
                             ppt.ActivePresentation.SaveCopyAs(.FileName, PowerPoint.PpSaveAsFileType.ppSaveAsDefault, Office.MsoTriState.msoTriStateMixed)
@@ -255,6 +256,10 @@ Partial Public Class Ribbon
                         If .FilterIndex = 3 Then
                             ppt.ActivePresentation.SaveCopyAs(.FileName, PowerPoint.PpSaveAsFileType.ppSaveAsPDF, Office.MsoTriState.msoTriStateMixed)
                         End If
+                        If Err.Number <> 0 Then
+                            MsgBox(Err.Description, vbExclamation, TOOLBARNAME)
+                        End If
+                        On Error GoTo 0
                         ' Closes the trimmed temp copy. The loop below then works on whichever
                         ' presentation is active afterwards.
                         ppt.ActivePresentation.Close()

@@ -90,6 +90,25 @@ Public Class DateiTest
     End Sub
 
     <Fact>
+    Public Sub Auswahl_speichern_mit_englischem_Datumsformat()
+        Dim kultur = Threading.Thread.CurrentThread.CurrentCulture
+        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("en-US")
+        Try
+            Dim ribbon = Starten()
+            Oeffnen("/tmp/i5/englisch.pptx", "A", "B")
+            PPT.SelectSlides({2})
+            IO.File.Delete("/tmp/i5/auswahl_en.pptx")
+            Antworten(Datei("/tmp/i5/auswahl_en.pptx"))
+
+            ribbon.btn_FSpeichern_Click(Knopf("btn_FSpeichern"))
+
+            Assert.Equal({"B"}, XElement.Load("/tmp/i5/auswahl_en.pptx").Elements("Slide").Select(Function(s) CStr(s.Attribute("name"))))
+        Finally
+            Threading.Thread.CurrentThread.CurrentCulture = kultur
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub Auswahl_per_Mail_zeigt_Mail_mit_gekuerzter_Anlage()
         Dim ribbon = Starten()
         Dim p = Oeffnen("/tmp/i5/mail.pptx", "A", "B", "C")
