@@ -400,9 +400,8 @@ errvar:
         ElseIf control.Id = "gal_Flaggen" Then
             getimage = My.Resources.Resource1.Germany
         ElseIf control.Id = "gal_Stuff" Then
-            ' GetThumbnailImage scales the picture to a 16 by 16 icon. The API requires an abort
-            ' delegate, and IntPtr.Zero passes no callback data.
-            getimage = My.Resources.stuff.Lupe_FC.GetThumbnailImage(16, 16, New System.Drawing.Image.GetThumbnailImageAbort(AddressOf delegat), System.IntPtr.Zero)
+            ' Vorschau scales the picture to a 16 by 16 icon and disposes the resource bitmap.
+            getimage = Vorschau(My.Resources.stuff.Lupe_FC, 16)
 
         ElseIf control.Id = "btn_Insert_Logo" Then
             getimage = My.Resources.Resource1.bank

@@ -35,25 +35,25 @@ Partial Public Class Ribbon
                 Case 6
                     ' Items 6 to 15 are scaled to 32 x 32. Items 1 to 5 are returned at their
                     ' stored size.
-                    vorschaubilder = My.Resources.Resource1.Achtung_ico.GetThumbnailImage(32, 32, New Image.GetThumbnailImageAbort(AddressOf delegat), IntPtr.Zero)
+                    vorschaubilder = Vorschau(My.Resources.Resource1.Achtung_ico, 32)
                 Case 7
-                    vorschaubilder = My.Resources.Resource1.Baustelle_ico.GetThumbnailImage(32, 32, New Image.GetThumbnailImageAbort(AddressOf delegat), IntPtr.Zero)
+                    vorschaubilder = Vorschau(My.Resources.Resource1.Baustelle_ico, 32)
                 Case 8
-                    vorschaubilder = My.Resources.Resource1.Parkplatz_ico.GetThumbnailImage(32, 32, New Image.GetThumbnailImageAbort(AddressOf delegat), IntPtr.Zero)
+                    vorschaubilder = Vorschau(My.Resources.Resource1.Parkplatz_ico, 32)
                 Case 9
-                    vorschaubilder = My.Resources.Resource1.Sackgasse_ico.GetThumbnailImage(32, 32, New Image.GetThumbnailImageAbort(AddressOf delegat), IntPtr.Zero)
+                    vorschaubilder = Vorschau(My.Resources.Resource1.Sackgasse_ico, 32)
                 Case 10
-                    vorschaubilder = My.Resources.Resource1.Umleitung_links_ico.GetThumbnailImage(32, 32, New Image.GetThumbnailImageAbort(AddressOf delegat), IntPtr.Zero)
+                    vorschaubilder = Vorschau(My.Resources.Resource1.Umleitung_links_ico, 32)
                 Case 11
-                    vorschaubilder = My.Resources.Resource1.Umleitung_rechts_ico.GetThumbnailImage(32, 32, New Image.GetThumbnailImageAbort(AddressOf delegat), IntPtr.Zero)
+                    vorschaubilder = Vorschau(My.Resources.Resource1.Umleitung_rechts_ico, 32)
                 Case 12
-                    vorschaubilder = My.Resources.Resource1.vorfahrt_ico.GetThumbnailImage(32, 32, New Image.GetThumbnailImageAbort(AddressOf delegat), IntPtr.Zero)
+                    vorschaubilder = Vorschau(My.Resources.Resource1.vorfahrt_ico, 32)
                 Case 13
-                    vorschaubilder = My.Resources.stuff.Citysign_ico.GetThumbnailImage(32, 32, New Image.GetThumbnailImageAbort(AddressOf delegat), IntPtr.Zero)
+                    vorschaubilder = Vorschau(My.Resources.stuff.Citysign_ico, 32)
                 Case 14
-                    vorschaubilder = My.Resources.stuff.Citysign2_ico.GetThumbnailImage(32, 32, New Image.GetThumbnailImageAbort(AddressOf delegat), IntPtr.Zero)
+                    vorschaubilder = Vorschau(My.Resources.stuff.Citysign2_ico, 32)
                 Case 15
-                    vorschaubilder = My.Resources.stuff.Citysign3_ico.GetThumbnailImage(32, 32, New Image.GetThumbnailImageAbort(AddressOf delegat), IntPtr.Zero)
+                    vorschaubilder = Vorschau(My.Resources.stuff.Citysign3_ico, 32)
 
                 Case Else
                     vorschaubilder = My.Resources.Resource1._Stop
@@ -66,7 +66,7 @@ Partial Public Class Ribbon
                 Case 1
                     ' Only the world map is scaled, here to 64 x 64. The other maps are returned
                     ' as stored.
-                    vorschaubilder = My.Resources.Resource1.world.GetThumbnailImage(64, 64, New Image.GetThumbnailImageAbort(AddressOf delegat), IntPtr.Zero)
+                    vorschaubilder = Vorschau(My.Resources.Resource1.world, 64)
                 Case 2
                     vorschaubilder = My.Resources.stuff.europa_ico
                 Case 3
@@ -174,21 +174,21 @@ Partial Public Class Ribbon
                 Case 1
                     ' Every item in this gallery is shown at 48 x 48. The Case Else fallback is
                     ' not scaled.
-                    vorschaubilder = My.Resources.stuff.Lupe_FC.GetThumbnailImage(48, 48, New Image.GetThumbnailImageAbort(AddressOf delegat), IntPtr.Zero)
+                    vorschaubilder = Vorschau(My.Resources.stuff.Lupe_FC, 48)
                 Case 2
-                    vorschaubilder = My.Resources.stuff.Idee_ico.GetThumbnailImage(48, 48, New Image.GetThumbnailImageAbort(AddressOf delegat), IntPtr.Zero)
+                    vorschaubilder = Vorschau(My.Resources.stuff.Idee_ico, 48)
                 Case 3
-                    vorschaubilder = My.Resources.stuff.Aha_ico.GetThumbnailImage(48, 48, New Image.GetThumbnailImageAbort(AddressOf delegat), IntPtr.Zero)
+                    vorschaubilder = Vorschau(My.Resources.stuff.Aha_ico, 48)
                 Case 4
-                    vorschaubilder = My.Resources.stuff.pin.GetThumbnailImage(48, 48, New Image.GetThumbnailImageAbort(AddressOf delegat), IntPtr.Zero)
+                    vorschaubilder = Vorschau(My.Resources.stuff.pin, 48)
                 Case 5
-                    vorschaubilder = My.Resources.stuff.BB_Stoerer.GetThumbnailImage(48, 48, New Image.GetThumbnailImageAbort(AddressOf delegat), IntPtr.Zero)
+                    vorschaubilder = Vorschau(My.Resources.stuff.BB_Stoerer, 48)
                 Case 6
-                    vorschaubilder = My.Resources.stuff.BB_Conclusion.GetThumbnailImage(48, 48, New Image.GetThumbnailImageAbort(AddressOf delegat), IntPtr.Zero)
+                    vorschaubilder = Vorschau(My.Resources.stuff.BB_Conclusion, 48)
                 Case 7
-                    vorschaubilder = My.Resources.stuff.BB_rechts.GetThumbnailImage(48, 48, New Image.GetThumbnailImageAbort(AddressOf delegat), IntPtr.Zero)
+                    vorschaubilder = Vorschau(My.Resources.stuff.BB_rechts, 48)
                 Case 8
-                    vorschaubilder = My.Resources.stuff.BB_unten.GetThumbnailImage(48, 48, New Image.GetThumbnailImageAbort(AddressOf delegat), IntPtr.Zero)
+                    vorschaubilder = Vorschau(My.Resources.stuff.BB_unten, 48)
                 Case Else
                     vorschaubilder = My.Resources.stuff.Lupe_FC
             End Select
@@ -206,6 +206,12 @@ Partial Public Class Ribbon
     ''' </summary>
     Public Function delegat() As Boolean
         Return True
+    End Function
+
+    Private Function Vorschau(ByVal bild As Image, ByVal groesse As Integer) As Image
+        Using bild
+            Return bild.GetThumbnailImage(groesse, groesse, New Image.GetThumbnailImageAbort(AddressOf delegat), IntPtr.Zero)
+        End Using
     End Function
     ''' <summary>
     ''' Each tooltip array is declared by upper bound, so row 0 and column 0 are never filled. Row n
