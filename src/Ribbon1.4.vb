@@ -222,10 +222,10 @@ Partial Public Class Ribbon
             End If
             ' From here on, a failing Process.Start shows the URL message at fehler.
             On Error GoTo fehler
-            ' The selected text is appended to the address exactly as it is.
-            If control.Id = "btn_Google" Then System.Diagnostics.Process.Start("http://www.google.de/#output=search&q=" & value_searchengine)
-            If control.Id = "btn_Wikipedia" Then System.Diagnostics.Process.Start("http://de.wikipedia.org/wiki/" & value_searchengine)
-            If control.Id = "btn_leo" Then System.Diagnostics.Process.Start("http://dict.leo.org/ende/index_de.html#/search=" & value_searchengine)
+            ' The selected text is URL-encoded and appended to the address.
+            If control.Id = "btn_Google" Then System.Diagnostics.Process.Start("http://www.google.de/#output=search&q=" & Uri.EscapeDataString(value_searchengine))
+            If control.Id = "btn_Wikipedia" Then System.Diagnostics.Process.Start("http://de.wikipedia.org/wiki/" & Uri.EscapeDataString(value_searchengine))
+            If control.Id = "btn_leo" Then System.Diagnostics.Process.Start("http://dict.leo.org/ende/index_de.html#/search=" & Uri.EscapeDataString(value_searchengine))
             If control.Id = "btn_Xing" Then System.Diagnostics.Process.Start("http://xing.de")
             If control.Id = "btn_Linkedin" Then System.Diagnostics.Process.Start("http://www.linkedin.de")
             If control.Id = "btn_Facebook" Then System.Diagnostics.Process.Start("http://www.facebook.de")
@@ -288,11 +288,17 @@ fehler:
                     breite = (ppt.ActivePresentation.SlideMaster.Height) - globalSettings.Default.Dateiname_Pos_y
                     hoehe = globalSettings.Default.Dateiname_Pos_x - 221.25
                 End If
-                ' zähler is set to 1 as soon as one design's stamp is deleted and is never reset,
-                ' so any existing stamp makes this click a pure removal for every later design.
+                ' zähler is set to 1 if any design has a stamp and is never reset, so any
+                ' existing stamp makes this click a pure removal for every design.
                 ' Only when no design has a stamp is a new one added to each master.
                 Dim zähler As Integer = 0
                 Dim b As Integer
+                For b = 1 To ppt.ActivePresentation.Designs.Count
+                    On Error Resume Next
+                    Dim vorhanden As PowerPoint.Shape = ppt.ActivePresentation.Designs(b).SlideMaster.Shapes("filenamestamp")
+                    If Err.Number = 0 Then zähler = 1
+                    On Error GoTo 0
+                Next
                 For b = 1 To ppt.ActivePresentation.Designs.Count
                     On Error Resume Next
                     ppt.ActivePresentation.Designs(b).SlideMaster.Shapes("filenamestamp").Delete()
