@@ -220,7 +220,9 @@ Fehler:
         CD_breite = ppt.ActivePresentation.SlideMaster.Width - CD_rand_links - CD_rand_rechts
 
         '##### Überprüft ob Shapes markiert sind        
-        If ppt.ActiveWindow.Selection.ShapeRange.Count = 0 Then
+        If (ppt.ActiveWindow.Selection.Type <> PowerPoint.PpSelectionType.ppSelectionShapes AndAlso _
+            ppt.ActiveWindow.Selection.Type <> PowerPoint.PpSelectionType.ppSelectionText) OrElse _
+           ppt.ActiveWindow.Selection.ShapeRange.Count = 0 Then
             If localSettings.Default.Sprache = "DE" Then
                 MsgBox("Bitte markieren Sie mindestens 1 Objekt", MsgBoxStyle.Exclamation, TOOLBARNAME)
             End If
@@ -466,18 +468,21 @@ Fehler:
             '###Rasterpunkte entfernen
             Dim TempShape As Object
             Dim wert As Integer
+            Dim k As Integer
 
 
             On Error Resume Next
             For wert = 1 To ppt.ActivePresentation.Designs.Count
-                For Each TempShape In ppt.ActivePresentation.Designs(wert).SlideMaster.Shapes
+                For k = ppt.ActivePresentation.Designs(wert).SlideMaster.Shapes.Count To 1 Step -1
+                    TempShape = ppt.ActivePresentation.Designs(wert).SlideMaster.Shapes(k)
                     ' All 25 names are checked, including FC_v11 and FC_v12, which the drawing
                     ' branch never creates. Any master shape carrying one of these names is
                     ' deleted, even if the toggle did not draw it.
                     For i = 1 To 25
                         On Error Resume Next
                         If TempShape.Name = shape_name(i) Then
-                            ppt.ActivePresentation.Designs(wert).SlideMaster.Shapes(shape_name(i)).Delete()
+                            TempShape.Delete()
+                            Exit For
                         End If
                     Next
 
