@@ -95,7 +95,9 @@ Partial Public Class Ribbon
                 On Error GoTo 0
                 oApp.ActiveWindow.Selection.SlideRange.Shapes.Title.TextFrame.TextRange.Text = TitelText
                 ' The language was held as a String and is converted back on assignment.
-                oApp.ActiveWindow.Selection.SlideRange.Shapes.Title.TextFrame.TextRange.LanguageID = TitelSprache
+                If Not CInt(TitelSprache) = Office.MsoLanguageID.msoLanguageIDMixed Then
+                    oApp.ActiveWindow.Selection.SlideRange.Shapes.Title.TextFrame.TextRange.LanguageID = TitelSprache
+                End If
 
                 If Not DatenFeldName = "" Then
                     oApp.ActiveWindow.Selection.SlideRange.Shapes.Title.Tags.Add("FC_Datafield_Name", DatenFeldName)

@@ -167,6 +167,7 @@ Namespace Microsoft.Office.Core
     End Enum
 
     Public Enum MsoLanguageID
+        msoLanguageIDMixed = -2
         msoLanguageIDGerman = 1031
         msoLanguageIDEnglishUS = 1033
         msoLanguageIDEnglishUK = 2057
