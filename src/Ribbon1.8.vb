@@ -367,7 +367,7 @@ errortext:
 
         ' Selecting by name through Shapes.Range needs the array of names. Aligning tops relative
         ' to each other, not the slide, puts the first line on the text box's upper edge.
-        ppt.ActiveWindow.View.Slide.shapeS.Range(Shapes).Select()
+        ppt.ActiveWindow.View.Slide.shapeS.Range(New String() {Shapes(0), Shapes(1)}).Select()
 
         ppt.ActiveWindow.Selection.ShapeRange.Align(MsoAlignCmd.msoAlignTops, MsoTriState.msoFalse)
 
@@ -375,7 +375,7 @@ errortext:
         ' and moves it to the box's lower edge, 20 pt below the first line.
         Shapes(1) = obj_1.name
 
-        ppt.ActiveWindow.View.Slide.shapeS.Range(Shapes).Select()
+        ppt.ActiveWindow.View.Slide.shapeS.Range(New String() {Shapes(0), Shapes(1)}).Select()
 
         ppt.ActiveWindow.Selection.ShapeRange.Align(MsoAlignCmd.msoAlignBottoms, MsoTriState.msoFalse)
 

@@ -1237,11 +1237,11 @@ Namespace Microsoft.Office.Interop.PowerPoint
             Return New PptShapeRange(Sitzung.AblageFormen.Select(Function(f) Hinzufuegen(f.Kopie(), "")))
         End Function
 
-        ''' <summary>Index, Name oder Feld von Indizes/Namen (leere Einträge zählen nicht); ohne Angabe alle Formen.</summary>
+        ''' <summary>Index, Name oder Feld von Indizes/Namen (ein leerer Eintrag ist wie in PowerPoint ein Fehler); ohne Angabe alle Formen.</summary>
         Public Function Range(Optional Index As Object = Nothing) As ShapeRange Implements Shapes.Range
             If Index Is Nothing Then Return New PptShapeRange(Liste)
             If TypeOf Index Is Array Then
-                Return New PptShapeRange(DirectCast(Index, Array).Cast(Of Object)().Where(Function(i) i IsNot Nothing AndAlso CStr(i) <> "").Select(Function(i) Suchen(Liste, i)))
+                Return New PptShapeRange(DirectCast(Index, Array).Cast(Of Object)().Select(Function(i) Suchen(Liste, i)))
             End If
             Return New PptShapeRange({Suchen(Liste, Index)})
         End Function
