@@ -73,7 +73,7 @@ Partial Public Class Ribbon
             dicke = 2
         End If
 
-        Kasten = ppt.ActiveWindow.Selection.SlideRange.Shapes.AddShape(MsoAutoShapeType.msoShapeRectangle, links, oben, hoch, breit)
+        Kasten = ppt.ActiveWindow.Selection.SlideRange.Shapes.AddShape(MsoAutoShapeType.msoShapeRectangle, links, oben, breit, hoch)
         ' The new shape is selected first because the tag and all the formatting below go through
         ' Selection.ShapeRange. Without the Select they would land on whatever was selected
         ' before.
