@@ -34,6 +34,7 @@ Public Class Change_PWD
             Dim Adminmenu As New Adminmenu
             Me.Close()
             Adminmenu.ShowDialog()
+            Adminmenu.Dispose()
 
             Exit Sub
         End If
@@ -43,6 +44,7 @@ Public Class Change_PWD
             Dim Adminmenu As New Adminmenu
             Me.Close()
             Adminmenu.ShowDialog()
+            Adminmenu.Dispose()
 
             Exit Sub
         End If

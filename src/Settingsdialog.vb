@@ -179,8 +179,9 @@ Public Class Settingsdialog
     End Sub
 
     Private Sub btn_Adminoptions_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_Adminoptions.Click
-        Dim dlg As Change_PWD = New Change_PWD
-        dlg.ShowDialog()
+        Using dlg As Change_PWD = New Change_PWD
+            dlg.ShowDialog()
+        End Using
 
     End Sub
 
