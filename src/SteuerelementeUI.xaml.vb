@@ -258,11 +258,11 @@ Partial Public Class Farbfenster
         On Error Resume Next
         Dim PPT As New Microsoft.Office.Interop.PowerPoint.Application
         'Randfarbe
-        PPT.ActiveWindow.Selection.ChildShapeRange.Line.Visible = MsoTriState.msoTriStateMixed
+        PPT.ActiveWindow.Selection.ChildShapeRange.Line.Visible = MsoTriState.msoTrue
         PPT.ActiveWindow.Selection.ChildShapeRange.Line.ForeColor.RGB = ColorTranslator.ToOle(Farbe)
 
         If Err.Number <> 0 Then
-            PPT.ActiveWindow.Selection.ShapeRange.Line.Visible = MsoTriState.msoTriStateMixed
+            PPT.ActiveWindow.Selection.ShapeRange.Line.Visible = MsoTriState.msoTrue
             PPT.ActiveWindow.Selection.ShapeRange.Line.ForeColor.RGB = ColorTranslator.ToOle(Farbe)
         End If
 
@@ -278,10 +278,10 @@ Partial Public Class Farbfenster
     Private Sub RandFarbe_theme_flex(ByVal Farbe As MsoThemeColorIndex)
         On Error Resume Next
         Dim PPT As New Microsoft.Office.Interop.PowerPoint.Application
-        PPT.ActiveWindow.Selection.ChildShapeRange.Line.Visible = MsoTriState.msoTriStateMixed
+        PPT.ActiveWindow.Selection.ChildShapeRange.Line.Visible = MsoTriState.msoTrue
         PPT.ActiveWindow.Selection.ChildShapeRange.Line.ForeColor.ObjectThemeColor = Farbe
         If Err.Number <> 0 Then
-            PPT.ActiveWindow.Selection.ShapeRange.Line.Visible = MsoTriState.msoTriStateMixed
+            PPT.ActiveWindow.Selection.ShapeRange.Line.Visible = MsoTriState.msoTrue
             PPT.ActiveWindow.Selection.ShapeRange.Line.ForeColor.ObjectThemeColor = Farbe
         End If
 
