@@ -105,7 +105,7 @@ Partial Class ThisAddIn
         If Not ribboninstanz.licence_ok = False Then
             On Error Resume Next
             If localSettings.Default.test_GeschAns_aktiv = True Then
-                aufgabenbereich_position.Visible = False
+                aufgabenbereich_CDCecker.Visible = False
             Else
                 aufgabenbereich_CDCecker.Dispose()
                 Benutzersteuerelement_CDChecker.Dispose()
@@ -146,7 +146,7 @@ Partial Class ThisAddIn
         ' Resume Next lets the first call continue when there is no pane yet to dispose or remove.
         On Error Resume Next
         If localSettings.Default.test_GeschAns_aktiv = True Then
-            aufgabenbereich_position.Visible = False
+            aufgabenbereich_Datenfelder.Visible = False
         Else
             aufgabenbereich_Datenfelder.Dispose()
             Benutzersteuerelement_Datenfelder.Dispose()
