@@ -292,13 +292,13 @@ Partial Public Class ThisAddIn
                                 ' The XML is pointed at the copy in the Files folder, while
                                 ' globalSettings itself keeps the original path.
                                 DisplayElement.Element(Settings_pfade_List(i12)).Value = Ordnerstrukturname & filename_smartsync
-                                'datei existiert bereits, überprüfen, ob Dateien unterschiedliches Erstellungsdatum aufweisen
-                                If System.IO.File.GetCreationTime(pfad_settings & filename_smartsync) > System.IO.File.GetCreationTime(Ordnerstrukturname & filename_smartsync) Then
+                                'datei existiert bereits, überprüfen, ob Dateien unterschiedliches Änderungsdatum aufweisen
+                                If System.IO.File.GetLastWriteTime(pfad_settings & filename_smartsync) > System.IO.File.GetLastWriteTime(Ordnerstrukturname & filename_smartsync) Then
                                     System.IO.File.Delete(Ordnerstrukturname & filename_smartsync)
                                     System.IO.File.Copy(pfad_settings & filename_smartsync, Ordnerstrukturname & filename_smartsync)
-                                    ' The source's creation time is given to the copy, so the next
+                                    ' The source's write time is given to the copy, so the next
                                     ' save compares equal and skips the copy.
-                                    System.IO.File.SetCreationTime(Ordnerstrukturname & filename_smartsync, System.IO.File.GetCreationTime(pfad_settings & filename_smartsync)) 'verändertes erstellungsdatum zuweisen
+                                    System.IO.File.SetLastWriteTime(Ordnerstrukturname & filename_smartsync, System.IO.File.GetLastWriteTime(pfad_settings & filename_smartsync)) 'verändertes Änderungsdatum zuweisen
                                 End If
 
                             Else 'datei existiert noch nicht!
@@ -574,8 +574,8 @@ Partial Public Class ThisAddIn
                 If ((pfad_smartsync = "leer") Or (pfad_smartsync = "")) And (i12 = 12) And (customSettings.Default.template_english_exists = False) Then
                 ElseIf ((pfad_smartsync = "leer") Or (pfad_smartsync = "")) And (i12 = 14) And (customSettings.Default.library_diagram_exists = False) Then
                 ElseIf ((pfad_smartsync = "leer") Or (pfad_smartsync = "")) And (i12 = 15) And (customSettings.Default.library_flex_exists = False) Then
-                ElseIf ((pfad_smartsync = "leer") Or (pfad_smartsync = "")) And (i12 = 16) And (globalSettings.Default.Aufz_haupt_imageSwitch = False) Then
-                ElseIf ((pfad_smartsync = "leer") Or (pfad_smartsync = "")) And (i12 = 17) And (globalSettings.Default.Aufz_sub_imageSwitch = False) Then
+                ElseIf ((pfad_smartsync = "leer") Or (pfad_smartsync = "")) And (i12 = 16) And (customSettings.Default.Aufz_haupt_imageSwitch = False) Then
+                ElseIf ((pfad_smartsync = "leer") Or (pfad_smartsync = "")) And (i12 = 17) And (customSettings.Default.Aufz_sub_imageSwitch = False) Then
                 ElseIf ((pfad_smartsync = "leer") Or (pfad_smartsync = "")) And ((i12 >= 10) And (i12 <= 15)) Then
 
                 Else
@@ -585,8 +585,8 @@ Partial Public Class ThisAddIn
                     ElseIf (Not (System.IO.File.Exists(pfad_smartsync)) And (i12 = 12) And (customSettings.Default.template_english_exists = False)) Then
                     ElseIf (Not (System.IO.File.Exists(pfad_smartsync)) And (i12 = 14) And (customSettings.Default.library_diagram_exists = False)) Then
                     ElseIf (Not (System.IO.File.Exists(pfad_smartsync)) And (i12 = 15) And (customSettings.Default.library_flex_exists = False)) Then
-                    ElseIf (Not (System.IO.File.Exists(pfad_smartsync)) And (i12 = 16) And (globalSettings.Default.Aufz_haupt_imageSwitch = False)) Then
-                    ElseIf (Not (System.IO.File.Exists(pfad_smartsync)) And (i12 = 17) And (globalSettings.Default.Aufz_sub_imageSwitch = False)) Then
+                    ElseIf (Not (System.IO.File.Exists(pfad_smartsync)) And (i12 = 16) And (customSettings.Default.Aufz_haupt_imageSwitch = False)) Then
+                    ElseIf (Not (System.IO.File.Exists(pfad_smartsync)) And (i12 = 17) And (customSettings.Default.Aufz_sub_imageSwitch = False)) Then
                     Else
 
                         ' A required file that is missing produces a warning, and saving
@@ -607,13 +607,13 @@ Partial Public Class ThisAddIn
                             'überprüfe ob datei existiert
                             If System.IO.File.Exists(Ordnerstrukturname & filename_smartsync) Then
                                 DisplayElement.Element(Settings_pfade_List(i12)).Value = Ordnerstrukturname & filename_smartsync
-                                'datei existiert bereits, überprüfen, ob Dateien unterschiedliches Erstellungsdatum aufweisen
-                                If System.IO.File.GetCreationTime(pfad_settings & filename_smartsync) > System.IO.File.GetCreationTime(Ordnerstrukturname & filename_smartsync) Then
+                                'datei existiert bereits, überprüfen, ob Dateien unterschiedliches Änderungsdatum aufweisen
+                                If System.IO.File.GetLastWriteTime(pfad_settings & filename_smartsync) > System.IO.File.GetLastWriteTime(Ordnerstrukturname & filename_smartsync) Then
                                     System.IO.File.Delete(Ordnerstrukturname & filename_smartsync)
                                     System.IO.File.Copy(pfad_settings & filename_smartsync, Ordnerstrukturname & filename_smartsync)
-                                    ' Carrying the creation time over makes the next comparison
+                                    ' Carrying the write time over makes the next comparison
                                     ' equal, so the file is not copied again.
-                                    System.IO.File.SetCreationTime(Ordnerstrukturname & filename_smartsync, System.IO.File.GetCreationTime(pfad_settings & filename_smartsync)) 'verändertes erstellungsdatum zuweisen
+                                    System.IO.File.SetLastWriteTime(Ordnerstrukturname & filename_smartsync, System.IO.File.GetLastWriteTime(pfad_settings & filename_smartsync)) 'verändertes Änderungsdatum zuweisen
                                 End If
 
                             Else 'datei existiert noch nicht!
@@ -879,15 +879,16 @@ Partial Public Class ThisAddIn
             'Ziel alle Listenelement zunächst durchlaufen mit dem Ergebnis der Überprüfung der ListenElements ob es (Type 1)Bool, (Type 2)String, (Type3) Farbe ist,
             For i0 = 1 To Anzahl_Einstellungen
                 On Error Resume Next ' bei fehlerhafter Zuweisung (zB Font in Color) Einstellung ignorieren.
+                Err.Clear()
 
                 ' Reset above runs before this loop, so a setting that cannot be read keeps its
                 ' default rather than the previous user value. The value type is dispatched on the
                 ' runtime type name of the current value. Types not handled below keep their
                 ' default.
                 If globalSettings.Default.Item(Settings_List(i0)).GetType().ToString = "System.String" Then
-                    ' Strings are taken verbatim. A name missing from the file yields "Empty" as
-                    ' its value.
-                    globalSettings.Default.Item(Settings_List(i0)) = getval(Settings_List(i0), Synczielfile)
+                    ' Strings are taken verbatim. A name missing from the file keeps its
+                    ' default.
+                    If DisplayElement.Elements(Settings_List(i0)).Count > 0 Then globalSettings.Default.Item(Settings_List(i0)) = getval(Settings_List(i0), Synczielfile)
                 ElseIf globalSettings.Default.Item(Settings_List(i0)).GetType().ToString = "System.Drawing.Color" Then
                     'Untersuche ob Farbstring einen Eintrag (Xrgb=") oder [farbe] enthält, daraus dann jeweiliges Ergebnis bilden.
                     If InStr(getval(Settings_List(i0), Synczielfile), "R=") > 0 Then
@@ -908,7 +909,7 @@ Partial Public Class ThisAddIn
                         i1 = index
                         ' RGB packs red + green*256 + blue*65536, the layout FromOle expects.
                         ' R=10, G=20, B=30 gives 10 + 5120 + 1966080 = 1971210.
-                        globalSettings.Default.Item(Settings_List(i0)) = System.Drawing.ColorTranslator.FromOle(RGB(teilfarbzahl, i2, i1))
+                        If Err.Number = 0 Then globalSettings.Default.Item(Settings_List(i0)) = System.Drawing.ColorTranslator.FromOle(RGB(teilfarbzahl, i2, i1))
 
                     Else
                         farbstring = getval(Settings_List(i0), Synczielfile)
@@ -917,14 +918,14 @@ Partial Public Class ThisAddIn
                         teilfarbstring = Microsoft.VisualBasic.Right(farbstring, Len(farbstring) - InStr(farbstring, "[")) 'entfernt den Selector [ auf linker Seite
                         index = Microsoft.VisualBasic.Left(teilfarbstring, InStr(teilfarbstring, "]") - 1)
 
-                        globalSettings.Default.Item(Settings_List(i0)) = System.Drawing.ColorTranslator.FromHtml(index)
+                        If Err.Number = 0 Then globalSettings.Default.Item(Settings_List(i0)) = System.Drawing.ColorTranslator.FromHtml(index)
 
                     End If
                 ElseIf globalSettings.Default.Item(Settings_List(i0)).GetType().ToString = "System.Boolean" Then
                     Dim b_b As Boolean
                     ' "True" and "False", as written by ToString, convert back to Boolean.
                     b_b = getval(Settings_List(i0), Synczielfile)
-                    globalSettings.Default.Item(Settings_List(i0)) = b_b
+                    If Err.Number = 0 Then globalSettings.Default.Item(Settings_List(i0)) = b_b
                 ElseIf globalSettings.Default.Item(Settings_List(i0)).GetType().ToString = "System.Drawing.Font" Then
                     'Untersuche ob font Einträge (...="..." enthält, daraus dann jeweiliges Ergebnis bilden.
                     fonttyp = "Arial"
@@ -942,7 +943,7 @@ Partial Public Class ThisAddIn
                         index = Microsoft.VisualBasic.Left(teilfarbstring, InStr(teilfarbstring, ",") - 1)
                         fonttyp = index
                         teilfarbstring = Microsoft.VisualBasic.Right(farbstring, Len(farbstring) - InStr(farbstring, "Size=") - 4)
-                        index = Microsoft.VisualBasic.Left(teilfarbstring, InStr(teilfarbstring, ",") - 1)
+                        index = Microsoft.VisualBasic.Left(teilfarbstring, InStr(teilfarbstring, ", Units=") - 1)
                         fontgr = index
                         teilfarbstring = Microsoft.VisualBasic.Right(farbstring, Len(farbstring) - InStr(farbstring, "Units=") - 5)
                         index = Microsoft.VisualBasic.Left(teilfarbstring, InStr(teilfarbstring, ",") - 1)
@@ -1289,10 +1290,11 @@ Partial Public Class ThisAddIn
                 ' A failing conversion skips to the next statement, so one bad value does not stop
                 ' the import. After the Reset above, that setting keeps its default.
                 On Error Resume Next
+                Err.Clear()
                 ' The same type dispatch and parsing as in globalsettings_laden, here writing to
                 ' customSettings.
                 If customSettings.Default.Item(Settings_List(i0)).GetType().ToString = "System.String" Then
-                    customSettings.Default.Item(Settings_List(i0)) = getval(Settings_List(i0), Synczielfile)
+                    If DisplayElement.Elements(Settings_List(i0)).Count > 0 Then customSettings.Default.Item(Settings_List(i0)) = getval(Settings_List(i0), Synczielfile)
 
                 ElseIf customSettings.Default.Item(Settings_List(i0)).GetType().ToString = "System.Drawing.Color" Then
                     'Untersuche ob Farbstring einen Eintrag (Xrgb=") oder [farbe] enthält, daraus dann jeweiliges Ergebnis bilden.
@@ -1311,20 +1313,20 @@ Partial Public Class ThisAddIn
                         index = Microsoft.VisualBasic.Left(teilfarbstring, InStr(teilfarbstring, "]") - 1)
                         i1 = index
                         ' R=10, G=20, B=30 gives 10 + 20*256 + 30*65536 = 1971210 for FromOle.
-                        customSettings.Default.Item(Settings_List(i0)) = System.Drawing.ColorTranslator.FromOle(RGB(teilfarbzahl, i2, i1))
+                        If Err.Number = 0 Then customSettings.Default.Item(Settings_List(i0)) = System.Drawing.ColorTranslator.FromOle(RGB(teilfarbzahl, i2, i1))
 
                     Else
                         farbstring = getval(Settings_List(i0), Synczielfile)
                         teilfarbstring = Microsoft.VisualBasic.Right(farbstring, Len(farbstring) - InStr(farbstring, "[")) 'entfernt den Selector [ auf linker Seite
                         index = Microsoft.VisualBasic.Left(teilfarbstring, InStr(teilfarbstring, "]") - 1)
 
-                        customSettings.Default.Item(Settings_List(i0)) = System.Drawing.ColorTranslator.FromHtml(index)
+                        If Err.Number = 0 Then customSettings.Default.Item(Settings_List(i0)) = System.Drawing.ColorTranslator.FromHtml(index)
 
                     End If
                 ElseIf customSettings.Default.Item(Settings_List(i0)).GetType().ToString = "System.Boolean" Then
                     Dim b_b As Boolean
                     b_b = getval(Settings_List(i0), Synczielfile)
-                    customSettings.Default.Item(Settings_List(i0)) = b_b
+                    If Err.Number = 0 Then customSettings.Default.Item(Settings_List(i0)) = b_b
                 ElseIf customSettings.Default.Item(Settings_List(i0)).GetType().ToString = "System.Drawing.Font" Then
 
                     'Untersuche ob font Einträge (...="..." enthält, daraus dann jeweiliges Ergebnis bilden.
@@ -1344,7 +1346,7 @@ Partial Public Class ThisAddIn
                         index = Microsoft.VisualBasic.Left(teilfarbstring, InStr(teilfarbstring, ",") - 1)
                         fonttyp = index
                         teilfarbstring = Microsoft.VisualBasic.Right(farbstring, Len(farbstring) - InStr(farbstring, "Size=") - 4)
-                        index = Microsoft.VisualBasic.Left(teilfarbstring, InStr(teilfarbstring, ",") - 1)
+                        index = Microsoft.VisualBasic.Left(teilfarbstring, InStr(teilfarbstring, ", Units=") - 1)
                         fontgr = index
                         teilfarbstring = Microsoft.VisualBasic.Right(farbstring, Len(farbstring) - InStr(farbstring, "Units=") - 5)
                         index = Microsoft.VisualBasic.Left(teilfarbstring, InStr(teilfarbstring, ",") - 1)

@@ -114,6 +114,9 @@ Public Class EinstellungenTest
         Assert.True(g.library_flex_exists)
         Assert.Equal(ziel & "ProbeFiles\logo.png", g.Customer_logo)
         Assert.Equal("png", IO.File.ReadAllText(g.Customer_logo))
+        ' Settings that the file lacks keep their defaults.
+        Assert.Equal(":", g.Aufz_haupt_zeichen)
+        Assert.False(g.Aufz_haupt_imageSwitch)
     End Sub
 
     <Fact>
