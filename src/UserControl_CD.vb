@@ -320,7 +320,7 @@ Public Class UserControl_CD
         ' either, and ends the scan.
         On Error GoTo 0
         If groupChildID = Nothing Then
-            If PPT.ActivePresentation.Slides(slide_nr).Shapes(shape_nr).Visible = True AndAlso Typ_Negativliste_Shape(PPT.ActivePresentation.Slides(slide_nr).Shapes(shape_nr)) = False Then
+            If PPT.ActivePresentation.Slides(slide_nr).Shapes(shape_nr).Visible = True AndAlso Typ_Negativliste_Shape(PPT.ActivePresentation.Slides(slide_nr).Shapes(shape_nr)) = False AndAlso PPT.ActivePresentation.Slides(slide_nr).Shapes(shape_nr).Fill.Visible = MsoTriState.msoTrue Then
                 ' FromOle reverses the Office byte order, so an RGB value of 255 reads back as red
                 ' (255, 0, 0).
                 FillColor = ColorTranslator.FromOle(PPT.ActivePresentation.Slides(slide_nr).Shapes(shape_nr).Fill.ForeColor.RGB)
@@ -751,6 +751,7 @@ Public Class UserControl_CD
     End Sub
 
     Private Sub pic_CDColor_Click(sender As System.Object, e As System.EventArgs) Handles pic_CDColor_Marker.Click, pic_CDColor9.Click, pic_CDColor8.Click, pic_CDColor7.Click, pic_CDColor6.Click, pic_CDColor5.Click, pic_CDColor4.Click, pic_CDColor3.Click, pic_CDColor2.Click, pic_CDColor10.Click, pic_CDColor1.Click
+        If sender Is pic_CDColor_Marker Then Exit Sub
         ' Remembered so that the same swatch stays chosen when the next finding shows the same
         ' palette.
         lastSelectedcolorobject = sender
@@ -1117,10 +1118,10 @@ Public Class UserControl_CD
     Private Sub Linienfarbe(ByVal Farbe As Drawing.Color)
         On Error Resume Next
 
-        PPT.ActiveWindow.Selection.ChildShapeRange.Line.Visible = MsoTriState.msoTriStateMixed
+        PPT.ActiveWindow.Selection.ChildShapeRange.Line.Visible = MsoTriState.msoTrue
         PPT.ActiveWindow.Selection.ChildShapeRange.Line.ForeColor.RGB = ColorTranslator.ToOle(Farbe)
         If Err.Number <> 0 Then
-            PPT.ActiveWindow.Selection.ShapeRange.Line.Visible = MsoTriState.msoTriStateMixed
+            PPT.ActiveWindow.Selection.ShapeRange.Line.Visible = MsoTriState.msoTrue
             PPT.ActiveWindow.Selection.ShapeRange.Line.ForeColor.RGB = ColorTranslator.ToOle(Farbe)
         End If
 
