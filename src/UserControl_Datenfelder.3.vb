@@ -8,6 +8,10 @@ Imports System.Runtime.InteropServices
 Partial Public Class UserControl_Datenfelder
     Inherits System.Windows.Forms.UserControl
 
+    <DllImport("user32.dll")>
+    Private Shared Function GetWindowThreadProcessId(ByVal hWnd As IntPtr, ByRef lpdwProcessId As Integer) As Integer
+    End Function
+
     ''' <summary>
     ''' Loads field names, records and cell colours from the linked workbook, refreshes the tagged
     ''' linked charts and fills the record picker. The source path comes from the presentation tag,
@@ -164,17 +168,17 @@ Partial Public Class UserControl_Datenfelder
                     FC_Datafields.Items.Add(Dateninhalt & CStr(Counter_DoubleNames))
                 End If
                 For zeile = 1 To Unten_rechts_y Step 1
-                    ' Cell (zeile+1, spalte+1) is stored at (zeile, spalte), so index 1 is the
-                    ' first record and first field. Text is the formatted display string, not the
+                    ' Cell (zeile+1, spalte+1) is stored at (zeile, list position), so index 1 is the
+                    ' first record and first listed field. Text is the formatted display string, not the
                     ' raw value, and FromOle turns Excel's OLE colour integer into a Color.
-                    Datenbank(zeile, spalte) = FC_Blatt.Cells(zeile + 1, spalte + 1).text
-                    Datenbank_color(zeile, spalte) = System.Drawing.ColorTranslator.FromOle(FC_Blatt.Cells(zeile + 1, spalte + 1).Interior.Color)
+                    Datenbank(zeile, FC_Datafields.Items.Count) = FC_Blatt.Cells(zeile + 1, spalte + 1).text
+                    Datenbank_color(zeile, FC_Datafields.Items.Count) = System.Drawing.ColorTranslator.FromOle(FC_Blatt.Cells(zeile + 1, spalte + 1).Interior.Color)
                 Next zeile
             ElseIf Dateninhalt <> "" Then 'Daten in LiStBox eingeben, wenn noch kein Namen in ListBox enthalten ist.
                 FC_Datafields.Items.Add(Dateninhalt)
                 For zeile = 1 To Unten_rechts_y Step 1
-                    Datenbank(zeile, spalte) = FC_Blatt.Cells(zeile + 1, spalte + 1).text
-                    Datenbank_color(zeile, spalte) = System.Drawing.ColorTranslator.FromOle(FC_Blatt.Cells(zeile + 1, spalte + 1).Interior.Color)
+                    Datenbank(zeile, FC_Datafields.Items.Count) = FC_Blatt.Cells(zeile + 1, spalte + 1).text
+                    Datenbank_color(zeile, FC_Datafields.Items.Count) = System.Drawing.ColorTranslator.FromOle(FC_Blatt.Cells(zeile + 1, spalte + 1).Interior.Color)
                 Next zeile
             End If
         Next spalte
@@ -203,7 +207,9 @@ Partial Public Class UserControl_Datenfelder
                 If app.ActivePresentation.Slides(i_slide).Shapes(i_shape).HasChart Then
                     'wenn ein Diagramm existiert
                     On Error Resume Next
-                    If IsError(app.ActivePresentation.Slides(i_slide).Shapes(i_shape).LinkFormat.SourceFullName) = False Then
+                    Err.Clear()
+                    Dim chart_source As String = app.ActivePresentation.Slides(i_slide).Shapes(i_shape).LinkFormat.SourceFullName
+                    If Err.Number = 0 Then
                         If app.ActivePresentation.Slides(i_slide).Shapes(i_shape).LinkFormat.SourceFullName = app.ActivePresentation.Tags("FC_datasetSourceFile").ToString Then
                             ' An untagged chart only gets the combo box text written to A4. It is
                             ' neither refreshed nor counted.
@@ -228,9 +234,11 @@ Partial Public Class UserControl_Datenfelder
                         If app.ActivePresentation.Slides(i_slide).Shapes(i_shape).GroupItems(i_content).HasChart Then
                             'wenn ein Diagramm existiert
                             On Error Resume Next
-                            If IsError(app.ActivePresentation.Slides(i_slide).Shapes(i_shape).GroupItems(i_content).LinkFormat.SourceFullName) = False Then
+                            Err.Clear()
+                            Dim chart_source As String = app.ActivePresentation.Slides(i_slide).Shapes(i_shape).GroupItems(i_content).LinkFormat.SourceFullName
+                            If Err.Number = 0 Then
                                 If app.ActivePresentation.Slides(i_slide).Shapes(i_shape).GroupItems(i_content).LinkFormat.SourceFullName = app.ActivePresentation.Tags("FC_datasetSourceFile").ToString Then
-                                    If app.ActivePresentation.Slides(i_slide).Shapes(i_shape).Tags("FC_Dataset_Name") = "" Then 'Wenn Diagramm keinen Datennamen enthält
+                                    If app.ActivePresentation.Slides(i_slide).Shapes(i_shape).GroupItems(i_content).Tags("FC_Dataset_Name") = "" Then 'Wenn Diagramm keinen Datennamen enthält
 
                                         'Wenn Grafik nicht eine Datensatzgekoppelte Grafik ist, d.h. nicht mit Tag hinterlegt (HINWEIS nur wichtig um Nummer der Diagramme zu zählen)
                                         FC_Blatt.Cells(4, 1).value = CoBo_pickedLine_Text.Text ' Beschriften von Diagrammen, wo keine Datensätze vorhanden sind
@@ -262,14 +270,16 @@ Partial Public Class UserControl_Datenfelder
             FC_Datei.Close(SaveChanges:=False)
 
             If FC_EXC.Workbooks.Count = 0 Then
+                Dim excel_pid As Integer = 0
+                If Process.GetProcessesByName("EXCEL").Length > 0 Then GetWindowThreadProcessId(New IntPtr(CInt(FC_EXC.Hwnd)), excel_pid)
                 FC_EXC.Quit()
 
                 ' Suchen aller Prozesse unter diesem Namen
                 For Each proc As Process In Process.GetProcessesByName("EXCEL")
-                    ' Beenden Sie Prozesse mit dem angegebenen Namen,
+                    ' Beenden Sie nur den Prozess dieser Excel-Instanz,
                     ' aber denken Sie daran, dass Prozesse für andere Benutzer nicht 
                     ' freigegeben werden können!
-                    If proc.ProcessName = "EXCEL" Then
+                    If proc.ProcessName = "EXCEL" AndAlso proc.Id = excel_pid Then
                         proc.Kill()
                     End If
                 Next proc
@@ -313,6 +323,8 @@ L1:
             'lösche alten Tabelleninhalt
             delete_table_contents_Excel()
 
+        Else
+            MsgBox(Err.Description, MsgBoxStyle.Critical, Title:="ZalriNo-Toolbar")
         End If
         Exit Sub
 

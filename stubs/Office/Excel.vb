@@ -26,6 +26,8 @@ Namespace Microsoft.Office.Interop.Excel
         Public ReadOnly Property Workbooks As Workbooks
         Public Property Visible As Boolean
         Public ReadOnly Property ActiveWindow As New Window
+        ''' <summary>The stand-in has no window of its own: 0.</summary>
+        Public ReadOnly Property Hwnd As Integer
 
         Public Sub New()
             Workbooks = New Workbooks(Me)
