@@ -59,7 +59,7 @@ Partial Public Class UserControl_Datenfelder
         FC_Blatt.Range("A5:A20").MergeCells = True
 
         FC_Blatt.Range("A5").Interior.Color = RGB(255, 255, 204)
-        FC_Blatt.Cells(4, 1).Interior.color = Color.Gold
+        FC_Blatt.Cells(4, 1).Interior.color = ColorTranslator.ToOle(Color.Gold)
 
         If localSettings.Default.Sprache = "DE" Then
             FC_Blatt.Range("A5").Value = "Tragen Sie  in die Spalte B die Namen der Datensätze ein. Tragen Sie in die erste Zeile der folgenden Spalten die Datenfelder ein (z.B. Umsatz, Gewinn etc.)" & vbCrLf & vbCrLf & vbCrLf & vbCrLf & vbCrLf & vbCrLf & vbCrLf & "Erstellt mit der ZalriNo-Toolbar v" & My.Application.Info.Version.ToString & vbCrLf & vbCrLf & "www.vendor.example"
