@@ -462,11 +462,11 @@ Partial Public Class UserControl_Datenfelder
 
                             ' Only values ending in "%" are read; anything else leaves Prozent at
                             ' 0. Val stops at the first character it cannot parse, so "75%" gives
-                            ' 75, then 0.75. Val only accepts "." as decimal separator, so "12,5%"
-                            ' gives 12.
+                            ' 75, then 0.75. A decimal comma is read as a point, so "12,5%"
+                            ' gives 12.5.
                             If Strings.Right(Datafield_value, 1) = "%" Then
 
-                                Prozent = Val(Datafield_value)
+                                Prozent = Val(Strings.Replace(Datafield_value, ",", "."))
                                 Prozent = Prozent / 100
 
                             End If

@@ -137,7 +137,7 @@ Partial Public Class UserControl_Datenfelder
                                             ' fill is hidden. Val reads the leading number: "45%"
                                             ' gives 45, "abc%" gives 0.
                                             If Strings.Right(content.Items(contentszaehlerAnz - 1), 1) = "%" Then
-                                                wert_gel_change = Val(content.Items(contentszaehlerAnz - 1))
+                                                wert_gel_change = Val(Strings.Replace(content.Items(contentszaehlerAnz - 1), ",", "."))
                                                 wert_gel_change = wert_gel_change / 100
                                             End If
 
