@@ -296,7 +296,7 @@ Partial Public Class UserControl_Datenfelder
 
                     ' The slide number is looked up through the name of the slide shown in the
                     ' active view.
-                    grafik_Change(Bild_path, PowerPoint_instanz.ActiveWindow.Selection.ShapeRange(1), PowerPoint_instanz.ActivePresentation.Slides(PowerPoint_instanz.ActiveWindow.View.Slide.name).slidenumber)
+                    grafik_Change(Bild_path, PowerPoint_instanz.ActiveWindow.Selection.ShapeRange(1), PowerPoint_instanz.ActivePresentation.Slides(PowerPoint_instanz.ActiveWindow.View.Slide.name).SlideIndex)
 
                     PowerPoint_instanz.ActiveWindow.Selection.SlideRange.Shapes(PowerPoint_instanz.ActiveWindow.Selection.SlideRange.Shapes.Count).Select(MsoTriState.msoTrue)
 

@@ -90,12 +90,12 @@ Partial Public Class UserControl_Datenfelder
     Private Sub TabControl1_Selecting(ByVal sender As Object, ByVal e As System.Windows.Forms.TabControlCancelEventArgs) Handles TabControl1.Selecting
 
         ' Relies on the tab pages being named "PPT" and "Excel".
-        If TabControl1.SelectedTab.Name = "PPT" Then
+        If e.TabPage.Name = "PPT" Then
 
             updatePPT_List()
 
         End If
-        If TabControl1.SelectedTab.Name = "Excel" Then
+        If e.TabPage.Name = "Excel" Then
 
             delete_table_contents_Excel()
 
@@ -349,7 +349,7 @@ error_handler:
             Dim slideIndex As Integer
             Dim aktID As Integer
 
-            slideIndex = appPPT_huevr.ActiveWindow.Selection.SlideRange.SlideNumber
+            slideIndex = appPPT_huevr.ActiveWindow.Selection.SlideRange.SlideIndex
             aktID = appPPT_huevr.ActiveWindow.Selection.ShapeRange(1).Id
             ' Built in the same slide-Id form as the Linked_Shapes entries so the two can be
             ' compared.

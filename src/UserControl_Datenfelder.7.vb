@@ -368,9 +368,9 @@ Partial Public Class UserControl_Datenfelder
                                             If ThisAppliaction.ActivePresentation.Slides(folienZaehler).Shapes(shapeAnzahlName).Tags("FC_Shape_updated") <> "True" Then
 
 
-                                                ' grafik_Change receives SlideNumber, while Ampel
-                                                ' receives the loop index folienZaehler.
-                                                grafik_Change(content.Items(zaehlerships - 1), ThisAppliaction.ActivePresentation.Slides(folienZaehler).Shapes(shapeAnzahlName), ThisAppliaction.ActivePresentation.Slides(folienZaehler).SlideNumber)
+                                                ' grafik_Change, like Ampel, receives the loop index
+                                                ' folienZaehler.
+                                                grafik_Change(content.Items(zaehlerships - 1), ThisAppliaction.ActivePresentation.Slides(folienZaehler).Shapes(shapeAnzahlName), folienZaehler)
                                                 forenholNummer = forenholNummer + 1
 
                                                 shapes_notlautetAnzahl = shapes_notlautetAnzahl + 1
