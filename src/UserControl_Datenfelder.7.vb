@@ -34,9 +34,11 @@ Partial Public Class UserControl_Datenfelder
         Dim Fehler_ampel_in_Gruppe As Boolean
         Dim Fehler_grafik_in_Gruppe As Boolean
         Dim Dataset_gefunden As Boolean
+        Dim Datensets_alle_gefunden As Boolean
 
         Dataset_gefunden = True
         content_table_gefunden = True
+        Datensets_alle_gefunden = True
 
         ' PowerPoint runs as a single instance, so this object reaches the presentation the user
         ' has open.
@@ -106,6 +108,7 @@ Partial Public Class UserControl_Datenfelder
 
                                     If update_content_table(textvariable) = False Then
                                         content_table_gefunden = False
+                                        Datensets_alle_gefunden = False
                                     Else
                                         content_table_gefunden = True
                                     End If
@@ -238,6 +241,7 @@ Partial Public Class UserControl_Datenfelder
 
                                                 If update_content_table(textvariable) = False Then
                                                     content_table_gefunden = False
+                                                    Datensets_alle_gefunden = False
                                                 Else
                                                     content_table_gefunden = True
                                                 End If
@@ -299,6 +303,7 @@ Partial Public Class UserControl_Datenfelder
 
                                     If update_content_table(textvariable) = False Then
                                         content_table_gefunden = False
+                                        Datensets_alle_gefunden = False
                                     Else
                                         content_table_gefunden = True
                                     End If
@@ -355,6 +360,7 @@ Partial Public Class UserControl_Datenfelder
 
                                     If update_content_table(textvariable) = False Then
                                         content_table_gefunden = False
+                                        Datensets_alle_gefunden = False
                                     Else
                                         content_table_gefunden = True
                                     End If
@@ -374,6 +380,7 @@ Partial Public Class UserControl_Datenfelder
                                                 forenholNummer = forenholNummer + 1
 
                                                 shapes_notlautetAnzahl = shapes_notlautetAnzahl + 1
+                                                Exit For
                                             End If
 
                                         End If
@@ -510,7 +517,7 @@ Partial Public Class UserControl_Datenfelder
             End If
         End If
 
-        If content_table_gefunden = False Then
+        If Datensets_alle_gefunden = False Then
             If localSettings.Default.Sprache = "DE" Then
                 fehlermeldung2 = fehlermeldung2 & vbCrLf & vbCrLf & "Nicht alle Datensets wurden in der Exceldatei gefunden."
             End If

@@ -373,11 +373,13 @@ Public Class DatenfelderTest
         Dim fremd = formen.AddShape(MsoAutoShapeType.msoShapeRectangle, 200, 10, 100, 40)
         Verlinken(fremd, "Umsatz", "West")
         fremd.TextFrame.TextRange.Text = "alt"
+        ' A field with a known record after it must not hide the note on the unknown one.
+        Verlinken(formen.AddShape(MsoAutoShapeType.msoShapeRectangle, 400, 10, 100, 40), "Umsatz", "Nord")
         Dim bereich = Verknuepft(ribbon)
 
         Using d As New Dialoge()
             Klicken(bereich, "btn_ppt_update")
-            Assert.Equal("ZalriNo-Toolbar|0 von 2 Feldern wurden aktualisiert." & vbCrLf & vbCrLf & "Nicht allen Datenfeldern war ein Datensatz zugewiesen." &
+            Assert.Equal("ZalriNo-Toolbar|1 von 3 Feldern wurden aktualisiert." & vbCrLf & vbCrLf & "Nicht allen Datenfeldern war ein Datensatz zugewiesen." &
                          vbCrLf & vbCrLf & "Nicht alle Datensets wurden in der Exceldatei gefunden.|OK", d.Gesehen.Single())
         End Using
         Assert.Equal("alt", fremd.TextFrame.TextRange.Text)
