@@ -250,10 +250,10 @@ Public Class frm_Harvey
                             is_all_empty = True
                         End If
 
-                        ' The wedge is an arc shape placed in the top-right quarter of the
-                        ' circle's box. For a 24 by 24 ball this is left + 12, the same top, and
-                        ' 12 by 12.
-                        Harvey_filledpart = ppt.ActiveWindow.Selection.SlideRange.Shapes.AddShape(base_val2, pos_left + (pos_width / 2), pos_top + ((checkloop - 1) * 30), pos_width / 2, pos_height / 2)
+                        ' The wedge is an arc shape placed on the circle's whole box, so its
+                        ' angles span the full ball. For a 24 by 24 ball this is the same left,
+                        ' top, and 24 by 24.
+                        Harvey_filledpart = ppt.ActiveWindow.Selection.SlideRange.Shapes.AddShape(base_val2, pos_left, pos_top + ((checkloop - 1) * 30), pos_width, pos_height)
                         'DO NOTHING ELSE BEFOREHAND!!!
                         Harvey_filledpart.Select()
                         With ppt.ActiveWindow

@@ -229,6 +229,16 @@ Public Class ObjekteEinfuegenTest
     End Sub
 
     <Fact>
+    Public Sub Harvey_Segment_liegt_auf_dem_ganzen_Kreis()
+        Dim ribbon = Starten()
+        Antworten(Sub(f) DirectCast(f, BrasaVio.frm_Harvey).btn_Harvey_OK.PerformClick())
+        ribbon.btn_Harvey_click(Knopf("btn_Harvey"))
+        Dim ball = Assert.Single(Formen("FC_Harveyball"))
+        Dim kreis = ball.GroupItems(1), segment = ball.GroupItems(2)
+        Assert.Equal({kreis.Left, kreis.Top, kreis.Width, kreis.Height}, {segment.Left, segment.Top, segment.Width, segment.Height})
+    End Sub
+
+    <Fact>
     Public Sub Ampel_in_Gruppe_abgelehnt_Datenfeld_bleibt_Abbruch_fuegt_nichts_ein()
         Dim ribbon = Starten()
         Dim folie = PPT.ActivePresentation.Slides(1)
