@@ -100,9 +100,14 @@ Public Class frm_Numbers
 
     Private Sub RadioButton6_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RadioButton6.CheckedChanged
         choosencolor = ColorTranslator.ToOle(PictureBox1.BackColor)
-        ' The text colour comes from globalSettings in every mode. Clicking a colour therefore
-        ' replaces the text colour that Load set for Custom or Present.
-        choosentextcolor = ColorTranslator.ToOle(globalSettings.Default.number_color1_front)
+        ' The text colour follows the chosen setting, as in Load.
+        If localSettings.Default.setting_chosen = "Custom" Then
+            choosentextcolor = ColorTranslator.ToOle(customSettings.Default.number_color1_front)
+        ElseIf localSettings.Default.setting_chosen = "Present" Then
+            choosentextcolor = ppt.ActivePresentation.SlideMaster.Theme.ThemeColorScheme.Colors(MsoThemeColorSchemeIndex.msoThemeLight1).RGB
+        Else
+            choosentextcolor = ColorTranslator.ToOle(globalSettings.Default.number_color1_front)
+        End If
         NumericUpDown1.Select()
     End Sub
 
