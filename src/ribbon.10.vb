@@ -169,7 +169,7 @@ F_normalansicht:
                 postit_color = customSettings.Default.PostItColor
                 txt_fontname = customSettings.Default.font_standard.Name
 
-            ElseIf localSettings.Default.setting_chosen = "Present" Then
+            ElseIf localSettings.Default.setting_chosen = "Present" AndAlso ppt.Presentations.Count > 0 Then
 
                 Postit_x = globalSettings.Default.PostIt_x
                 Postit_y = globalSettings.Default.PostIt_y
