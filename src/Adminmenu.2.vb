@@ -630,7 +630,7 @@ Partial Public Class Adminmenu
             Label10.Text = "Abstand linker Rand"
         End If
         If localSettings.Default.Sprache = "EN" Then
-            Label10.Text = "Distance top border"
+            Label10.Text = "Distance left border"
         End If
         If localSettings.Default.Sprache = "DE" Then
             Label11.Text = "Abstand unterer Rand"
@@ -983,21 +983,21 @@ Partial Public Class Adminmenu
         End If
         ' This is the same kind of check for the note, with 60 subtracted from the slide master
         ' height. For example, a height of 540 and a PostIt_y of 500 give -20, so the label turns
-        ' red and reads "Bottom: -20". Unlike the file name check, these use < and >. A result of
-        ' exactly 0 matches neither, so the label keeps the colour it had before.
+        ' red and reads "Bottom: -20". As in the file name check, a result of exactly 0 still
+        ' fits and shows black.
         If ppt.ActivePresentation.SlideMaster.Height - globalSettings.Default.PostIt_y - 60 < 0 Then
             lbl_notiz_unten.ForeColor = Color.Red
         End If
-        If ppt.ActivePresentation.SlideMaster.Height - globalSettings.Default.PostIt_y - 60 > 0 Then
+        If ppt.ActivePresentation.SlideMaster.Height - globalSettings.Default.PostIt_y - 60 >= 0 Then
             lbl_notiz_unten.ForeColor = Color.Black
         End If
         ' This is the horizontal check: width minus PostIt_x minus 105. For example, a width of
         ' 960 and a PostIt_x of 800 give 55, so black. A PostIt_x of 900 gives -45, so red.
-        ' Exactly 0 again leaves the colour unchanged.
+        ' Exactly 0 again shows black.
         If ppt.ActivePresentation.SlideMaster.Width - globalSettings.Default.PostIt_x - 105 < 0 Then
             lbl_notiz_rechts.ForeColor = Color.Red
         End If
-        If ppt.ActivePresentation.SlideMaster.Width - globalSettings.Default.PostIt_x - 105 > 0 Then
+        If ppt.ActivePresentation.SlideMaster.Width - globalSettings.Default.PostIt_x - 105 >= 0 Then
             lbl_notiz_rechts.ForeColor = Color.Black
         End If
 
@@ -1026,17 +1026,17 @@ Partial Public Class Adminmenu
         ' For the stamp, the saved height and width of the stamp itself are subtracted instead of
         ' a fixed amount. So enlarging Stempel_hoch or Stempel_breit can turn a fitting position
         ' red. For example, a height of 540, a Stempel_y of 480 and a Stempel_hoch of 50 give 10,
-        ' which is black. Exactly 0 matches neither check and leaves the colour as it was.
+        ' which is black. Exactly 0 means the stamp still fits and shows black.
         If ppt.ActivePresentation.SlideMaster.Height - globalSettings.Default.Stempel_y - globalSettings.Default.Stempel_hoch < 0 Then
             lbl_unten.ForeColor = Color.Red
         End If
-        If ppt.ActivePresentation.SlideMaster.Height - globalSettings.Default.Stempel_y - globalSettings.Default.Stempel_hoch > 0 Then
+        If ppt.ActivePresentation.SlideMaster.Height - globalSettings.Default.Stempel_y - globalSettings.Default.Stempel_hoch >= 0 Then
             lbl_unten.ForeColor = Color.Black
         End If
         If ppt.ActivePresentation.SlideMaster.Width - globalSettings.Default.Stempel_x - globalSettings.Default.Stempel_breit < 0 Then
             lbl_rechts.ForeColor = Color.Red
         End If
-        If ppt.ActivePresentation.SlideMaster.Width - globalSettings.Default.Stempel_x - globalSettings.Default.Stempel_breit > 0 Then
+        If ppt.ActivePresentation.SlideMaster.Width - globalSettings.Default.Stempel_x - globalSettings.Default.Stempel_breit >= 0 Then
             lbl_rechts.ForeColor = Color.Black
         End If
         ' These stamp values are loaded after the fit labels above, which read the settings

@@ -29,11 +29,12 @@ Public Class Change_PWD
                 Exit Sub
             End If
 
-        If PasswordTextBox.Text = "inhouse1" Or PasswordTextBox.Text = localSettings.Default.AdminPWD2 Then
+        If PasswordTextBox.Text = localSettings.Default.AdminPWD2 Then
 
             Dim Adminmenu As New Adminmenu
             Me.Close()
             Adminmenu.ShowDialog()
+            Adminmenu.Dispose()
 
             Exit Sub
         End If
@@ -43,6 +44,7 @@ Public Class Change_PWD
             Dim Adminmenu As New Adminmenu
             Me.Close()
             Adminmenu.ShowDialog()
+            Adminmenu.Dispose()
 
             Exit Sub
         End If

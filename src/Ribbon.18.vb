@@ -70,7 +70,7 @@ errvar:
     End Sub
 
     ''' <summary>
-    ''' Creates its own Excel instance and looks the name up in that instance's Workbooks. Any
+    ''' Attaches to the running Excel instance and looks the name up in that instance's Workbooks. Any
     ''' lookup error is swallowed, so the result is True only when Item returns an object and
     ''' otherwise stays at the Boolean default, False.
     ''' </summary>
@@ -78,8 +78,8 @@ errvar:
         Dim objApp As Excel.Application
         Dim objWkb As Object
 
-        objApp = New Excel.Application
         On Error Resume Next
+        objApp = CType(GetObject(, "Excel.Application"), Excel.Application)
         objWkb = objApp.Workbooks.Item(sFile)
         If Not objWkb Is Nothing Then WkbExists = True
         On Error GoTo 0
@@ -400,9 +400,8 @@ errvar:
         ElseIf control.Id = "gal_Flaggen" Then
             getimage = My.Resources.Resource1.Germany
         ElseIf control.Id = "gal_Stuff" Then
-            ' GetThumbnailImage scales the picture to a 16 by 16 icon. The API requires an abort
-            ' delegate, and IntPtr.Zero passes no callback data.
-            getimage = My.Resources.stuff.Lupe_FC.GetThumbnailImage(16, 16, New System.Drawing.Image.GetThumbnailImageAbort(AddressOf delegat), System.IntPtr.Zero)
+            ' Vorschau scales the picture to a 16 by 16 icon and disposes the resource bitmap.
+            getimage = Vorschau(My.Resources.stuff.Lupe_FC, 16)
 
         ElseIf control.Id = "btn_Insert_Logo" Then
             getimage = My.Resources.Resource1.bank

@@ -57,17 +57,20 @@ Public Class EinstellungenTest
         Dim praesentation = PPT.ActivePresentation
         praesentation.Tags.Add("FC_raster", "an")
         Dim akzent1 = praesentation.SlideMaster.Theme.ThemeColorScheme.Colors(Microsoft.Office.Core.MsoThemeColorSchemeIndex.msoThemeAccent1).RGB
+        BrasaVio.globalSettings.Default.Customer_logo = "logo.png"
         Dim admin As List(Of String) = Nothing
         Dim kennwort As List(Of String) = Nothing
         Dialog(Sub(einstellungen)
                    kennwort = Dialog(Sub(pwd)
                                          admin = Dialog(Sub(a)
+                                                            Dialog(Sub(d) Klick(d, DialogResult.Cancel))
+                                                            Klick(a, "btn_Change_Customer_Logo")
                                                             DirectCast(Teil(a, "NumericUpDown1"), NumericUpDown).Value = 100
                                                             DirectCast(Teil(a, "Cmb_optionsmodus"), ComboBox).SelectedItem = "Custom settings"
                                                             Klick(a, "btn_getcolors")
                                                             Klick(a, "OK_Button")
                                                         End Sub)
-                                         Teil(pwd, "PasswordTextBox").Text = "inhouse1"
+                                         Teil(pwd, "PasswordTextBox").Text = "Test"
                                          Klick(pwd, "OK")
                                      End Sub)
                    Klick(einstellungen, "btn_Adminoptions")
@@ -81,6 +84,8 @@ Public Class EinstellungenTest
         BrasaVio.globalSettings.Default.Reload()
         BrasaVio.customSettings.Default.Reload()
         Assert.Equal(100, BrasaVio.globalSettings.Default.rasterabstand_oben)
+        ' The cancelled logo picker keeps the stored logo.
+        Assert.Equal("logo.png", BrasaVio.globalSettings.Default.Customer_logo)
         Assert.Equal(ColorTranslator.FromOle(akzent1), BrasaVio.customSettings.Default.color_CD_shape5)
         ' OK redraws an open grid with the new values: removed, then drawn again.
         Assert.Equal("an", praesentation.Tags("FC_raster"))
@@ -109,6 +114,9 @@ Public Class EinstellungenTest
         Assert.True(g.library_flex_exists)
         Assert.Equal(ziel & "ProbeFiles\logo.png", g.Customer_logo)
         Assert.Equal("png", IO.File.ReadAllText(g.Customer_logo))
+        ' Settings that the file lacks keep their defaults.
+        Assert.Equal(":", g.Aufz_haupt_zeichen)
+        Assert.False(g.Aufz_haupt_imageSwitch)
     End Sub
 
     <Fact>
@@ -189,11 +197,12 @@ Public Class EinstellungenTest
         BrasaVio.localSettings.Default.Reload()
         Assert.Equal("geheim", BrasaVio.localSettings.Default.AdminPWD)
 
-        For Each kennwort In {"geheim", "inhouse1", "Test"}
+        For Each kennwort In {"geheim", "Test"}
             Dim admin = Eingeben(kennwort)
             Assert.StartsWith("Admin - Corporate Design (CD)", admin.Single())
         Next
         Assert.Contains("Falsches Passwort.", Eingeben("#Test#").Single())
+        Assert.Contains("Falsches Passwort.", Eingeben("inhouse1").Single())
         Assert.Contains("Debugging gestartet", Eingeben("debug1").Single())
         Assert.True(BrasaVio.localSettings.Default.debugmeldungen)
         BrasaVio.localSettings.Default.debugmeldungen = False

@@ -1237,11 +1237,11 @@ Namespace Microsoft.Office.Interop.PowerPoint
             Return New PptShapeRange(Sitzung.AblageFormen.Select(Function(f) Hinzufuegen(f.Kopie(), "")))
         End Function
 
-        ''' <summary>Index, Name oder Feld von Indizes/Namen (leere Einträge zählen nicht); ohne Angabe alle Formen.</summary>
+        ''' <summary>Index, Name oder Feld von Indizes/Namen (ein leerer Eintrag ist wie in PowerPoint ein Fehler); ohne Angabe alle Formen.</summary>
         Public Function Range(Optional Index As Object = Nothing) As ShapeRange Implements Shapes.Range
             If Index Is Nothing Then Return New PptShapeRange(Liste)
             If TypeOf Index Is Array Then
-                Return New PptShapeRange(DirectCast(Index, Array).Cast(Of Object)().Where(Function(i) i IsNot Nothing AndAlso CStr(i) <> "").Select(Function(i) Suchen(Liste, i)))
+                Return New PptShapeRange(DirectCast(Index, Array).Cast(Of Object)().Select(Function(i) Suchen(Liste, i)))
             End If
             Return New PptShapeRange({Suchen(Liste, Index)})
         End Function
@@ -1491,11 +1491,31 @@ Namespace Microsoft.Office.Interop.PowerPoint
     End Class
 
     Public Class ChartPoint
-        Public Property Interior As New ChartInterior
+        ''' <summary>Füllung und Linie des Punkts (eine Form ohne Folie trägt sie); Interior ist dieselbe Füllung.</summary>
+        Public ReadOnly Property Format As New PptShape
+
+        Public ReadOnly Property Interior As ChartInterior
+            Get
+                Return New ChartInterior(Format)
+            End Get
+        End Property
     End Class
 
     Public Class ChartInterior
+        Private ReadOnly Punkt As PptShape
+
+        Friend Sub New(punkt As PptShape)
+            Me.Punkt = punkt
+        End Sub
+
         Public Property Color As Integer
+            Get
+                Return Punkt.Fill.ForeColor.RGB
+            End Get
+            Set(value As Integer)
+                Punkt.Fill.ForeColor.RGB = value
+            End Set
+        End Property
     End Class
 
 End Namespace
