@@ -1,4 +1,4 @@
-' Agenda jobs (issue 9): create/update, rebuild, delete, help, template tools and options, each
+' Agenda jobs: create/update, rebuild, delete, help, template tools and options, each
 ' through its ribbon callback, plus the rules and error paths they rest on.
 Imports Xunit
 Imports Microsoft.Office.Core

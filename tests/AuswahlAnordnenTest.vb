@@ -1,4 +1,4 @@
-' Issue 7: select and arrange (smart select, resize, equalise, fit, stack, swap, magic hat, layout grid),
+' Select and arrange (smart select, resize, equalise, fit, stack, swap, magic hat, layout grid),
 ' each through its ribbon callback on a presentation opened from a stand-in file.
 Imports Xunit
 Imports Microsoft.Office.Core

@@ -1,4 +1,4 @@
-' Issue 5: file and presentation jobs (save/mail selected slides, templates, libraries, new/open/reveal,
+' File and presentation jobs (save/mail selected slides, templates, libraries, new/open/reveal,
 ' travel masters, file-name stamp, slide numbers, footers, proofing language).
 Imports Xunit
 Imports PowerPoint = Microsoft.Office.Interop.PowerPoint
@@ -9,7 +9,7 @@ Public Class DateiTest
     ''' The decks live in a small folder of their own, which the file dialogs list quickly.
     ''' </summary>
     Public Sub New()
-        IO.Directory.CreateDirectory("/tmp/i5")
+        IO.Directory.CreateDirectory("/tmp/dateitest")
     End Sub
 
     ''' <summary>Writes a stand-in file with the given slides (one named rectangle each) and opens it.</summary>
@@ -72,15 +72,15 @@ Public Class DateiTest
     <Fact>
     Public Sub Auswahl_speichern_behaelt_nur_markierte_Folien()
         Dim ribbon = Starten()
-        Dim p = Oeffnen("/tmp/i5/deck.pptx", "A", "B", "C")
+        Dim p = Oeffnen("/tmp/dateitest/deck.pptx", "A", "B", "C")
         PPT.SelectSlides({1, 3})
-        IO.File.Delete("/tmp/i5/auswahl.pptx")
-        Dim gesehen = Antworten(Datei("/tmp/i5/auswahl.pptx"))
+        IO.File.Delete("/tmp/dateitest/auswahl.pptx")
+        Dim gesehen = Antworten(Datei("/tmp/dateitest/auswahl.pptx"))
 
         ribbon.btn_FSpeichern_Click(Knopf("btn_FSpeichern"))
 
         Assert.Single(gesehen)
-        Dim kopie = XElement.Load("/tmp/i5/auswahl.pptx")
+        Dim kopie = XElement.Load("/tmp/dateitest/auswahl.pptx")
         Assert.Equal({"A", "C"}, kopie.Elements("Slide").Select(Function(s) CStr(s.Attribute("name"))))
         Assert.Empty(kopie.Descendants("Tag"))
         Assert.Same(p, PPT.ActivePresentation)
@@ -95,14 +95,14 @@ Public Class DateiTest
         Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("en-US")
         Try
             Dim ribbon = Starten()
-            Oeffnen("/tmp/i5/englisch.pptx", "A", "B")
+            Oeffnen("/tmp/dateitest/englisch.pptx", "A", "B")
             PPT.SelectSlides({2})
-            IO.File.Delete("/tmp/i5/auswahl_en.pptx")
-            Antworten(Datei("/tmp/i5/auswahl_en.pptx"))
+            IO.File.Delete("/tmp/dateitest/auswahl_en.pptx")
+            Antworten(Datei("/tmp/dateitest/auswahl_en.pptx"))
 
             ribbon.btn_FSpeichern_Click(Knopf("btn_FSpeichern"))
 
-            Assert.Equal({"B"}, XElement.Load("/tmp/i5/auswahl_en.pptx").Elements("Slide").Select(Function(s) CStr(s.Attribute("name"))))
+            Assert.Equal({"B"}, XElement.Load("/tmp/dateitest/auswahl_en.pptx").Elements("Slide").Select(Function(s) CStr(s.Attribute("name"))))
         Finally
             Threading.Thread.CurrentThread.CurrentCulture = kultur
         End Try
@@ -111,7 +111,7 @@ Public Class DateiTest
     <Fact>
     Public Sub Auswahl_per_Mail_zeigt_Mail_mit_gekuerzter_Anlage()
         Dim ribbon = Starten()
-        Dim p = Oeffnen("/tmp/i5/mail.pptx", "A", "B", "C")
+        Dim p = Oeffnen("/tmp/dateitest/mail.pptx", "A", "B", "C")
         PPT.SelectSlides({2})
         Dim gesichert As New List(Of String)
         Dim h As PowerPoint.EApplication_PresentationBeforeSaveEventHandler =
@@ -144,8 +144,8 @@ Public Class DateiTest
     <Fact>
     Public Sub Vorlage_oeffnet_unbenannte_Kopie_und_holt_den_Tab()
         Dim ribbon = Starten()
-        Oeffnen("/tmp/i5/vorlage_en.potx", "Titel EN").Close()
-        BrasaVio.globalSettings.Default.template_en = "/tmp/i5/vorlage_en.potx"
+        Oeffnen("/tmp/dateitest/vorlage_en.potx", "Titel EN").Close()
+        BrasaVio.globalSettings.Default.template_en = "/tmp/dateitest/vorlage_en.potx"
 
         ribbon.btn_Vorlage_click(Knopf("btn_Vorlage_en"))
 
@@ -158,9 +158,9 @@ Public Class DateiTest
     <Fact>
     Public Sub Bibliotheken_oeffnen_ihre_Datei_oder_melden_sie_fehlt()
         Dim ribbon = Starten()
-        Oeffnen("/tmp/i5/diagramme.pptx", "D1", "D2").Close()
-        BrasaVio.globalSettings.Default.library_diagram = "/tmp/i5/diagramme.pptx"
-        BrasaVio.globalSettings.Default.library_flex = "/tmp/i5/fehlt.pptx"
+        Oeffnen("/tmp/dateitest/diagramme.pptx", "D1", "D2").Close()
+        BrasaVio.globalSettings.Default.library_diagram = "/tmp/dateitest/diagramme.pptx"
+        BrasaVio.globalSettings.Default.library_flex = "/tmp/dateitest/fehlt.pptx"
 
         ribbon.btn_Bibo_Click(Knopf("btn_DiagrammBibo"))
         Assert.Equal(2, PPT.ActivePresentation.Slides.Count)
@@ -175,16 +175,16 @@ Public Class DateiTest
     <Fact>
     Public Sub Neu_Oeffnen_und_Explorer()
         Dim ribbon = Starten()
-        Oeffnen("/tmp/i5/offen.pptx", "O1").Close()
+        Oeffnen("/tmp/dateitest/offen.pptx", "O1").Close()
 
         ribbon.btn_neu_click(Knopf("btn_neu"))
         Assert.Equal(2, PPT.Presentations.Count)
         Assert.Equal(0, PPT.ActivePresentation.Slides.Count)
 
-        Dim gesehen = Antworten(Datei("/tmp/i5/offen.pptx", 2))
+        Dim gesehen = Antworten(Datei("/tmp/dateitest/offen.pptx", 2))
         ribbon.btn_open_click(Knopf("btn_open"))
         Assert.Single(gesehen)
-        Assert.Equal("/tmp/i5/offen.pptx", PPT.ActivePresentation.FullName)
+        Assert.Equal("/tmp/dateitest/offen.pptx", PPT.ActivePresentation.FullName)
 
         ' explorer.exe is not in the tests' folder (only in the host's): Process.Start fails into the job's own error message.
         gesehen = Meldung()
@@ -195,7 +195,7 @@ Public Class DateiTest
     <Fact>
     Public Sub Reisemodus_deckt_alle_Layouts_ab_und_wieder_auf()
         Dim ribbon = Starten()
-        Dim p = Zwei_Master("/tmp/i5/reise.pptx", "A", "B")
+        Dim p = Zwei_Master("/tmp/dateitest/reise.pptx", "A", "B")
         Dim layouts = Enumerable.Range(1, 2).SelectMany(Function(d) p.Designs(d).SlideMaster.CustomLayouts.Cast(Of PowerPoint.CustomLayout)).ToList()
 
         ribbon.btn_travel_click(Knopf("btn_travel"))
@@ -215,7 +215,7 @@ Public Class DateiTest
     <Fact>
     Public Sub Dateinamenstempel_kommt_auf_den_Master_und_geht_wieder()
         Dim ribbon = Starten()
-        Dim p = Oeffnen("/tmp/i5/stempel.pptx", "A")
+        Dim p = Oeffnen("/tmp/dateitest/stempel.pptx", "A")
         Dim master = p.SlideMaster
 
         ribbon.btn_dateiname_anzeigen_click(Knopf("btn_dateiname_anzeigen"))
@@ -231,7 +231,7 @@ Public Class DateiTest
     <Fact>
     Public Sub Seitenzahlen_mit_Gesamtzahl_auch_nach_neuer_Folie()
         Dim ribbon = Starten()
-        Dim p = Zwei_Master("/tmp/i5/nummern.pptx", "A", "B")
+        Dim p = Zwei_Master("/tmp/dateitest/nummern.pptx", "A", "B")
         Dim nummern = Function() p.Slides.Cast(Of PowerPoint.Slide).Select(Function(f) f.Shapes.Cast(Of PowerPoint.Shape).Single(Function(s) s.Name.StartsWith("Foliennummernplatzhalter")).TextFrame.TextRange.Text)
 
         ribbon.btn_Seitenzahlen_anzeigen(Knopf("btn_Seitenzahlen_anzeigen"))
@@ -248,7 +248,7 @@ Public Class DateiTest
     <Fact>
     Public Sub Fusszeilen_folgen_dem_Master()
         Dim ribbon = Starten()
-        Dim p = Oeffnen("/tmp/i5/fuss.pptx", "A", "B")
+        Dim p = Oeffnen("/tmp/dateitest/fuss.pptx", "A", "B")
         With p.SlideMaster.HeadersFooters
             .Footer.Visible = Microsoft.Office.Core.MsoTriState.msoTrue
             .Footer.Text = "Firma"
@@ -271,7 +271,7 @@ Public Class DateiTest
     <Fact>
     Public Sub Sprache_stellt_alle_Folien_und_auf_Wunsch_die_Vorgabe_um()
         Dim ribbon = Starten()
-        Dim p = Oeffnen("/tmp/i5/sprache.pptx", "A", "B", "leer")
+        Dim p = Oeffnen("/tmp/dateitest/sprache.pptx", "A", "B", "leer")
         p.Slides(3).Shapes(1).Delete()
         p.Slides(2).Select()
         Dim frage = Meldung("Yes")
@@ -304,7 +304,7 @@ Public Class DateiTest
     <Fact>
     Public Sub Abbrechen_laesst_Praesentation_und_Temp_Ordner_wie_sie_waren()
         Dim ribbon = Starten()
-        Dim p = Oeffnen("/tmp/i5/abbruch.pptx", "A", "B")
+        Dim p = Oeffnen("/tmp/dateitest/abbruch.pptx", "A", "B")
         PPT.SelectSlides({2})
         Dim hinweis As List(Of String) = Nothing
         Antworten(Sub(f)

@@ -1,8 +1,8 @@
-' Issue 4: settings dialog, admin menu and settings sync, driven from the ribbon.
+' Settings dialog, admin menu and settings sync, driven from the ribbon.
 Imports Xunit
 
 Public Class EinstellungenTest
-    Inherits Issue4Dialoge
+    Inherits Dialogtests
     Implements IDisposable
 
     ''' <summary>Starten resets only localSettings: these tests leave the other two sets at their defaults.</summary>

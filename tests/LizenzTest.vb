@@ -1,8 +1,8 @@
-' Issue 4: licence key, About box, trial, single versions and language, driven from the ribbon.
+' Licence key, About box, trial, single versions and language, driven from the ribbon.
 Imports Xunit
 
 Public Class LizenzTest
-    Inherits Issue4Dialoge
+    Inherits Dialogtests
 
     <Fact>
     Public Sub Lizenzkey_eingeben_und_Bedingungen_annehmen()
@@ -197,10 +197,10 @@ Public Class LizenzTest
 End Class
 
 ''' <summary>
-''' Dialogs of issue 4's tests: nested modal dialogs, each answered by its own timer. A base class,
+''' Dialogs of the licence and settings tests: nested modal dialogs, each answered by its own timer. A base class,
 ''' so that its names go before like-named helpers of other test files.
 ''' </summary>
-Public MustInherit Class Issue4Dialoge
+Public MustInherit Class Dialogtests
     ''' <summary>
     ''' Answers the next modal dialog that is not open yet when this is called (so a dialog can
     ''' answer one it opens itself): the action gets the form, then the form is closed if the

@@ -1,4 +1,4 @@
-' Issue 8, insert-object jobs: date stamp, Störer, post-it, status box, Harvey balls, number markers,
+' Insert-object jobs: date stamp, Störer, post-it, status box, Harvey balls, number markers,
 ' plus/minus, arrows, traffic light, company logo and the picture galleries, each through its ribbon
 ' callback as the host calls it.
 Imports Xunit

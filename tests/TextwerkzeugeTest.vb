@@ -1,4 +1,4 @@
-' The text jobs of the ribbon group "Text" (issue 6): standard text box, text format, highlight,
+' The text jobs of the ribbon group "Text": standard text box, text format, highlight,
 ' bullets, line spacing, special characters, unformatted paste, merge/split, title and subtitle.
 Imports Xunit
 Imports Microsoft.Office.Core
