@@ -79,7 +79,7 @@ errvar:
         Dim objWkb As Object
 
         On Error Resume Next
-        objApp = CType(GetObject(, "Excel.Application"), Excel.Application)
+        objApp = GetObject(, "Excel.Application")
         objWkb = objApp.Workbooks.Item(sFile)
         If Not objWkb Is Nothing Then WkbExists = True
         On Error GoTo 0

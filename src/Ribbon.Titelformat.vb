@@ -95,7 +95,7 @@ Partial Public Class Ribbon
                 On Error GoTo 0
                 oApp.ActiveWindow.Selection.SlideRange.Shapes.Title.TextFrame.TextRange.Text = TitelText
                 ' The language was held as a String and is converted back on assignment.
-                If Not CInt(TitelSprache) = Office.MsoLanguageID.msoLanguageIDMixed Then
+                If TitelSprache <> Office.MsoLanguageID.msoLanguageIDMixed Then
                     oApp.ActiveWindow.Selection.SlideRange.Shapes.Title.TextFrame.TextRange.LanguageID = TitelSprache
                 End If
 

@@ -271,7 +271,7 @@ Partial Public Class UserControl_Datenfelder
 
             If FC_EXC.Workbooks.Count = 0 Then
                 Dim excel_pid As Integer = 0
-                If Process.GetProcessesByName("EXCEL").Length > 0 Then GetWindowThreadProcessId(New IntPtr(CInt(FC_EXC.Hwnd)), excel_pid)
+                If Process.GetProcessesByName("EXCEL").Length > 0 Then GetWindowThreadProcessId(New IntPtr(FC_EXC.Hwnd), excel_pid)
                 FC_EXC.Quit()
 
                 ' Suchen aller Prozesse unter diesem Namen
