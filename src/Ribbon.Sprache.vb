@@ -295,16 +295,11 @@ fehler:
                 Dim b As Integer
                 For b = 1 To ppt.ActivePresentation.Designs.Count
                     On Error Resume Next
-                    Dim vorhanden As PowerPoint.Shape = ppt.ActivePresentation.Designs(b).SlideMaster.Shapes("filenamestamp")
+                    ppt.ActivePresentation.Designs(b).SlideMaster.Shapes("filenamestamp").Delete()
                     If Err.Number = 0 Then zähler = 1
                     On Error GoTo 0
                 Next
                 For b = 1 To ppt.ActivePresentation.Designs.Count
-                    On Error Resume Next
-                    ppt.ActivePresentation.Designs(b).SlideMaster.Shapes("filenamestamp").Delete()
-                    If Err.Number = 0 Then zähler = 1
-                    On Error GoTo 0
-
                     ' An error while adding or formatting the stamp jumps to the view message.
                     On Error GoTo 1
                     If (zähler <> 1) Then
