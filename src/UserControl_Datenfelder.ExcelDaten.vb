@@ -210,7 +210,7 @@ Partial Public Class UserControl_Datenfelder
                     Err.Clear()
                     Dim chart_source As String = app.ActivePresentation.Slides(i_slide).Shapes(i_shape).LinkFormat.SourceFullName
                     If Err.Number = 0 Then
-                        If app.ActivePresentation.Slides(i_slide).Shapes(i_shape).LinkFormat.SourceFullName = app.ActivePresentation.Tags("FC_datasetSourceFile").ToString Then
+                        If chart_source = app.ActivePresentation.Tags("FC_datasetSourceFile").ToString Then
                             ' An untagged chart only gets the combo box text written to A4. It is
                             ' neither refreshed nor counted.
                             If app.ActivePresentation.Slides(i_slide).Shapes(i_shape).Tags("FC_Dataset_Name") = "" Then 'Wenn Diagramm keinen Datennamen enthält
@@ -237,7 +237,7 @@ Partial Public Class UserControl_Datenfelder
                             Err.Clear()
                             Dim chart_source As String = app.ActivePresentation.Slides(i_slide).Shapes(i_shape).GroupItems(i_content).LinkFormat.SourceFullName
                             If Err.Number = 0 Then
-                                If app.ActivePresentation.Slides(i_slide).Shapes(i_shape).GroupItems(i_content).LinkFormat.SourceFullName = app.ActivePresentation.Tags("FC_datasetSourceFile").ToString Then
+                                If chart_source = app.ActivePresentation.Tags("FC_datasetSourceFile").ToString Then
                                     If app.ActivePresentation.Slides(i_slide).Shapes(i_shape).GroupItems(i_content).Tags("FC_Dataset_Name") = "" Then 'Wenn Diagramm keinen Datennamen enthält
 
                                         'Wenn Grafik nicht eine Datensatzgekoppelte Grafik ist, d.h. nicht mit Tag hinterlegt (HINWEIS nur wichtig um Nummer der Diagramme zu zählen)
