@@ -36,9 +36,14 @@ Public Class FarbfensterTest
 
     ''' <summary>Opens, in place of the fresh presentation, one whose single slide holds a 2×2 table, and returns the table's shape.</summary>
     Private Function Tabellenfolie() As PowerPoint.Shape
+        Return Folie_mit("<Shape name=""Tabelle"" type=""19""><Table rows=""2"" cols=""2""/></Shape>")
+    End Function
+
+    ''' <summary>Opens, in place of the open presentation, a stand-in file of one slide with the given shape, and returns the shape.</summary>
+    Private Function Folie_mit(form As String) As PowerPoint.Shape
         PPT.ActivePresentation.Close()
-        Dim datei = IO.Path.Combine(IO.Path.GetTempPath(), "farbfenster_tabelle.xml")
-        IO.File.WriteAllText(datei, "<Presentation><Slide><Shape name=""Tabelle"" type=""19""><Table rows=""2"" cols=""2""/></Shape></Slide></Presentation>")
+        Dim datei = IO.Path.Combine(IO.Path.GetTempPath(), "farbfenster_folie.xml")
+        IO.File.WriteAllText(datei, "<Presentation><Slide>" & form & "</Slide></Presentation>")
         Return PPT.Presentations.Open(datei).Slides(1).Shapes(1)
     End Function
 
@@ -258,10 +263,7 @@ Public Class FarbfensterTest
     <Fact>
     Public Sub Farbwechsel_faerbt_Diagrammpunkte_in_Themenfarbe_ohne_Zusatzlinie()
         Dim ribbon = Starten()
-        PPT.ActivePresentation.Close()
-        Dim datei = IO.Path.Combine(IO.Path.GetTempPath(), "farbfenster_diagramm.xml")
-        IO.File.WriteAllText(datei, "<Presentation><Slide><Shape name=""Diagramm"" type=""3""><Chart><Series><Point/><Point/></Series></Chart></Shape></Slide></Presentation>")
-        Dim diagramm = PPT.Presentations.Open(datei).Slides(1).Shapes(1).Chart
+        Dim diagramm = Folie_mit("<Shape name=""Diagramm"" type=""3""><Chart><Series><Point/><Point/></Series></Chart></Shape>").Chart
         Akzent1_wechseln(Function(w) w.pres_Color17, nurFolie:=True)
 
         ribbon.btn_FarbSwitch_click(Knopf("btn_FarbSwitch"))
