@@ -17,12 +17,6 @@ Partial Public Class Ribbon
         Dim ppt As Microsoft.Office.Interop.PowerPoint.Application
 
         ppt = New Microsoft.Office.Interop.PowerPoint.Application
-        ' The total is stored in the settings before the view and tag checks, even when the
-        ' procedure later exits.
-        localSettings.Default.seitenzahl_gesamt = ppt.ActivePresentation.Slides.Count
-        'Gesamtseitenzahl speichern
-
-        'aktuelle Seitennummer aufzeichnen
 
         If ppt.Presentations.Count = 0 Then
 
@@ -35,6 +29,12 @@ Partial Public Class Ribbon
             End If
             Exit Sub
         End If
+        ' The total is stored in the settings before the view and tag checks, even when the
+        ' procedure later exits.
+        localSettings.Default.seitenzahl_gesamt = ppt.ActivePresentation.Slides.Count
+        'Gesamtseitenzahl speichern
+
+        'aktuelle Seitennummer aufzeichnen
 
         ' Master, notes, outline, print-preview and thumbnail views go to the message at L1. The
         ' loop below selects each slide and reads its shapes through the active window.
@@ -472,6 +472,9 @@ L0:
             ' FreeFile returns an unused file number for the binary write below.
             fm2 = FreeFile()
             filename = globalSettings.Default.TempOrdner + dateiname
+            ' A binary open keeps the bytes of a longer file written before, so that file goes
+            ' first; one still open in a viewer fails here and goes to L1.
+            If IO.File.Exists(filename) Then IO.File.Delete(filename)
 
             ' This Id writes the data-link guide. Any other Id writes the general manual.
             If control.Id = "btn_handbuch_single" Then 'handbuch finden

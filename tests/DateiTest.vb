@@ -344,5 +344,22 @@ Public Class DateiTest
         Assert.Equal(PowerPoint.PpViewType.ppViewNormal, PPT.ActiveWindow.ViewType)
         Assert.Equal(0, PPT.ActivePresentation.SlideMaster.Shapes.Count)
         Assert.Equal("", PPT.ActivePresentation.Tags("FC_totalnumber"))
+
+        PPT.ActivePresentation.Close()
+        gesehen = Meldung()
+        ribbon.btn_Seitenzahlen_anzeigen(Knopf("btn_Seitenzahlen_anzeigen"))
+        Assert.Equal({"Keine Presentation geöffnet!"}, gesehen)
+    End Sub
+
+    <Fact>
+    Public Sub Handbuch_ersetzt_eine_laengere_alte_Datei_ganz()
+        Dim ribbon = Starten()
+        Dim datei = IO.Path.Combine(IO.Path.GetTempPath(), "ZalriNo-Toolbar_Manual_" & GetType(BrasaVio.Ribbon).Assembly.GetName().Version.ToString() & ".pdf")
+        IO.File.WriteAllBytes(datei, New Byte(9999) {})
+        Dim gesehen = Meldung()
+
+        ribbon.btn_handbuch_click(Knopf("btn_handbuch"))
+
+        Assert.Equal(BrasaVio.My.Resources.Resource1.BrasaVio_Handbuch_v1, IO.File.ReadAllBytes(datei))
     End Sub
 End Class
