@@ -100,7 +100,12 @@ label_einfuegen:
 
         For Each selected_shape In ppt.ActiveWindow.Selection.ShapeRange
             If selected_shape.HasTextFrame = True Then
-                ppt.ActiveWindow.Selection.TextRange.ParagraphFormat.SpaceWithin = zeilenabstand
+                ' Selected text keeps its own range; a shape selection sets each shape's text.
+                If ppt.ActiveWindow.Selection.Type = PowerPoint.PpSelectionType.ppSelectionText Then
+                    ppt.ActiveWindow.Selection.TextRange.ParagraphFormat.SpaceWithin = zeilenabstand
+                Else
+                    selected_shape.TextFrame.TextRange.ParagraphFormat.SpaceWithin = zeilenabstand
+                End If
             End If
 
 
@@ -109,7 +114,7 @@ label_einfuegen:
             On Error Resume Next
             For Each item In selected_shape.GroupItems
                 If item.HasTextFrame = True Then
-                    ppt.ActiveWindow.Selection.TextRange.ParagraphFormat.SpaceWithin = zeilenabstand
+                    item.TextFrame.TextRange.ParagraphFormat.SpaceWithin = zeilenabstand
                 End If
             Next
         Next
@@ -222,19 +227,20 @@ label_einfuegen:
                         'Textmenge des z. Text. eingelesen
                         m = ppt.ActiveWindow.Selection.ShapeRange.Item(i).TextFrame.TextRange.Characters(-1, -1).Count
 
-                        'Ist Textfeld leer-> Exit Sub
-                        If m = 0 Then Exit Sub
+                        ' An empty box adds nothing; it is deleted with the others below.
+                        If m > 0 Then
 
-                        'String speichern und am Ende der Zielzeile anfügen
-                        Dim strTexttoappend As String
-                        strTexttoappend = ppt.ActiveWindow.Selection.ShapeRange.Item(i).TextFrame.TextRange.Characters(1, m).Text
-                        ' The line break makes each appended text start a new paragraph in the
-                        ' first shape.
-                        ppt.ActiveWindow.Selection.ShapeRange.Item(1).TextFrame.TextRange.Characters(-1, -1).InsertAfter(vbCrLf)
-                        k = ppt.ActiveWindow.Selection.ShapeRange.Item(1).TextFrame.TextRange.Characters(-1, -1).Count
-                        ' k is the length after the break, so the range starting at k + 1 begins
-                        ' past the last character and setting its Text appends the source text.
-                        ppt.ActiveWindow.Selection.ShapeRange.Item(1).TextFrame.TextRange.Characters(k + 1, m).Text = strTexttoappend
+                            'String speichern und am Ende der Zielzeile anfügen
+                            Dim strTexttoappend As String
+                            strTexttoappend = ppt.ActiveWindow.Selection.ShapeRange.Item(i).TextFrame.TextRange.Characters(1, m).Text
+                            ' The line break makes each appended text start a new paragraph in the
+                            ' first shape.
+                            ppt.ActiveWindow.Selection.ShapeRange.Item(1).TextFrame.TextRange.Characters(-1, -1).InsertAfter(vbCrLf)
+                            k = ppt.ActiveWindow.Selection.ShapeRange.Item(1).TextFrame.TextRange.Characters(-1, -1).Count
+                            ' k is the length after the break, so the range starting at k + 1 begins
+                            ' past the last character and setting its Text appends the source text.
+                            ppt.ActiveWindow.Selection.ShapeRange.Item(1).TextFrame.TextRange.Characters(k + 1, m).Text = strTexttoappend
+                        End If
 
                         'Objekt aus Quellzeile löschen 
                         ppt.ActiveWindow.Selection.ShapeRange.Item(i).TextFrame.TextRange.Delete()
@@ -436,8 +442,8 @@ label_einfuegen:
         selection_left = ppt.ActiveWindow.Selection.ShapeRange.Item(1).Left
 
         ' The dialog is modal, so num_rows and num_columns hold the user's choice when the loops
-        ' start.
-        ES_aufteilen.ShowDialog()
+        ' start. Closing it without OK splits nothing.
+        If ES_aufteilen.ShowDialog() <> DialogResult.OK Then Exit Sub
 
         For i = 1 To ES_aufteilen.num_rows.Value
             For z = 1 To ES_aufteilen.num_columns.Value
@@ -474,6 +480,11 @@ label_einfuegen:
 
             Next
         Next
+
+        ' Paragraphs beyond the last cell go into it, so no text is lost with the source shape.
+        If quell_shape.HasTextFrame And textcounter < quell_shape.TextFrame.TextRange.Paragraphs(-1, -1).Count Then
+            shape_actual.TextFrame.TextRange.InsertAfter(vbCr & quell_shape.TextFrame.TextRange.Paragraphs(textcounter + 1, quell_shape.TextFrame.TextRange.Paragraphs(-1, -1).Count - textcounter).Text)
+        End If
 
         'alte leere Shape löschen
         quell_shape.Select()

@@ -35,6 +35,7 @@ Public Class frm_ES_aufteilen
     End Sub
 
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
+        Me.DialogResult = DialogResult.OK
         Me.Close()
     End Sub
 

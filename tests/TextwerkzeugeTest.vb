@@ -201,8 +201,9 @@ Public Class TextwerkzeugeTest
         Dim ribbon = Starten()
         Dim a = Textfeld("eins")
         Dim b = Textfeld("zwei", 60)
+        Dim leer = Textfeld("", 160)
         Dim c = Textfeld("drei", 110)
-        Waehlen(a, b, c)
+        Waehlen(a, b, leer, c)
 
         ribbon.btn_TextZusammen_Click(Knopf("btn_TextZusammen"))
 
@@ -372,23 +373,31 @@ Public Class TextwerkzeugeTest
     Public Sub Aufteilen_im_Raster_beim_Vorgabeprofil_BRIRATOR()
         Dim ribbon = Starten()
         Dim s = Folie().Shapes.AddTextbox(MsoTextOrientation.msoTextOrientationHorizontal, 100, 100, 305, 205)
-        s.TextFrame.TextRange.Text = "a" & vbCr & "b" & vbCr & "c" & vbCr & "d"
+        s.TextFrame.TextRange.Text = "a" & vbCr & "b" & vbCr & "c" & vbCr & "d" & vbCr & "e"
         s.TextFrame.AutoSize = PowerPoint.PpAutoSize.ppAutoSizeNone
         s.Select()
-        Dim gesehen = Antworten(Sub(f)
-                                    DirectCast(f.Controls.Find("num_rows", True)(0), NumericUpDown).Value = 2
-                                    DirectCast(f.Controls.Find("num_columns", True)(0), NumericUpDown).Value = 2
-                                End Sub)
         BrasaVio.ThisAddIn.CorporatePreSet = "BRIRATOR"
         Try
+            ' Closed without OK: nothing is split.
+            Dim gesehen = Antworten()
             ribbon.btn_TextTrennen_Click(Knopf("btn_TextTrennen"))
+            Assert.Single(gesehen)
+            Assert.Equal(1, Folie().Shapes.Count)
+
+            gesehen = Antworten(Sub(f)
+                                    DirectCast(f.Controls.Find("num_rows", True)(0), NumericUpDown).Value = 2
+                                    DirectCast(f.Controls.Find("num_columns", True)(0), NumericUpDown).Value = 2
+                                    DirectCast(f.Controls.Find("Button1", True)(0), Button).PerformClick()
+                                End Sub)
+            ribbon.btn_TextTrennen_Click(Knopf("btn_TextTrennen"))
+            Assert.StartsWith("Aufteilen", Assert.Single(gesehen))
         Finally
             BrasaVio.ThisAddIn.CorporatePreSet = ""
         End Try
 
-        Assert.StartsWith("Aufteilen", Assert.Single(gesehen))
+        ' Four cells for five paragraphs: the last cell takes the rest.
         Dim zellen = Folie().Shapes.Cast(Of PowerPoint.Shape)().Select(Function(f) $"{f.TextFrame.TextRange.Text}@{f.Left},{f.Top},{f.Width}").ToList()
-        Assert.Equal({"a@100,100,150", "b@255,100,150", "c@100,205,150", "d@255,205,150"}, zellen)
+        Assert.Equal({"a@100,100,150", "b@255,100,150", "c@100,205,150", "d" & vbCr & "e@255,205,150"}, zellen)
     End Sub
 
 End Class
