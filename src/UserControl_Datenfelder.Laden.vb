@@ -214,9 +214,11 @@ L0:
 L0_oeffnen:
         On Error GoTo L1
 
-        ' No open is tried when the path does not exist. The function then returns True.
+        ' A path that does not exist is reported at L1 like a failed open.
         If My.Computer.FileSystem.FileExists(filename) Then
             FC_Datei = FC_EXC.Workbooks.Open(filename)
+        Else
+            GoTo L1
         End If
 
         Exit Function

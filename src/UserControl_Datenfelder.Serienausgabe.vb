@@ -393,9 +393,12 @@ errr:
             Dim Ausgangsdatei As PowerPoint.Presentation
             Ausgangsdatei = ppApp.ActivePresentation
             ' The source opens before the last output is closed, so the user ends up back in the
-            ' source file as it was saved before the loop.
-            ppApp.Presentations.Open(ppt_path, MsoTriState.msoFalse, MsoTriState.msoFalse, MsoTriState.msoTrue)
-            Ausgangsdatei.Close()
+            ' source file as it was saved before the loop. A PDF export leaves the source itself
+            ' active, and opening it again would only return it, so it stays open as it is.
+            If File_Type <> "PDF" Then
+                ppApp.Presentations.Open(ppt_path, MsoTriState.msoFalse, MsoTriState.msoFalse, MsoTriState.msoTrue)
+                Ausgangsdatei.Close()
+            End If
 
             Globals.ThisAddIn.Datenfelderfenster()
 

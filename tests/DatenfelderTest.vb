@@ -314,14 +314,16 @@ Public Class DatenfelderTest
         Dim ribbon = Starten()
         Dim kaputt = IO.Path.Combine(Ordner, "Kaputt.xlsx")
         IO.File.WriteAllText(kaputt, "kein Excel")
-        PPT.ActivePresentation.Tags.Add("FC_datasetSourceFile", kaputt)
         Dim bereich As BrasaVio.UserControl_Datenfelder
-        Using d As New Dialoge()
-            bereich = Me.Bereich(ribbon)
-            Assert.Contains("Excel-Datei nicht gefunden.", d.Gesehen.Single())
-        End Using
-        Assert.Equal("Quelle: " & kaputt & " konnte nicht geladen werden!", Teil(Of Label)(bereich, "lbl_quelldatei").Text)
-        Assert.False(Teil(Of Button)(bereich, "btn_Serie").Enabled)
+        For Each datei In {IO.Path.Combine(Ordner, "Fehlt.xlsx"), kaputt}
+            PPT.ActivePresentation.Tags.Add("FC_datasetSourceFile", datei)
+            Using d As New Dialoge()
+                bereich = Me.Bereich(ribbon)
+                Assert.Contains("Excel-Datei nicht gefunden.", d.Gesehen.Single())
+            End Using
+            Assert.Equal("Quelle: " & datei & " konnte nicht geladen werden!", Teil(Of Label)(bereich, "lbl_quelldatei").Text)
+            Assert.False(Teil(Of Button)(bereich, "btn_Serie").Enabled)
+        Next
 
         ' 201 records × 101 fields: more than 20,000 values.
         Dim gross = IO.Path.Combine(Ordner, "Gross.xlsx")

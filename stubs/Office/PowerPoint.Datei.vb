@@ -43,10 +43,15 @@ Namespace Microsoft.Office.Interop.PowerPoint
             Return p
         End Function
 
-        ''' <summary>Liest die XML-Datei des Stand-ins.</summary>
+        ''' <summary>Liest die XML-Datei des Stand-ins; eine schon offene Datei wird wie in PowerPoint nur aktiviert.</summary>
         Public Function Open(FileName As String, Optional [ReadOnly] As MsoTriState = MsoTriState.msoFalse, Optional Untitled As MsoTriState = MsoTriState.msoFalse, Optional WithWindow As MsoTriState = MsoTriState.msoTrue) As Presentation Implements Presentations.Open
             If Not IO.File.Exists(FileName) Then Throw Fehler("PowerPoint can't open the file " & FileName & ".")
             Dim voll = IO.Path.GetFullPath(FileName)
+            Dim offen = Sitzung.Praesentationen.FirstOrDefault(Function(x) x._FullName = voll)
+            If offen IsNot Nothing AndAlso Untitled = MsoTriState.msoFalse Then
+                offen.Fenster?.Activate()
+                Return offen
+            End If
             Dim p = PptPresentation.Leer(IO.Path.GetFileName(voll), voll)
             Try
                 Speicher.Lesen(p, XElement.Load(voll))
